@@ -1,0 +1,212 @@
+Imports System.IO.IsolatedStorage
+Imports System.Security.Cryptography
+Imports System.Runtime.InteropServices
+Imports Microsoft.VisualBasic
+Partial Friend Class Mouse
+    Inherits System.Windows.Forms.Form
+
+
+    Private Sub LinkLabel2_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
+        ' Every other help panel is hidden first so that only the voice commands panel is left
+        ' showing.
+        fmClientCommands.Visible = False
+        fmcustomCommands.Visible = False
+        fmFirstTime.Visible = False
+        fmMouseConfig.Visible = False
+        fmwebCommands.Visible = False
+        fmStuff.Visible = False
+        fmFun.Visible = False
+
+        fmvoiceCommands.Visible = True
+
+    End Sub
+    Private Sub WebBrowser5_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles WebBrowser5.GotFocus
+
+
+    End Sub
+    Private Sub mnuMuteDaltavo_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuMuteDaltavo.Click
+        Call muteUnmute(0)
+
+    End Sub
+    Private Sub mnuSysTrayShow_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSysTrayShow.Click
+        Me.Show()
+
+    End Sub
+    Private Sub mnuSysTrayClose_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSysTrayClose.Click
+        Call Exit_Click()
+
+
+    End Sub
+    ''' <summary>
+    ''' this sub tells the user that iTunes are missing.  It doesn't seem to be installed. 
+    ''' </summary>
+    ''' <remarks></remarks>
+    Public Sub iTunesIsMissing()
+        Dim cmdString As String
+        Dim argString As String
+        Dim aryArgs As Boolean
+        Dim iDilogTimer As Short
+
+
+        cmdString = "iTunes is missing"
+        argString = "daltavo could not find iTunes.  It may not be installed or is not working.  Please install or reinstall iTunes"
+        iDilogTimer = 6000
+
+        aryArgs = True
+        Call callTimedDialog(cmdString, argString, iDilogTimer, aryArgs)
+
+    End Sub
+    ''' <summary>
+    ''' this function looks up iTunes's location in the registry
+    ''' </summary>
+    ''' <param name="objApp">home of iTunes this object should be passed by ref</param>
+    ''' <returns>it returns true if found</returns>
+    ''' <remarks></remarks>
+    Public Function findiTunes(ByRef objApp As Object) As Boolean
+        Dim sFileName As String
+        Dim bCheck As Boolean
+
+        Try
+            sFileName = ""
+            ' Only the default value of this key is read. A non-empty value is taken to mean
+            ' iTunes is installed, and the ByRef objApp argument is left untouched.
+            bCheck = GetKeyValue(HKEY_CLASSES_ROOT, "iTunes\shell\open\command", "", sFileName)
+            If sFileName <> "" Then
+                findiTunes = True
+            ElseIf sFileName = "" Then
+                findiTunes = False
+
+
+            End If
+
+        Catch ex As Exception
+            ' If an exception occurs, the function returns its default value of False.
+            Call RuntimeError("daltavo Error", ex.Message & vbCrLf & "fMouFit" & vbCrLf & "err", "", "", ex.StackTrace, "", False)
+        End Try
+    End Function
+    Public Sub getiTunes()
+        Try
+            objApp = New iTunesLib.iTunesAppClass
+            ' This flag is set only when the COM object was created. If creation fails, the flag
+            ' keeps its old value.
+            biTunesRunning = True
+        Catch
+            Call callTimedDialog("iTunes may be busy", "iTunes may be busy.  Please wait a minute and try again.  If iTunes still won't respond, you may need to close and restart it", 4000, True)
+
+        End Try
+    End Sub
+    Public Sub itunesStoreSearch(ByVal sSearchTerm As String, ByRef objApp As Object)
+        Dim sTerm As String
+
+        Try
+            ' The search term is appended to the query string as given, so the caller must supply
+            ' it already formatted and escaped.
+            sTerm = "itms://phobos.apple.com/WebObjects/MZSearch.woa/wa/search?" & sSearchTerm
+            objApp.OpenURL(sTerm)
+            ' Once the store is opened, dictation is turned off and command rules are turned back
+            ' on. This ends the dictation step started by itunesSearchPart1 or
+            ' itunesSpellSearchPart1.
+            Grammar.DictationSetState(0)
+            Grammar.CmdSetRuleIdState(0, SpeechLib.SpeechRuleState.SGDSActive)
+
+        Catch ex As Exception
+            Call RuntimeError("daltavo Error", ex.Message & vbCrLf & "fMouItSS" & vbCrLf & "err", "", "", ex.StackTrace, "", False)
+        End Try
+
+    End Sub
+    Public Sub itunesSearchPart1()
+        Try
+            ' A rule ID of zero changes all top-level command rules, so commands stay off while
+            ' the search words are dictated.
+            Grammar.CmdSetRuleIdState(0, 0)
+
+            Grammar.DictationLoad("", 0)
+            Call MakeBeep(500, 200)
+            ' Pending window messages are processed before dictation becomes active.
+            Application.DoEvents()
+            Grammar.DictationSetState(SpeechLib.SpeechRuleState.SGDSActive)
+        Catch ex As Exception
+            Call RuntimeError("daltavo Error", ex.Message & vbCrLf & "fMouItSP1" & vbCrLf & "err", "", "", ex.StackTrace, "", False)
+        End Try
+
+
+    End Sub
+    Public Sub itunesSpellSearchPart1()
+        Try
+            Grammar.CmdSetRuleIdState(0, 0)
+            Call MakeBeep(500, 200)
+            Application.DoEvents()
+            ' This loads the "Spelling" dictation topic, so the search is spelled out rather than
+            ' spoken as words.
+            Grammar.DictationLoad("Spelling", 0)
+            Grammar.DictationSetState(SpeechLib.SpeechRuleState.SGDSActive)
+
+
+        Catch ex As Exception
+            Call RuntimeError("daltavo Error", ex.Message & vbCrLf & "fMouItSSP1" & vbCrLf & "err", "", "", ex.StackTrace, "", False)
+        End Try
+
+    End Sub
+    Public Function checkIfPlaylistExists(ByVal sSearchTerm As String, ByRef objApp As Object) As Boolean
+        Dim oCheck As Object
+        Try
+            oCheck = getPlayList(sSearchTerm, objApp)
+            ' getPlayList returns Nothing both when the lookup fails and when it throws, so either
+            ' case counts as "no playlist".
+            If oCheck Is Nothing Then
+                Return False
+
+            Else
+                Return True
+            End If
+
+        Catch ex As Exception
+            Call RuntimeError("daltavo Error", ex.Message & vbCrLf & "fMouCIPE" & vbCrLf & "err", "", "", ex.StackTrace, "", False)
+        End Try
+    End Function
+    Public Function getPlayList(ByRef sPlaylist As String, ByRef objApp As Object) As Object
+        Dim oPlayLists As Object
+        Dim oSources As Object
+        Dim oPlayList As Object
+        Dim oLiby As Object
+
+        Try
+            oSources = objApp.Sources
+            ' Only playlists in the source named "Library" are searched.
+            oLiby = oSources.itemByName("Library")
+            oPlayLists = oLiby.Playlists
+            oPlayList = oPlayLists.itemByName(sPlaylist)
+            getPlayList = oPlayList
+        Catch ex As Exception
+            Call RuntimeError("daltavo Error", ex.Message & vbCrLf & "fMouGPList" & vbCrLf & "err", "", "", ex.StackTrace, "", False)
+        End Try
+    End Function
+    Public Sub PlayLibrary(ByRef objplaylist As Object, ByRef objApp As Object)
+        Dim oBrowser As Object
+
+
+        Try
+            oBrowser = objApp.BrowserWindow
+            oBrowser.SelectedPlaylist = objplaylist
+            ' The playlist is always selected in the browser window, but playback starts only when
+            ' it has tracks and is not named "Radio".
+            If objplaylist.Tracks.Count > 0 And objplaylist.Name <> "Radio" Then objplaylist.PlayFirstTrack()
+        Catch ex As Exception
+            Call RuntimeError("daltavo Error", ex.Message & vbCrLf & "fMouPLib" & vbCrLf & "err", "", "", ex.StackTrace, "", False)
+        End Try
+
+    End Sub
+    Public Sub setToCnC()
+        Try
+            ' Dictation is turned off before command rules are reactivated, which gives the same
+            ' final state as itunesStoreSearch.
+            Grammar.DictationSetState(0)
+            Grammar.CmdSetRuleIdState(0, SpeechLib.SpeechRuleState.SGDSActive)
+        Catch ex As Exception
+
+            Call RuntimeError("daltavo Error", ex.Message & vbCrLf & "fMouSTCNC" & vbCrLf & "err", "", "", ex.StackTrace, "", False)
+        End Try
+
+    End Sub
+
+End Class
