@@ -254,7 +254,7 @@ Module Api
                     Shell(sProgram, AppWinStyle.NormalFocus)
                 ElseIf curApi.sRun = "1" Then
                     sProgram = sProgram.Replace(" ", "")
-                    ShellExecuteURL(0, Nothing, sProgram, Nothing, Nothing, SW_SHOWNORMAL)
+                    ShellExecuteURL(0, Nothing, sProgram, Nothing, Nothing, SW_NORMAL)
                 End If
 
                 If curApi.sMode = "0" Then

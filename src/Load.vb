@@ -113,10 +113,10 @@ Module Load
                         lFun.Add(oVoiceCommand)
                         lVoiceCommandList.Add(oVoiceCommand)
                     ElseIf oVoiceCommand.webCommandType = "5" Then
-                        Debug.Print("myspace")
+                        System.Diagnostics.Debug.Print("myspace")
                         lstItem = Mouse.lstviewMySpace.Items.Add(sDisplayName)
                     ElseIf oVoiceCommand.webCommandType = "6" Then
-                        Debug.Print("facebook")
+                        System.Diagnostics.Debug.Print("facebook")
                         lstItem = Mouse.lstViewFacebook.Items.Add(sDisplayName)
                     End If
 

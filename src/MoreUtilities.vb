@@ -589,7 +589,7 @@ Module MoreUtilities
         ' ***************************************************
         Try
             Dim Frm As Form
-            For Each Frm In My.Application.OpenForms
+            For Each Frm In Application.OpenForms
                 ' Forms are matched on Name, ignoring case. The count is 0 when none are open.
                 If StrComp(Frm.Name, frmName, vbTextCompare) = 0 Then FormCount = FormCount + 1
             Next Frm

@@ -138,20 +138,20 @@ Private Sub rc_RequestUI(ByVal StreamNumber As Integer, ByVal StreamPosition As 
 
 
                 For Each oGameAction In lGameActions
-                    Debug.Print(oGameAction.startFrame & ":" & oGameAction.endFrame)
+                    System.Diagnostics.Debug.Print(oGameAction.startFrame & ":" & oGameAction.endFrame)
                     If oGameAction.startFrame = 0 And oGameAction.endFrame = 0 Then
                         'do keystroke
-                        Debug.Print("immediate:" & oGameAction.keystroke)
+                        System.Diagnostics.Debug.Print("immediate:" & oGameAction.keystroke)
                         x = DxCode(oGameAction.keystroke)
                         dx_up(x)
                         x = DxCode(oGameAction.keystroke)
                         dx_down(x)
                     ElseIf oGameAction.startFrame < 0 And oGameAction.endFrame = 0 Then
-                        Debug.Print("up:" & oGameAction.keystroke)
+                        System.Diagnostics.Debug.Print("up:" & oGameAction.keystroke)
                         x = DxCode(oGameAction.keystroke)
                         dx_up(x)
                     ElseIf oGameAction.startFrame = 0 And oGameAction.endFrame > 0 Then
-                        Debug.Print("down:" & oGameAction.keystroke)
+                        System.Diagnostics.Debug.Print("down:" & oGameAction.keystroke)
                         x = DxCode(oGameAction.keystroke)
                         dx_down(x)
                         oGameAction.decrement = True
@@ -168,7 +168,7 @@ Private Sub rc_RequestUI(ByVal StreamNumber As Integer, ByVal StreamPosition As 
                 ' Removal is done after the loop because removing from a List during For Each
                 ' throws InvalidOperationException.
                 For Each oGameAction In removes
-                    Debug.Print(oGameAction.keystroke)
+                    System.Diagnostics.Debug.Print(oGameAction.keystroke)
                     lGameActions.Remove(oGameAction)
                 Next
             End If

@@ -3,11 +3,6 @@ Imports System.Xml
 Partial Friend Class Mouse
     Inherits System.Windows.Forms.Form
 
-    Private Declare Function GetWindowText Lib "user32" Alias "GetWindowTextA" (ByVal hwnd As Integer, ByVal lpString As String, ByVal cch As Integer) As Integer
-
-    Private Declare Function GetWindowTextLength Lib "user32" Alias "GetWindowTextLengthA" (ByVal hwnd As Integer) As Integer
-
-    Private Declare Function GetForegroundWindow Lib "user32" () As Integer
 
     ''' <summary>
     ''' Columns and items are cleared first, so calling this again rebuilds the lists instead of

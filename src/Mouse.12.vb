@@ -100,7 +100,7 @@ Partial Friend Class Mouse
                     'shut down the engine so it won't crash when switching profiles
                     bEngineStatus = controlEngine("shutdown", "")
                     'first create the profile token then let engine take over rest
-                    Dim newID As String = "{" & Guid.NewGuid().ToString & "}"
+                    Dim newID As String = "{" & System.Guid.NewGuid().ToString & "}"
                     ' SetId with True creates the token key under the RecoProfiles category if it
                     ' is absent. newID is a fresh GUID wrapped in braces, so each created profile
                     ' gets its own key.

@@ -243,7 +243,7 @@ Partial Friend Class Mouse
     End Sub
 
     Private Sub cmdAPIAdd_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAPIAdd.Click
-        frmApiNew.Show()
+        z_frmAPINew.Show()
     End Sub
 
     Private Sub cmdAPIDelete_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAPIDelete.Click

@@ -5,7 +5,6 @@ Partial Friend Class Mouse
     Inherits System.Windows.Forms.Form
 
 
-    Private Declare Function SwapMouseButton Lib "user32" (ByVal bSwap As Integer) As Integer
 
     Public Sub mnuHelpOverview_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuHelpOverview.Click
         Dim aa As Integer
@@ -136,10 +135,10 @@ Partial Friend Class Mouse
                     ' The button always offers the opposite of the state just applied, so the next
                     ' click reverses this one.
                     btnApplyNewSetting.Text = "Click Here For Right Handed Mouse"
-                    Picture2.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\Lefthanded.bmp")
+                    Picture2.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/Lefthanded.bmp")
                 ElseIf strLang = "Espanol" Then
                     btnApplyNewSetting.Text = "sp Click Here For Right Handed Mouse"
-                    Picture2.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\spLefthanded.bmp")
+                    Picture2.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/spLefthanded.bmp")
                 End If
             ElseIf l = 1 Then
                 glngSuccess = WritePrivateProfileString("Mouse", "LeftRightHand", "Right", dataFilesLoc & "\mouse.ini")
@@ -147,10 +146,10 @@ Partial Friend Class Mouse
                 glngSuccess = SwapMouseButton(0)
                 If strLang = "English" Then
                     btnApplyNewSetting.Text = "Click Here For Left Handed Mouse"
-                    Picture2.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\Righthanded.bmp")
+                    Picture2.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/Righthanded.bmp")
                 ElseIf strLang = "Espanol" Then
                     btnApplyNewSetting.Text = "sp Click Here For Left Handed Mouse"
-                    Picture2.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\spRighthanded.bmp")
+                    Picture2.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/spRighthanded.bmp")
                 End If
             End If
 

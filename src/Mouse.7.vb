@@ -197,7 +197,7 @@ Partial Friend Class Mouse
             If bKill = True Then
                 Dim sKill As String = decryptXML(oManageTrial.readINI("Kalamazoo", "Luckiamute", "", 100))
                 If sKill <> "" And sKill <> "x" Then
-                    If frmProgressBar.Visible = True Then
+                    If frmProgressBar2.Visible = True Then
                         frmProgressBar2.Close()
                     End If
                     ' The form is hidden and messages are pumped first, so the main form is gone
@@ -219,10 +219,10 @@ Partial Friend Class Mouse
             ' mode lets loading finish while the sound plays.
             sLing = readINI("Auglaize", "intellect", "x", 10)
             If sLing = "x" Then
-                My.Computer.Audio.Play(My.Resources.welcome, AudioPlayMode.Background)
+                My.Computer.Audio.Play(My.Resources.Resources.welcome, AudioPlayMode.Background)
             Else
                 If sLing = "0" Then
-                    My.Computer.Audio.Play(My.Resources.welcome, AudioPlayMode.Background)
+                    My.Computer.Audio.Play(My.Resources.Resources.welcome, AudioPlayMode.Background)
                 ElseIf sLing = "1" Then
                     sQ = readINI("Auglaize", "fania", "x", 250)
                     If sQ <> "" And sQ <> "x" AndAlso findFile(sQ) Then

@@ -91,7 +91,7 @@ Module PrintCommandsFunctions
             ' the first AppendChild sends control to the Catch.
             For Each listNode In tables
                 html = CType(listNode, XmlElement)
-                Debug.Print(html.GetAttribute("name"))
+                System.Diagnostics.Debug.Print(html.GetAttribute("name"))
                 If html.GetAttribute("name") = "templ" Then Exit For
             Next
 
@@ -379,7 +379,7 @@ Module PrintCommandsFunctions
 
             For Each listNode In tables
                 html = CType(listNode, XmlElement)
-                Debug.Print(html.GetAttribute("name"))
+                System.Diagnostics.Debug.Print(html.GetAttribute("name"))
                 If html.GetAttribute("name") = "about1" Then Exit For
             Next
 
@@ -455,7 +455,7 @@ Module PrintCommandsFunctions
 
             For Each listNode In tables
                 html = CType(listNode, XmlElement)
-                Debug.Print(html.GetAttribute("name"))
+                System.Diagnostics.Debug.Print(html.GetAttribute("name"))
                 If html.GetAttribute("name") = "templ" Then Exit For
             Next
 

@@ -34,18 +34,18 @@ Module Repair
     Public Const FOF_NOCONFIRMATION As Integer = &H10
 
     'for the folder dialog box.
-    Public Const BIF_RETURNONLYFSDIRS As Integer = &H1
+    Private Const BIF_RETURNONLYFSDIRS As Integer = &H1
 
-    Public Declare Function apiSHGetSpecialFolderLocation Lib "shell32" Alias "SHGetSpecialFolderLocation" (ByVal hwndOwner As Integer, ByVal nFolder As Integer, ByRef ppidl As Integer) As Integer
-    Public Declare Function apiSHGetPathFromIDList Lib "shell32" Alias "SHGetPathFromIDList" (ByRef pidl As Integer, ByVal pszPath As String) As Integer
+    Private Declare Function apiSHGetSpecialFolderLocation Lib "shell32" Alias "SHGetSpecialFolderLocation" (ByVal hwndOwner As Integer, ByVal nFolder As Integer, ByRef ppidl As Integer) As Integer
+    Private Declare Function apiSHGetPathFromIDList Lib "shell32" Alias "SHGetPathFromIDList" (ByRef pidl As Integer, ByVal pszPath As String) As Integer
 
     'this is necessary because sapi (as an unmanaged dll) puts data on the stack that must be released
-    Public Declare Sub sapiCoTaskMemFree Lib "ole32" Alias "CoTaskMemFree" (ByVal pv_Renamed As Integer)
+    Private Declare Sub sapiCoTaskMemFree Lib "ole32" Alias "CoTaskMemFree" (ByVal pv_Renamed As Integer)
 
-    Public Declare Function SHGetPathFromIDListA Lib "shell32.dll" (ByVal pidl As Integer, ByVal pszBuffer As String) As Integer
-    Public Declare Function SHBrowseForFolderA Lib "shell32.dll" (ByRef lpBrowseInfo As BrowseInfo) As Integer
+    Private Declare Function SHGetPathFromIDListA Lib "shell32.dll" (ByVal pidl As Integer, ByVal pszBuffer As String) As Integer
+    Private Declare Function SHBrowseForFolderA Lib "shell32.dll" (ByRef lpBrowseInfo As BrowseInfo) As Integer
 
-    Public Structure BrowseInfo
+    Private Structure BrowseInfo
         Dim hOwner As Integer
         Dim pidlRoot As Integer
         Dim pszDisplayName As String
@@ -91,7 +91,7 @@ Module Repair
     Public Const cCust As String = "commands_customfree.xml"
     Private Const sGrammarLeft As String = "<?xml version=""1.0"" encoding=""utf-8""?>"
     Private Const sGrammarRight As String = "</Grammar>"
-    Public Const cGram As String = "en_click.xml"
+    Public Const cGram As String = "en_CLICK.XML"
     Private Const sCommandsLeft As String = "<?xml version=""1.0"" encoding=""utf-8""?>"
     Private Const sCommandsRight As String = "</cset>"
     Public Const cComm As String = "commands.xml"
@@ -153,7 +153,7 @@ Module Repair
             ndNow = Now
 
             ' The fields are not zero-padded, so the string length depends on the values.
-            getTimeStamp = Month(ndNow) & "_" & Day(ndNow) & "_" & Year(ndNow) & "_" & Hour(ndNow) & "_" & Minute(ndNow) & "_" & Second(ndNow)
+            getTimeStamp = Month(ndNow) & "_" & DateAndTime.Day(ndNow) & "_" & Year(ndNow) & "_" & Hour(ndNow) & "_" & Minute(ndNow) & "_" & Second(ndNow)
         Catch ex As Exception
             Utilities.RuntimeError("daltavo Error", ex.Message & vbNewLine & "mRepGts" & vbNewLine & "err", "", "", ex.StackTrace, "", False)
             getTimeStamp = ""

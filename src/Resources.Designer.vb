@@ -6,6 +6,7 @@ Option Explicit On
 '''<summary>
 '''  A strongly-typed resource class, for looking up localized strings, etc.
 '''</summary>
+Namespace My.Resources
 <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
  Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "4.0.0.0")> _
 Friend Class Resources
@@ -195,3 +196,4 @@ Friend Class Resources
         End Get
     End Property
 End Class
+End Namespace

@@ -326,7 +326,7 @@ Module Utilities
     Public Declare Function SHBrowseForFolderA Lib "shell32.dll" (ByRef lpBrowseInfo As BrowseInfo) As Integer
     Public Declare Sub GlobalMemoryStatus Lib "kernel32" (ByRef lpBuffer As MEMORYSTATUS)
     Public Declare Function GetSystemMetrics Lib "user32" (ByVal nIndex As Integer) As Integer
-    Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
+    Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (<MarshalAs(UnmanagedType.LPStr)> ByVal lpApplicationName As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpKeyName As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpString As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpFileName As String) As Integer
     Public Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
     Public Declare Function WinExec Lib "kernel32" (ByVal lpCmdLine As String, ByVal nCmdShow As Integer) As Integer
     Private Declare Function GetWindowsDirectory Lib "kernel32" Alias "GetWindowsDirectoryA" (ByVal lpBuffer As String, ByVal nSize As Integer) As Integer
@@ -340,7 +340,7 @@ Module Utilities
     Private Declare Function RegSetValueEx Lib "advapi32.dll" Alias "RegSetValueExA" (ByVal hKey As Integer, ByVal lpValueName As String, ByVal Reserved As Integer, ByVal dwType As Integer, ByRef lpData As String, ByVal cbData As Integer) As Integer
     Public Declare Function GetTickCount Lib "kernel32" () As Integer
     Private Declare Function GetComputerName Lib "kernel32" Alias "GetComputerNameA" (ByVal lpBuffer As String, ByRef nSize As Integer) As Integer
-    Public Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
+    Public Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As Integer, <MarshalAs(UnmanagedType.LPStr)> ByVal lpOperation As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpFile As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpParameters As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
     Private Declare Function apiSHGetSpecialFolderLocation Lib "shell32" Alias "SHGetSpecialFolderLocation" (ByVal hwndOwner As Integer, ByVal nFolder As Integer, ByRef ppidl As Integer) As Integer
     Private Declare Function apiSHGetPathFromIDList Lib "shell32" Alias "SHGetPathFromIDList" (ByRef pidl As Integer, ByVal pszPath As String) As Integer
     Private Declare Sub sapiCoTaskMemFree Lib "ole32" Alias "CoTaskMemFree" (ByVal pv_Renamed As Integer)
@@ -513,6 +513,8 @@ onerror_betaExpiredDate:
         Dim iEngineState As Short
 
         Try
+            useServerSetting()
+            dataFilesLoc = GetSpecialFolderLocation(Environment.SpecialFolder.ApplicationData) & "\daltavo"
             gaming.DictSettings.bInDictation = False
             gaming.DictSettings.bLowerCaseDictation = False
             gaming.DictSettings.sLastDictatedResult = ""
@@ -520,7 +522,7 @@ onerror_betaExpiredDate:
             gaming.DictSettings.iState = gaming.DictSettings.DictState.Init
 
             frmProgressBar2.Show()
-            frmProgressBar.lblMsg.Text = "Initializing daltavo"
+            frmProgressBar2.Label1.Text = "Initializing daltavo"
             frmProgressBar2.ProgressBar1.Step = 5
             Application.DoEvents()
 
@@ -1074,6 +1076,8 @@ onerror_betaExpiredDate:
             ' Any state other than registered marks the demo as expired.
             If oManageTrial.isRegistered() = False Then bDemoExpired = True
 
+            Application.Run()
+
 
         Catch ex As Exception
             ' Any exception ends the rest of startup. Steps after the failing one do not run.
@@ -1218,12 +1222,12 @@ onerror_betaExpiredDate:
                 gMouseClick = 1
                 Mouse.btnApplyNewSetting.Text = "Click Here For Left Handed Mouse"
 
-                Mouse.Picture2.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\Righthanded.bmp")
+                Mouse.Picture2.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/Righthanded.bmp")
             ElseIf lrtn = 1 Then
                 'set to left handed mouse
                 gMouseClick = 2
                 Mouse.btnApplyNewSetting.Text = "Click Here For Right Handed Mouse"
-                Mouse.Picture2.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\Lefthanded.bmp")
+                Mouse.Picture2.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/Lefthanded.bmp")
             End If
 
             Exit Function
@@ -1753,12 +1757,13 @@ SetKeyError:
                 Case Else
             End Select
 
-            frmPopupButton.Show()
+            If frmPopupButton.Visible Then frmPopupButton.Hide()
+            If modal Then frmPopupButton.ShowDialog() Else frmPopupButton.Show()
             AppActivate(Process.GetCurrentProcess.Id)
 
-            ' gsCustMsgBoxReturn is cleared first, and Show does not wait. The result is 0 unless
-            ' something set the value while the form was being shown. A non-numeric value throws
-            ' in CShort and also gives 0.
+            ' gsCustMsgBoxReturn is cleared first. A modal box waits for the button's answer; Show
+            ' does not wait, so a modeless one returns 0. A non-numeric value throws in CShort and
+            ' also gives 0.
             If gsCustMsgBoxReturn = "" Then
                 Return 0
             Else
@@ -1785,7 +1790,7 @@ SetKeyError:
                 Dim dos As Date
                 ' CDate follows the current culture. The time of day is dropped.
                 dos = CDate(sDate)
-                parseSqlDate = DateSerial(Year(dos), Month(dos), Day(dos))
+                parseSqlDate = DateSerial(Year(dos), Month(dos), DateAndTime.Day(dos))
             End If
         Catch ex As Exception
             RuntimeError("daltavo Error", ex.Message + vbCrLf + "mU_PSD" + vbCrLf + "err", "", "", ex.StackTrace)
@@ -2343,6 +2348,7 @@ SetKeyError:
             frmPopupTimedAndTerminate.Timer1.Interval = timeout
             frmPopupTimedAndTerminate.Timer1.Enabled = True
 
+            If frmPopupTimedAndTerminate.Visible Then frmPopupTimedAndTerminate.Hide()
             If isModal = True Then
                 ' ShowDialog blocks until the form closes, so the calls after it run only once the
                 ' dialog is gone.
@@ -2366,7 +2372,7 @@ SetKeyError:
 
             ' Every open form except Mouse, frmMatchBookmarks, frmImport and frmDebug is closed.
             ' Names are compared in lower case.
-            For Each frm As Form In My.Application.OpenForms
+            For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
                 Select Case LCase(frm.Name)
                     Case "frmmatchbookmarks"
                         bTranscribeUp = True
@@ -2395,7 +2401,7 @@ SetKeyError:
         Try
             ' Hidden forms are still open, so the ones hideModalWindows hid are shown again here.
             ' Every other open form, including frmDebug, is closed.
-            For Each frm As Form In My.Application.OpenForms
+            For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
                 Select Case LCase(frm.Name)
                     Case "mouse", "frmmatchbookmarks", "frmimport"
 

@@ -20,4 +20,5 @@ Module VersionControl
     Public appFilesLoc As String
     Public isBetaExpired As Boolean
     Public isTraceLogging As Boolean
+    Public VersionNumber As String
 End Module

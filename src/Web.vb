@@ -109,6 +109,7 @@ Module Web
         ' ReadToEnd calls a read until the stream returns
         debuglist("ptw14:   " & CStr(GetTickCount))
         responseString = reader.ReadToEnd
+        response.Close()
         debuglist("ptw15:   " & CStr(GetTickCount))
 
         postToWeb = responseString

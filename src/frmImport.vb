@@ -198,7 +198,7 @@ badresponse:
                     listBookmark("dl", oBookmark.title, oBookmark.url, sFilter)
                 Next
                 xmlD = Nothing
-                pcDL.Image = Image.FromFile(appFilesLoc & "\ok_small.gif")
+                pcDL.Image = Image.FromFile(appFilesLoc & "/ok_small.gif")
             Else
 
                 If strXmlFileIn = "" Then
@@ -281,7 +281,7 @@ badresponse:
                     End If
                 Next
 
-                pcIE.Image = Image.FromFile(appFilesLoc & "\ok_small.gif")
+                pcIE.Image = Image.FromFile(appFilesLoc & "/ok_small.gif")
             End If
 
             If ckFF.CheckState = System.Windows.Forms.CheckState.Checked Then
@@ -308,7 +308,7 @@ badresponse:
 
                 ' The tick image appears whenever the source was ticked, even if it yielded no
                 ' rows.
-                pcFF.Image = Image.FromFile(appFilesLoc & "\ok_small.gif")
+                pcFF.Image = Image.FromFile(appFilesLoc & "/ok_small.gif")
             End If
 
             If ckChrome.CheckState = System.Windows.Forms.CheckState.Checked Then
@@ -333,7 +333,7 @@ badresponse:
                     End If
                 Next
 
-                pcChrome.Image = Image.FromFile(appFilesLoc & "\ok_small.gif")
+                pcChrome.Image = Image.FromFile(appFilesLoc & "/ok_small.gif")
             End If
 
             If frmImportMatchBookmarks.ListView1.Items.Count <> 0 Then

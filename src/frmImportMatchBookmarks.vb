@@ -207,7 +207,7 @@ Friend Class frmImportMatchBookmarks
                 Next _oBookmark
                 ' Image.FromFile throws if the file is absent. The Catch then ends the whole
                 ' import, so the sources after this one are not listed.
-                frmImport.pcIE.Image = Image.FromFile(VersionControl.appFilesLoc & "\ok_small.gif")
+                frmImport.pcIE.Image = Image.FromFile(VersionControl.appFilesLoc & "/ok_small.gif")
             End If
 
             'Get Firefox Favorites
@@ -227,7 +227,7 @@ Friend Class frmImportMatchBookmarks
                         frmImport.listBookmark("ff", oBookmark.title, oBookmark.url, sFilter)
                     End If
                 Next oBookmark
-                frmImport.pcFF.Image = Image.FromFile(VersionControl.appFilesLoc & "\ok_small.gif")
+                frmImport.pcFF.Image = Image.FromFile(VersionControl.appFilesLoc & "/ok_small.gif")
             End If
 
             'Get Google Chrome Favorites
@@ -243,7 +243,7 @@ Friend Class frmImportMatchBookmarks
                         frmImport.listBookmark("sf", oExtractedBookmark.title, oExtractedBookmark.url, sFilter)
                     End If
                 Next oExtractedBookmark
-                frmImport.pcChrome.Image = Image.FromFile(VersionControl.appFilesLoc & "\ok_small.gif")
+                frmImport.pcChrome.Image = Image.FromFile(VersionControl.appFilesLoc & "/ok_small.gif")
             End If
 
         Catch ex As Exception

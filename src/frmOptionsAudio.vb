@@ -48,7 +48,7 @@ Public Class frmOptionsAudio
             If optIntroDefault.Checked = True Then 'default intro
                 ' Background mode returns at once, so the form stays responsive while the clip
                 ' plays.
-                My.Computer.Audio.Play(My.Resources.welcome, AudioPlayMode.Background)
+                My.Computer.Audio.Play(My.Resources.Resources.welcome, AudioPlayMode.Background)
             ElseIf optIntroCustom.Checked = True Then 'custom wave file
                 ' The label text is the only record of the custom path, so an empty label means no
                 ' file was chosen.

@@ -8,10 +8,12 @@ Module gaming
     Public cksUp As New cKS.classKeyUp
     Public cksMouse As New cKS.classMouseSynthesize
 
-    Public nCKS As New classMouseSynthesize
+    Public nCKS As New cKS.classMouseSynthesize
 
 
     Private Declare Function GetWindowTextLength Lib "user32" Alias "GetWindowTextLengthA" (ByVal hwnd As Integer) As Integer
+    Private Declare Function GetWindowText Lib "user32" Alias "GetWindowTextA" (ByVal hwnd As Integer, ByVal lpString As String, ByVal cch As Integer) As Integer
+    Private Declare Function GetForegroundWindow Lib "user32" () As Integer
 
     Public Structure url
 
@@ -68,6 +70,9 @@ Module gaming
         ''' </summary>
         Public iResultType As Integer
         Public iState As Integer
+        Public Enum DictState
+            Init = 0
+        End Enum
     End Structure
     Public DictSettings As New dictationSettings
 
@@ -2487,4 +2492,8 @@ Module gaming
     End Sub
 
 
+
+    Public Function checkBasicCommands(ByVal result As String) As Boolean
+        Return False
+    End Function
 End Module

@@ -1,5 +1,6 @@
 Module modActivation
     Public bIsRegistered As Boolean = True
+    Public RegFlag As Boolean
     Public sRegistrationType As String = "registered_no_key"
 
     Sub manageActivationMenus()
@@ -143,7 +144,7 @@ Module modActivation
             sAString = "a11"
             If oRoot.GetAttribute("result") = "success" Then
                 sAString = "a12"
-                If frmProgressBar.Visible = True Then
+                If frmProgressBar2.Visible = True Then
                     frmProgressBar2.Close()
                 End If
                 callTimedDialog("daltavo Deactivated", "You have freed a license for daltavo.  Use this license to activate daltavo on another computer, or you can re-activate this computer later.", 10000, True)
@@ -299,7 +300,7 @@ ErrorHandler:
                     sEnc = oCrypt.EncryptMessage(sUnenc)
                     writeINI("Willamette", "Tillamook", sEnc)
                     sAString = "a12"
-                    If frmProgressBar.Visible = True Then
+                    If frmProgressBar2.Visible = True Then
                         frmProgressBar2.Close()
                     End If
                     frmActivation.Close()

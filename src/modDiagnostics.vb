@@ -33,14 +33,14 @@ Module modDiagnostics
         Public wProductType As Byte
         Public wReserved As Byte
     End Structure
-    Public Const FILE_ATTRIBUTE_NORMAL = 128
-    Public Const CSIDL_STARTUP As Int32 = 7
-    Public Const CSIDL_COMMON_APPDATA As Int32 = 35
-    Public Const CSIDL_COMMON_DESKTOPDIRECTORY As Int32 = 25
-    Public Const CSIDL_DESKTOPDIRECTORY As Int16 = 8
-    Public Const CSIDL_COMMON_STARTUP As Int32 = 24
-    Public Const CSIDL_PROGRAM_FILES As Int32 = 38
-    Public Const CSIDL_PROGRAM_FILES_COMMON As Int32 = 43
+    Private Const FILE_ATTRIBUTE_NORMAL = 128
+    Private Const CSIDL_STARTUP As Int32 = 7
+    Private Const CSIDL_COMMON_APPDATA As Int32 = 35
+    Private Const CSIDL_COMMON_DESKTOPDIRECTORY As Int32 = 25
+    Private Const CSIDL_DESKTOPDIRECTORY As Int16 = 8
+    Private Const CSIDL_COMMON_STARTUP As Int32 = 24
+    Private Const CSIDL_PROGRAM_FILES As Int32 = 38
+    Private Const CSIDL_PROGRAM_FILES_COMMON As Int32 = 43
     Public Const CSIDL_MY_PICTURES As Int32 = 39
     Private Declare Function GetLocaleInfo Lib "kernel32" Alias "GetLocaleInfoA" (ByVal Locale As Int32, ByVal LCType As Int32, ByVal lpLCData As String, ByVal cchData As Int32) As Int32
     Private Declare Function GetSystemDefaultLCID Lib "kernel32" Alias "GetSystemDefaultLCID" () As Int32

@@ -41,4 +41,22 @@ Module modEnums
         RegisteredNoKey = 2
         Unregistered = 3
     End Enum
+
+    Public Enum RegStatusCode
+        REGISTERED_FREE = 1
+        FREE = 2
+    End Enum
+
+    Public Enum RegStateType
+        premium = 1
+        standard = 2
+    End Enum
+
+    Public Enum RTType
+        standard = 2
+    End Enum
+
+    Public Enum RegId
+        daltavo = 2
+    End Enum
 End Module

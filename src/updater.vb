@@ -241,7 +241,7 @@ L1:
         docCommands = Nothing
         Xmldocupdate = Nothing
         If bSendMessage Then
-            If frmProgressBar.Visible Then
+            If frmProgressBar2.Visible Then
                 frmProgressBar2.Close()
             End If
             Windows.Forms.Application.DoEvents()

@@ -504,15 +504,12 @@ SAC:
         Dim sw As StreamWriter
         sFile = "d7"
         sw = New StreamWriter(VersionControl.dataFilesLoc & sGrammarFile)
-        Try
-            xmlDoc.Save(sw)
-            sw.Close()
-            xmlDoc = Nothing
-        Finally
-            If Not sw Is Nothing Then
-                sw.Dispose()
-            End If
-        End Try
+        xmlDoc.Save(sw)
+        sw.Close()
+        xmlDoc = Nothing
+        If Not sw Is Nothing Then
+            sw.Dispose()
+        End If
 
         'update apis XML doc
         sFile = "d8"

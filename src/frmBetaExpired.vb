@@ -1,0 +1,3 @@
+Friend Class frmBetaExpired
+	Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,94 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Class frmLocalSearchSettings
+#Region "Windows Form Designer generated code "
+	<System.Diagnostics.DebuggerNonUserCode()> Public Sub New()
+		MyBase.New()
+		'This call is required by the Windows Form Designer.
+		InitializeComponent()
+	End Sub
+	'Form overrides dispose to clean up the component list.
+	<System.Diagnostics.DebuggerNonUserCode()> Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
+		If Disposing Then
+			If Not components Is Nothing Then
+				components.Dispose()
+			End If
+		End If
+		MyBase.Dispose(Disposing)
+	End Sub
+	'Required by the Windows Form Designer
+	Private components As System.ComponentModel.IContainer
+	Public ToolTip1 As System.Windows.Forms.ToolTip
+	Public WithEvents Label1 As System.Windows.Forms.Label
+	Public WithEvents Label2 As System.Windows.Forms.Label
+	Public WithEvents txtLocation As System.Windows.Forms.TextBox
+	Public WithEvents cmdSave As System.Windows.Forms.Button
+	Public WithEvents cmdCancel As System.Windows.Forms.Button
+	'NOTE: The following procedure is required by the Windows Form Designer
+	'It can be modified using the Windows Form Designer.
+	'Do not modify it using the code editor.
+	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+		Me.components = New System.ComponentModel.Container
+		Me.ToolTip1 = New System.Windows.Forms.ToolTip(components)
+		Me.Label1 = New System.Windows.Forms.Label
+		Me.Label2 = New System.Windows.Forms.Label
+		Me.txtLocation = New System.Windows.Forms.TextBox
+		Me.cmdSave = New System.Windows.Forms.Button
+		Me.cmdCancel = New System.Windows.Forms.Button
+		Me.SuspendLayout()
+		ToolTip1.Active = True
+		Me.BackColor = System.Drawing.Color.White
+		Me.Text = "Local Search Settings"
+		Me.ClientSize = New System.Drawing.Size(401, 137)
+		Me.Location = New System.Drawing.Point(4, 30)
+		Me.MaximizeBox = False
+		Me.MinimizeBox = False
+		Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+		Me.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+		Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+		Me.ControlBox = True
+		Me.ShowInTaskbar = True
+		Me.Name = "frmLocalSearchSettings"
+		Me.Label1.Text = "Enter your location, a city and state or a ZIP code. Local searches look for places near it."
+		Me.Label1.Size = New System.Drawing.Size(385, 33)
+		Me.Label1.Location = New System.Drawing.Point(8, 8)
+		Me.Label1.TabIndex = 0
+		Me.Label1.BackColor = System.Drawing.Color.White
+		Me.Label1.Name = "Label1"
+		Me.Label2.Text = "Location:"
+		Me.Label2.Size = New System.Drawing.Size(65, 17)
+		Me.Label2.Location = New System.Drawing.Point(8, 52)
+		Me.Label2.TabIndex = 1
+		Me.Label2.BackColor = System.Drawing.Color.White
+		Me.Label2.Name = "Label2"
+		Me.txtLocation.AutoSize = False
+		Me.txtLocation.Text = ""
+		Me.txtLocation.Size = New System.Drawing.Size(313, 21)
+		Me.txtLocation.Location = New System.Drawing.Point(80, 48)
+		Me.txtLocation.TabIndex = 2
+		Me.txtLocation.BackColor = System.Drawing.SystemColors.Window
+		Me.txtLocation.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+		Me.txtLocation.Name = "txtLocation"
+		Me.cmdSave.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+		Me.cmdSave.Text = "Save"
+		Me.cmdSave.Size = New System.Drawing.Size(65, 25)
+		Me.cmdSave.Location = New System.Drawing.Point(8, 96)
+		Me.cmdSave.TabIndex = 3
+		Me.cmdSave.BackColor = System.Drawing.SystemColors.Control
+		Me.cmdSave.Name = "cmdSave"
+		Me.cmdCancel.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+		Me.cmdCancel.Text = "Cancel"
+		Me.cmdCancel.Size = New System.Drawing.Size(65, 25)
+		Me.cmdCancel.Location = New System.Drawing.Point(88, 96)
+		Me.cmdCancel.TabIndex = 4
+		Me.cmdCancel.BackColor = System.Drawing.SystemColors.Control
+		Me.cmdCancel.Name = "cmdCancel"
+		Me.Controls.Add(Label1)
+		Me.Controls.Add(Label2)
+		Me.Controls.Add(txtLocation)
+		Me.Controls.Add(cmdSave)
+		Me.Controls.Add(cmdCancel)
+		Me.ResumeLayout(False)
+		Me.PerformLayout()
+	End Sub
+#End Region 
+End Class

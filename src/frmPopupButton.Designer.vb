@@ -1,0 +1,92 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Class frmPopupButton
+	Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+	<System.Diagnostics.DebuggerNonUserCode()> Public Sub New()
+		MyBase.New()
+		'This call is required by the Windows Form Designer.
+		InitializeComponent()
+	End Sub
+	'Form overrides dispose to clean up the component list.
+	<System.Diagnostics.DebuggerNonUserCode()> Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
+		If Disposing Then
+			If Not components Is Nothing Then
+				components.Dispose()
+			End If
+		End If
+		MyBase.Dispose(Disposing)
+	End Sub
+	'Required by the Windows Form Designer
+	Private components As System.ComponentModel.IContainer
+	Public WithEvents Label1 As System.Windows.Forms.Label
+	Public WithEvents cmdYes As System.Windows.Forms.Button
+	Public WithEvents cmdNo As System.Windows.Forms.Button
+	Public WithEvents cmdOK As System.Windows.Forms.Button
+	'NOTE: The following procedure is required by the Windows Form Designer
+	'It can be modified using the Windows Form Designer.
+	'Do not modify it using the code editor.
+	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+		Me.components = New System.ComponentModel.Container()
+		Me.Label1 = New System.Windows.Forms.Label()
+		Me.cmdYes = New System.Windows.Forms.Button()
+		Me.cmdNo = New System.Windows.Forms.Button()
+		Me.cmdOK = New System.Windows.Forms.Button()
+		Me.SuspendLayout()
+		Me.BackColor = System.Drawing.Color.White
+		Me.Text = "daltavo"
+		Me.ClientSize = New System.Drawing.Size(361, 153)
+		Me.Location = New System.Drawing.Point(4, 30)
+		Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+		Me.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+		Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+		Me.ControlBox = True
+		Me.MaximizeBox = False
+		Me.MinimizeBox = False
+		Me.Name = "frmPopupButton"
+		Me.Label1.BackColor = System.Drawing.Color.Transparent
+		Me.Label1.Size = New System.Drawing.Size(345, 97)
+		Me.Label1.Location = New System.Drawing.Point(8, 8)
+		Me.Label1.TabIndex = 3
+		Me.Label1.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label1.TextAlign = System.Drawing.ContentAlignment.TopLeft
+		Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label1.AutoSize = False
+		Me.Label1.Name = "Label1"
+		Me.cmdYes.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+		Me.cmdYes.BackColor = System.Drawing.SystemColors.Control
+		Me.cmdYes.Text = "Yes"
+		Me.cmdYes.Size = New System.Drawing.Size(73, 25)
+		Me.cmdYes.Location = New System.Drawing.Point(104, 116)
+		Me.cmdYes.TabIndex = 0
+		Me.cmdYes.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdYes.UseVisualStyleBackColor = False
+		Me.cmdYes.Visible = False
+		Me.cmdYes.Name = "cmdYes"
+		Me.cmdNo.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+		Me.cmdNo.BackColor = System.Drawing.SystemColors.Control
+		Me.cmdNo.Text = "No"
+		Me.cmdNo.Size = New System.Drawing.Size(73, 25)
+		Me.cmdNo.Location = New System.Drawing.Point(184, 116)
+		Me.cmdNo.TabIndex = 1
+		Me.cmdNo.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdNo.UseVisualStyleBackColor = False
+		Me.cmdNo.Visible = False
+		Me.cmdNo.Name = "cmdNo"
+		Me.cmdOK.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+		Me.cmdOK.BackColor = System.Drawing.SystemColors.Control
+		Me.cmdOK.Text = "OK"
+		Me.cmdOK.Size = New System.Drawing.Size(73, 25)
+		Me.cmdOK.Location = New System.Drawing.Point(144, 116)
+		Me.cmdOK.TabIndex = 2
+		Me.cmdOK.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdOK.UseVisualStyleBackColor = False
+		Me.cmdOK.Name = "cmdOK"
+		Me.Controls.Add(Me.Label1)
+		Me.Controls.Add(Me.cmdYes)
+		Me.Controls.Add(Me.cmdNo)
+		Me.Controls.Add(Me.cmdOK)
+		Me.ResumeLayout(False)
+		Me.PerformLayout()
+	End Sub
+#End Region 
+End Class

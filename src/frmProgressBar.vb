@@ -1,0 +1,3 @@
+Friend Class frmProgressBar
+	Inherits System.Windows.Forms.Form
+End Class

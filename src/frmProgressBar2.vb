@@ -1,0 +1,3 @@
+Friend Class frmProgressBar2
+	Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Friend Class frmSplash
+	Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Friend Class frmTranscribe
+	Inherits System.Windows.Forms.Form
+End Class

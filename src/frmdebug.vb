@@ -1,0 +1,3 @@
+Friend Class frmdebug
+	Inherits System.Windows.Forms.Form
+End Class
