@@ -3,7 +3,7 @@ Option Explicit On
 Partial Friend Class Mouse
 	Inherits System.Windows.Forms.Form
 
-Private Sub rc_RequestUI(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal UIType As String)
+Private Sub rc_RequestUI(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal UIType As String) Handles rc.RequestUI
         Try
             If UIType = "UserTraining" Then 'or UserTraining or AdaptationSources
 
@@ -392,8 +392,8 @@ Private Sub rc_RequestUI(ByVal StreamNumber As Integer, ByVal StreamPosition As 
 
             ' Each login entry appears only when the decrypted INI value is exactly "1". The flags
             ' are set here but never cleared, so a later call keeps entries from earlier ones.
-            If decryptXML(readINI("Flatrock", "l", "x", 10)) = "1" Then bFacebook = True 'facebook  'read the INI file
-            If decryptXML(readINI("Miami", "l", "x", 10)) = "1" Then bMySpace = True 'myspace  'read the INI file 
+            If decryptXML(readINI("Flatrock", "l", "", 10)) = "1" Then bFacebook = True 'facebook  'read the INI file
+            If decryptXML(readINI("Miami", "l", "", 10)) = "1" Then bMySpace = True 'myspace  'read the INI file 
 
             If bFacebook Then item = lstViewLogin.Items.Add("login to facebook")
             If bMySpace Then item = lstViewLogin.Items.Add("login to myspace")

@@ -106,7 +106,7 @@ Partial Friend Class Mouse
         Dim Y As Single = eventArgs.Y
     End Sub
 
-    Private Sub rc_FalseRecognition(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal result As SpeechLib.ISpeechRecoResult)
+    Private Sub rc_FalseRecognition(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal result As SpeechLib.ISpeechRecoResult) Handles rc.FalseRecognition
         Try
             ' GetText(0, -1, True) takes the phrase from element 0 through all elements (-1) with
             ' replacements applied. A false recognition carries no recognition type, so "junk"
@@ -118,7 +118,7 @@ Partial Friend Class Mouse
 
     End Sub
 
-    Private Sub rc_Interference(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal Interference As SpeechLib.SpeechInterference)
+    Private Sub rc_Interference(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal Interference As SpeechLib.SpeechInterference) Handles rc.Interference
         Try
             Dim lblPlease As String = ""
             ' Only SINoSignal writes to Label2, and it leaves lblPlease empty. That case, and any
@@ -147,7 +147,7 @@ Partial Friend Class Mouse
         End Try
     End Sub
 
-    Private Sub RC_Recognition(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal RecognitionType As SpeechLib.SpeechRecognitionType, ByVal result As SpeechLib.ISpeechRecoResult)
+    Private Sub RC_Recognition(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal RecognitionType As SpeechLib.SpeechRecognitionType, ByVal result As SpeechLib.ISpeechRecoResult) Handles rc.Recognition
         Try
             ' Paired with TimeTests.i1 set at sound start. GetTickCount counts milliseconds, so i1
             ' = 1200 and i2 = 1650 mean 450 ms from sound start to recognition.
@@ -159,7 +159,7 @@ Partial Friend Class Mouse
             RuntimeError("daltavo Error", excep.Message & vbCrLf & "fmou_RC_R" & vbCrLf & "err", "", "", excep.StackTrace, "", False)
         End Try
     End Sub
-    Private Sub RC_Hypothesis(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal result As SpeechLib.ISpeechRecoResult)
+    Private Sub RC_Hypothesis(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal result As SpeechLib.ISpeechRecoResult) Handles rc.Hypothesis
         Try
             UpdateEventList(StreamNumber, StreamPosition, "Hypothesis", " [" & "Text=" & result.PhraseInfo.GetText(0, -1, True) & ", " & "RecoType=" & "junk" & "]", result.PhraseInfo.GetText(0, -1, True), result)
         Catch excep As Exception
@@ -167,7 +167,7 @@ Partial Friend Class Mouse
         End Try
     End Sub
 
-    Private Sub RC_SoundStart(ByVal StreamNumber As Integer, ByVal StreamPosition As Object)
+    Private Sub RC_SoundStart(ByVal StreamNumber As Integer, ByVal StreamPosition As Object) Handles rc.SoundStart
 
         ' Start mark for the timing read against TimeTests.i2 on recognition.
         TimeTests.i1 = GetTickCount()

@@ -25,6 +25,27 @@
 #define ERROR_FILE_NOT_FOUND 2
 #define S(s) ((s) ? (s) : "")
 
+#include <stdarg.h>
+/* Each call that opens, runs or shows something prints one line to standard error, and also
+ * appends it to the file WINAPI_STANDIN_LOG names, where that is set (the tests read it). */
+static void report(const char *fmt, ...)
+{
+	va_list ap;
+	const char *log = getenv("WINAPI_STANDIN_LOG");
+	va_start(ap, fmt);
+	vfprintf(stderr, fmt, ap);
+	va_end(ap);
+	if (log && *log) {
+		FILE *f = fopen(log, "a");
+		if (f) {
+			va_start(ap, fmt);
+			vfprintf(f, fmt, ap);
+			va_end(ap);
+			fclose(f);
+		}
+	}
+}
+
 /* ---- helpers ---- */
 
 /* Windows path to a Unix one: backslashes become slashes, a drive letter is dropped, and a
@@ -342,7 +363,7 @@ int WinExec(const char *cmdline, int show)
 	char prog[PATH_MAX], path[PATH_MAX];
 	const char *p = S(cmdline), *end;
 
-	fprintf(stderr, "WinExec: %s\n", p);
+	report("WinExec: %s\n", p);
 	while (*p == ' ')
 		p++;
 	if (*p == '"') {
@@ -424,7 +445,7 @@ int SwapMouseButton(int swap)
 {
 	int before = swapped;
 
-	fprintf(stderr, "SwapMouseButton: %d\n", swap);
+	report("SwapMouseButton: %d\n", swap);
 	swapped = swap != 0;
 	return before;
 }
@@ -474,7 +495,7 @@ int ShellExecuteA(int hwnd, const char *op, const char *file, const char *params
 	char path[PATH_MAX];
 	struct stat st;
 
-	fprintf(stderr, "ShellExecute: %s %s %s\n", S(op), S(file), S(params));
+	report("ShellExecute: %s %s %s\n", S(op), S(file), S(params));
 	if (!file || !*file)
 		return ERROR_FILE_NOT_FOUND;
 	if (strstr(file, "://") || strncasecmp(file, "mailto:", 7) == 0)
@@ -534,6 +555,6 @@ int GetUserNameA(char *buf, int *size)
 
 int HtmlHelpA(int hwnd, const char *file, int command, int data)
 {
-	fprintf(stderr, "HtmlHelp: %s %d %d\n", S(file), command, data);
+	report("HtmlHelp: %s %d %d\n", S(file), command, data);
 	return 0;
 }
