@@ -2655,10 +2655,15 @@ returnValues:
     '*******************************************************************************
     '*this function reports errors gotten by the program at runtime
     '*******************************************************************************
+    Private bReportingError As Boolean
+
     Public Function RuntimeError(ByVal sTitle As String, ByVal slabel1 As String, Optional ByRef param1 As String = "", Optional ByRef param2 As String = "", Optional ByRef exStackTrace As String = "", Optional ByRef FxnVars As String = "", Optional ByRef bTerminate As Boolean = False) As Short
 
         ' This closes the progress form so a failed step does not leave it on screen. The
-        ' diagnostics go out through DiagnoseHttpActivation. The return value is always 0.
+        ' diagnostics go out through DiagnoseHttpActivation. The return value is always 0. An
+        ' error raised while a report is being sent is not reported again.
+        If bReportingError Then Exit Function
+        bReportingError = True
         Try
             If frmProgressBar2.Visible = True Then frmProgressBar2.Close()
 
@@ -2670,6 +2675,8 @@ returnValues:
             Exit Function
         Catch ex As Exception
             RuntimeError("daltavo Error", ex.Message + vbCrLf + "mU_RTE" + vbCrLf + "err", "", "", ex.StackTrace)
+        Finally
+            bReportingError = False
         End Try
 
     End Function

@@ -130,6 +130,7 @@ L1:
             End If
         End If
         Dim bIsRegistered As Boolean = oManageTrial.isRegistered()
+        If updateRoot Is Nothing Then Exit Sub
         Dim iItemCount As Integer = CInt(updateRoot.GetAttribute("count"))
         Dim itemNodes As XmlNodeList = Xmldocupdate.SelectNodes("//item")
         If iItemCount <> itemNodes.Count Then
@@ -183,15 +184,15 @@ L1:
                         'gets called for command web search and web search apps
                         'so check if item is for web search card
                         If itemRoot.GetAttribute("action") = "updatecommandsearchurl" Then
-                            commandNode.SetAttribute("concatenator", EncryptXML(itemChild.GetAttribute("concatenator")))
+                            commandNode.SetAttribute("ct", EncryptXML(itemChild.GetAttribute("concatenator")))
                             commandNode.SetAttribute("p", EncryptXML(itemChild.GetAttribute("pattern")))
                             commandNode.SetAttribute("p2", EncryptXML(itemChild.GetAttribute("pattern2")))
                             commandNode.SetAttribute("p3", EncryptXML(itemChild.GetAttribute("pattern3")))
                             commandNode.SetAttribute("p4", EncryptXML(itemChild.GetAttribute("pattern4")))
                             commandNode.SetAttribute("co1", EncryptXML(itemChild.GetAttribute("co1")))
                             commandNode.SetAttribute("co2", EncryptXML(itemChild.GetAttribute("co2")))
-                            commandNode.SetAttribute("language", EncryptXML(itemChild.GetAttribute("language")))
-                            commandNode.SetAttribute("webcommandtype", EncryptXML(itemChild.GetAttribute("webcommandtype")))
+                            commandNode.SetAttribute("lng", EncryptXML(itemChild.GetAttribute("language")))
+                            commandNode.SetAttribute("c2", EncryptXML(itemChild.GetAttribute("webcommandtype")))
                         End If
                         bCommandsXMLNeedsUpdate = True
                         Exit For

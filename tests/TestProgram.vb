@@ -37,6 +37,7 @@ Module TestProgram
             oUiThread.SetApartmentState(ApartmentState.STA)
             oUiThread.IsBackground = True
             oUiThread.Start()
+            AddHandler AppDomain.CurrentDomain.ProcessExit, AddressOf EndProgram
         End SyncLock
         oReady.WaitOne()
         Dim dtUntil As Date = Now.AddSeconds(60)
@@ -55,6 +56,12 @@ Module TestProgram
         Utilities.writeINI("Ohio", "First", "1")
         oReady.Set()
         Utilities.Main()
+    End Sub
+
+    ''' <summary>Ends the program's message loop, so that Main returns before the runner exits.</summary>
+    Private Sub EndProgram(ByVal sender As Object, ByVal e As EventArgs)
+        oInvoker.BeginInvoke(New Action(AddressOf Application.ExitThread))
+        oUiThread.Join(10000)
     End Sub
 
     Private Sub CloseErrorBoxes(ByVal sender As Object, ByVal e As EventArgs)
