@@ -727,6 +727,7 @@ Module gaming
                         Call dx_down(DxCode(sChar))
                         Call dx_up(DxCode(sChar))
                     End If
+                    DictSettings.sLastDictatedWord = sChar
                 End If
 
             Next
@@ -2493,7 +2494,98 @@ Module gaming
 
 
 
+    ''' <summary>
+    ''' Acts on the basic commands that reSynchCustomDefaultCommands lists (rule x1 of the grammar)
+    ''' and returns True when the phrase was one of them. The mute, activate and tab phrases of
+    ''' that list are handled by the caller.
+    ''' </summary>
     Public Function checkBasicCommands(ByVal result As String) As Boolean
-        Return False
+        Try
+            Select Case LCase(result)
+                Case "click"
+                    Mouse.ButtonClick(gMouseClick)
+                Case "double click"
+                    Mouse.ButtonDblClick(gMouseClick)
+                Case "context menu"
+                    ' As in checkDictation: the button that is not the configured click button.
+                    If gMouseClick = 1 Then
+                        Mouse.ButtonClick(2)
+                    ElseIf gMouseClick = 2 Then
+                        Mouse.ButtonClick(1)
+                    End If
+                Case "copy this"
+                    pressKeys("vk_control", "c")
+                Case "paste here"
+                    pressKeys("vk_control", "v")
+                Case "cut this"
+                    pressKeys("vk_control", "x")
+                Case "start menu"
+                    pressKeys("vk_windows")
+                Case "close"
+                    pressKeys("vk_alt", "vk_f4")
+                Case "tab next"
+                    pressKeys("vk_tab")
+                Case "tab previous"
+                    pressKeys("vk_shift", "vk_tab")
+                Case "go scroll up"
+                    pressKeys("vk_pageup")
+                Case "go scroll down"
+                    pressKeys("vk_pagedown")
+                Case "go next program"
+                    pressKeys("vk_alt", "vk_tab")
+                Case "go to my desktop"
+                    pressKeys("vk_windows", "d")
+                Case "refresh browser"
+                    pressKeys("vk_f5")
+                Case "browse back"
+                    pressKeys("vk_alt", "vk_left")
+                Case "go calculator"
+                    ShellExecuteURL(0, Nothing, "calc.exe", Nothing, Nothing, 1)
+                Case "go media player"
+                    ShellExecuteURL(0, Nothing, "wmplayer.exe", Nothing, Nothing, 1)
+                Case "go windows explorer"
+                    ShellExecuteURL(0, Nothing, "explorer.exe", Nothing, Nothing, 1)
+                Case "go control panel"
+                    ShellExecuteURL(0, Nothing, "control.exe", Nothing, Nothing, 1)
+                Case "go screen display"
+                    ShellExecuteURL(0, Nothing, "desk.cpl", Nothing, Nothing, 1)
+                Case "go to my documents"
+                    ShellExecuteURL(0, Nothing, GetSpecialFolderLocation(Environment.SpecialFolder.Personal), Nothing, Nothing, 1)
+                Case "get help"
+                    HtmlHelp(Mouse.Handle.ToInt32, My.Application.Info.DirectoryPath & "\daltavo_r1.chm", 0, 0)
+                Case "conceal tasty (daltavo)"
+                    Mouse.Hide()
+                Case "display tasty (daltavo)"
+                    Mouse.Show()
+                Case "quit tasty (daltavo)"
+                    ' Closing the main window ends the program, so the feedback comes first.
+                    Mouse.giveFeedback_Renamed((result))
+                    Mouse.mnuSysTrayClose_Click(Nothing, Nothing)
+                Case Else
+                    Exit Function
+            End Select
+
+            Call AddToCounter()
+            Mouse.giveFeedback_Renamed((result))
+            checkBasicCommands = True
+        Catch ex As Exception
+            RuntimeError("daltavo Error", ex.Message & vbCrLf & "mgCBC" & vbCrLf & "err", "", "", ex.StackTrace, "", False)
+        End Try
     End Function
+
+    ''' <summary>
+    ''' Presses the keys in order and releases them in reverse, so "vk_control", "c" is control+c
+    ''' as checkDictation types it.
+    ''' </summary>
+    Private Sub pressKeys(ByVal ParamArray sKeys() As String)
+        Dim i As Integer
+        For i = 0 To UBound(sKeys)
+            Call dx_down(DxCode(sKeys(i)))
+            Application.DoEvents()
+        Next
+        For i = UBound(sKeys) To 0 Step -1
+            Call dx_up(DxCode(sKeys(i)))
+            Application.DoEvents()
+        Next
+    End Sub
 End Module
