@@ -209,4 +209,124 @@ Partial Friend Class Mouse
 
     End Sub
 
+    ''' <summary>
+    ''' Runs the music phrases that LoadMusicList shows on iTunes, and starts iTunes first when it
+    ''' is not running. A search phrase switches to dictation and is kept in itunesSearch, so the
+    ''' next phrase is taken as its term. True means the phrase was handled.
+    ''' </summary>
+    Public Function checkiTunes(ByVal result As String) As Boolean
+        Dim sSearch As String
+        Dim oTracks As Object
+
+        Try
+            If itunesSearch <> "" Then
+                sSearch = itunesSearch
+                itunesSearch = ""
+                Utilities.AddToCounter()
+                giveFeedback_Renamed((result))
+                ' Spelled letters come as separate words.
+                If Microsoft.VisualBasic.Left(sSearch, 5) = "spell" Then result = Replace(result, " ", "")
+                If InStr(sSearch, "store") > 0 Then
+                    Call itunesStoreSearch("term=" & URLEncode(result), objApp)
+                    Return True
+                End If
+                Call setToCnC()
+                If InStr(sSearch, "playlist") > 0 Then
+                    Call playiTunesPlaylist(result)
+                Else
+                    oTracks = objApp.LibraryPlaylist.Search(result, iTunesLib.ITPlaylistSearchField.ITPlaylistSearchFieldAll)
+                    If oTracks Is Nothing Then
+                        Call callTimedDialog("Not found in iTunes", "daltavo could not find """ & result & """ in your iTunes library.", 4000, True)
+                    Else
+                        oTracks.Item(1).Play()
+                    End If
+                End If
+                Return True
+            End If
+
+            Select Case result
+                Case "music library", "radio library", "movie library", "tv library", "podcast library", "next track", "previous track", "fast forward", "rewind music", "resume music", "repeat music", "mute music", "unmute music", "play music", "pause music", "stop music", "quit music", "show player", "mini player", "music store", "search music", "spellsearch music", "search music store", "spellsearch music store", "search music playlist", "spellsearch music playlist"
+                Case Else
+                    Return False
+            End Select
+
+            giveFeedback_Renamed((result))
+            If biTunesRunning = False Then
+                If findiTunes(objApp) = False Then
+                    Call iTunesIsMissing()
+                    Return True
+                End If
+                Call getiTunes()
+                If biTunesRunning = False Then Return True
+            End If
+
+            ' Search phrases are not counted, as the web searches are not, so that
+            ' resetGrammarDueToCounter does not turn the commands back on before the term.
+            If InStr(result, "search ") > 0 Then
+                itunesSearch = result
+                If Microsoft.VisualBasic.Left(result, 5) = "spell" Then Call itunesSpellSearchPart1() Else Call itunesSearchPart1()
+                Return True
+            End If
+
+            Utilities.AddToCounter()
+            Select Case result
+                Case "music library"
+                    Call playiTunesPlaylist("Music")
+                Case "radio library"
+                    Call playiTunesPlaylist("Radio")
+                Case "movie library"
+                    Call playiTunesPlaylist("Movies")
+                Case "tv library"
+                    Call playiTunesPlaylist("TV Shows")
+                Case "podcast library"
+                    Call playiTunesPlaylist("Podcasts")
+                Case "next track"
+                    objApp.NextTrack()
+                Case "previous track"
+                    objApp.PreviousTrack()
+                Case "fast forward"
+                    objApp.FastForward()
+                Case "rewind music"
+                    objApp.Rewind()
+                Case "resume music"
+                    objApp.Resume()
+                Case "repeat music"
+                    If objApp.CurrentPlaylist IsNot Nothing Then objApp.CurrentPlaylist.SongRepeat = iTunesLib.ITPlaylistRepeatMode.ITPlaylistRepeatModeOne
+                Case "mute music"
+                    objApp.Mute = True
+                Case "unmute music"
+                    objApp.Mute = False
+                Case "play music"
+                    objApp.Play()
+                Case "pause music"
+                    objApp.Pause()
+                Case "stop music"
+                    objApp.Stop()
+                Case "quit music"
+                    objApp.Quit()
+                    objApp = Nothing
+                    biTunesRunning = False
+                Case "show player"
+                    objApp.BrowserWindow.Visible = True
+                Case "mini player"
+                    objApp.BrowserWindow.MiniPlayer = Not objApp.BrowserWindow.MiniPlayer
+                Case "music store"
+                    objApp.OpenURL("itms://phobos.apple.com/WebObjects/MZStore.woa/wa/storeFront")
+            End Select
+            Return True
+        Catch ex As Exception
+            Call RuntimeError("daltavo Error", ex.Message & vbCrLf & "fMouCiT" & vbCrLf & "err", "", "", ex.StackTrace, "", False)
+        End Try
+    End Function
+    ''' <summary>
+    ''' Shows and plays the playlist of that name, or tells the user that iTunes has none.
+    ''' </summary>
+    Private Sub playiTunesPlaylist(ByVal sPlaylist As String)
+        If checkIfPlaylistExists(sPlaylist, objApp) Then
+            Call PlayLibrary(getPlayList(sPlaylist, objApp), objApp)
+        Else
+            Call callTimedDialog("Playlist not found", "daltavo could not find the playlist """ & sPlaylist & """ in iTunes.", 4000, True)
+        End If
+    End Sub
+
 End Class

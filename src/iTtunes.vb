@@ -6,8 +6,4 @@ Module iTtunes
     ''' Private, so only code in this module can reach it.
     ''' </summary>
     Private errmsg As String
-
-    Public Function checkiTunes(ByVal result As String) As Boolean
-        Return False
-    End Function
 End Module

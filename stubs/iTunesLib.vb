@@ -55,6 +55,13 @@ Namespace iTunesLib
 			End Get
 		End Property
 
+		Public ReadOnly Property CurrentPlaylist() As IITPlaylist
+			Get
+				If current Is Nothing Then Return Nothing
+				Return current.Playlist
+			End Get
+		End Property
+
 		Public Property Mute() As Boolean
 			Get
 				Return bMute
