@@ -60,6 +60,8 @@ Module TestProgram
 
     ''' <summary>Ends the program's message loop, so that Main returns before the runner exits.</summary>
     Private Sub EndProgram(ByVal sender As Object, ByVal e As EventArgs)
+        ' The tray icon goes first: under Mono its finalizer fails once the display is closed.
+        oInvoker.Invoke(Sub() MainWindow.NotifyIcon1.Dispose())
         oInvoker.BeginInvoke(New Action(AddressOf Application.ExitThread))
         oUiThread.Join(10000)
     End Sub
