@@ -71,6 +71,15 @@ Public Class LicenceTests
     End Sub
 
     <Fact>
+    Public Sub AStandardCopyCannotBeDeactivated()
+        TestProgram.Start()
+        Assert.False(OnUi(Function() MainWindow.DeactivateThisComputerToolStripMenuItem.Enabled))
+        Dim sShown As String = TimedDialogDuring(Sub() modActivation.deactivateThisCopy())
+        Assert.StartsWith("Not Activated", sShown)
+        Assert.Equal(RegStatusCode.FREE, OnUi(Function() CType(oManageTrial.eRegistrationState, RegStatusCode)))
+    End Sub
+
+    <Fact>
     Public Sub AnUpdateChangesACommandsUrl()
         TestProgram.Start()
         Dim sCommands As String = OnUi(Function() dataFilesLoc & "/commands.xml")
