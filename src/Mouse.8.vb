@@ -268,6 +268,8 @@ Partial Friend Class Mouse
 								sURL = Replace(sURL, daltavo.Load.oVoiceCommandSearch.pattern2, sZypLocation)
 							Else
 								daltavo.Load.oVoiceCommandSearch = Nothing
+								Grammar.DictationSetState(SpeechLib.SpeechRuleState.SGDSInactive)
+								Grammar.CmdSetRuleIdState(0, SpeechLib.SpeechRuleState.SGDSActive)
 								Me.Hide()
 								callTimedDialog("daltavo does not know your current location", "Please review the Local Search Settings screen for details and instructions.", 5000, True)
 								frmLocalSearchSettings.Show()

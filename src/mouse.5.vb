@@ -16,7 +16,7 @@ Partial Friend Class Mouse
 		Try
 			Me.Hide()
 			' ShowDialog blocks until frmLocalSearchSettings is closed, so the three lines below
-			' run only after it closes. This form stays hidden afterwards.
+			' run only after it closes; its FormClosed shows this form again.
 			frmLocalSearchSettings.ShowDialog()
 			
 			foreGroundWindow.SetTopMostWindow(frmLocalSearchSettings, True)
