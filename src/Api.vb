@@ -227,7 +227,11 @@ Module Api
                     Exit Function
                 End If
                 If curApi.sParam = "1" Then
-                    sProgram = apiCommand.programPathFile
+                    If curApi.sValue = "1" Then
+                        sProgram = curApi.sprogram
+                    Else
+                        sProgram = apiCommand.programPathFile
+                    End If
                 End If
                 Dim c As Short
                 For c = 0 To UBound(arApiParameters)

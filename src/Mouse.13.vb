@@ -338,8 +338,8 @@ Partial Friend Class Mouse
 				Grammar.DictationSetState(SpeechLib.SpeechRuleState.SGDSInactive)
 				Grammar.CmdSetRuleIdState(0, SpeechLib.SpeechRuleState.SGDSInactive)
 				System.Windows.Forms.Application.DoEvents()
-				'** put the base grammar back in service
-				Grammar.CmdLoadFromFile(dataFilesLoc & strGrammar, 1)
+				'** put the API grammar back in service
+				Grammar.CmdLoadFromFile(dataFilesAPI & strGrammar, 1)
 				System.Windows.Forms.Application.DoEvents()
 				Grammar.CmdSetRuleIdState(0, SpeechLib.SpeechRuleState.SGDSInactive)
 				Grammar.CmdSetRuleIdState(0, SpeechLib.SpeechRuleState.SGDSActive)
@@ -438,8 +438,8 @@ Partial Friend Class Mouse
 				Grammar.DictationSetState(SpeechLib.SpeechRuleState.SGDSInactive)
 				Grammar.CmdSetRuleIdState(0, SpeechLib.SpeechRuleState.SGDSInactive)
 				System.Windows.Forms.Application.DoEvents()
-				'** put the base grammar back in service
-				Grammar.CmdLoadFromFile(dataFilesLoc & strGrammar, 1)
+				'** put the API grammar back in service
+				Grammar.CmdLoadFromFile(dataFilesAPI & "\" & strGrammar, 1)
 				System.Windows.Forms.Application.DoEvents()
 				Grammar.CmdSetRuleIdState(0, SpeechLib.SpeechRuleState.SGDSInactive)
 				Grammar.CmdSetRuleIdState(0, SpeechLib.SpeechRuleState.SGDSActive)

@@ -265,6 +265,8 @@ Partial Friend Class Mouse
         frmAPIListCommands.txtProgram.Text = lAPICommandsInListBox(iItem).programPathFile
         frmAPIListCommands.txtUrlParam.Text = lAPICommandsInListBox(iItem).urlParameter
         frmAPIListCommands.txtVoiceCommand.Text = lAPICommandsInListBox(iItem).voiceCommand
+        ' The form's Save edits its own focused row, which its list holds in the same order.
+        frmAPIListCommands.lstViewAPI.FocusedItem = frmAPIListCommands.lstViewAPI.Items(iItem)
         frmAPIListCommands.pctNew.Visible = True
         ' This is an exact, case-sensitive match on the description text.
         If lAPICommandsInListBox(iItem).description = "quit command" Then

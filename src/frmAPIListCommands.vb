@@ -258,8 +258,8 @@ Friend Class frmAPIListCommands
             xDocSet.Load(dataFilesAPI & "\" & lAPIS(Mouse.lboxApis.SelectedIndex).cpc)
             temp = "a4"
             ' When isDuplicateApiCommand returns True, the sub leaves before either file is
-            ' written.
-            If isDuplicateApiCommand(xDocSet, (cleanString)) = True Then Exit Sub
+            ' written. An edit that keeps its phrase is not checked against itself.
+            If (bNewCommand OrElse cleanString <> lstViewAPI.FocusedItem.Text) AndAlso isDuplicateApiCommand(xDocSet, (cleanString)) = True Then Exit Sub
             temp = "a5"
             xList = xDocSet.GetElementsByTagName("cset")
             xSet = xList(0)
@@ -465,9 +465,9 @@ err:
                 Exit For
             End If
         Next
-        ' When an item is selected in Mouse.lstViewGaming, the edit panel opens straight away.
+        ' When an item is selected in Mouse.lstViewAPI, the edit panel opens straight away.
         ' Otherwise the default help panel is shown.
-        If Mouse.lstViewGaming.SelectedItems.Count > 0 Then
+        If Mouse.lstViewAPI.SelectedItems.Count > 0 Then
             lastCommand = "a6"
             loadApiCommands(strCPC)
             pctDefault.Visible = False

@@ -53,25 +53,25 @@ cmdBrowse_ClickError:
 		
 	End Sub
 	
-	Private Sub OptModeGame_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub OptModeGame_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OptModeGame.CheckedChanged
 		If eventSender.Checked Then
 			showQuitControls(True)
 		End If
 	End Sub
 	
-	Private Sub optModeSearch_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub optModeSearch_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optModeSearch.CheckedChanged
 		If eventSender.Checked Then
 			showQuitControls(False)
 		End If
 	End Sub
 	
-	Private Sub optParamAppend_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub optParamAppend_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optParamAppend.CheckedChanged
 		If eventSender.Checked Then
 			showPatternControls(False)
 		End If
 	End Sub
 	
-	Private Sub optParamSubstitute_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub optParamSubstitute_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optParamSubstitute.CheckedChanged
 		If eventSender.Checked Then
 			showPatternControls(True)
 		End If
@@ -134,8 +134,6 @@ cmdBrowse_ClickError:
 			callTimedDialog("Missing Information", "Please select the program/URL triggered by default by the api", 5000, False)
 			Exit Sub
 		End If
-		
-		MsgBox("x")
 		
 		If (optRunURL.Checked And txtWebsite.Text <> "") AndAlso txtWebsite.Text.IndexOf(" ") <> -1 Then
 			callTimedDialog("Bad URL", "Spaces are not allowed in a URL", 5000, False)
