@@ -28,23 +28,21 @@ Private Sub rc_RequestUI(ByVal StreamNumber As Integer, ByVal StreamPosition As 
                     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
                     mnuTraining.Enabled = True
 
-                Else
-                    If UIType = "MicTraining" Then
-                        System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
-                        mnuTraining.Enabled = False
-
-                        LoadDifferentGrammar("\min.xml")
-                        rc.Recognizer.DisplayUI(CType(Form1.Handle, System.Int32), "My User Training", "MicTraining")
-                        If bMuteStatus = False Then
-                            LoadDifferentGrammar(sGrammarFile)
-                        Else
-                            LoadDifferentGrammar("\en_CLICK_mute.XML")
-                        End If
-                        System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
-                        mnuTraining.Enabled = True
-
-                    End If
                 End If
+            ElseIf UIType = "MicTraining" Then
+                System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
+                mnuTraining.Enabled = False
+
+                LoadDifferentGrammar("\min.xml")
+                rc.Recognizer.DisplayUI(CType(Form1.Handle, System.Int32), "My User Training", "MicTraining")
+                If bMuteStatus = False Then
+                    LoadDifferentGrammar(sGrammarFile)
+                Else
+                    LoadDifferentGrammar("\en_CLICK_mute.XML")
+                End If
+                System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+                mnuTraining.Enabled = True
+
             End If
         Catch excep As Exception
             Utilities.RuntimeError("daltavo Error", excep.Message & vbCrLf & "FmouRCRUI" & vbCrLf & "err", , , excep.StackTrace)

@@ -450,6 +450,11 @@ Namespace SpeechLib
 				If (interests And SpeechRecoEvents.SREFalseRecognition) <> 0 Then RaiseEvent FalseRecognition(1, 0, New SpeechRecoResult(said))
 			End If
 		End Sub
+
+		' SAPI's engine asks for training or microphone set-up when it hears poorly; here a caller asks.
+		Public Sub AskForUI(ByVal UIType As String)
+			If (interests And SpeechRecoEvents.SRERequestUI) <> 0 Then RaiseEvent RequestUI(1, 0, UIType)
+		End Sub
 	End Class
 
 	Public Interface ISpeechRecoResult
