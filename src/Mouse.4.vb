@@ -78,7 +78,7 @@ Partial Friend Class Mouse
         Try
             If sTabTag = "basic" Then Exit Sub
 
-            For Each oTab As TabPage In tpc
+            For Each oTab As TabPage In oTabStrip.TabPages
                 If sTabTag = oTab.Text Then
                     tpc.Add(oTab)
                     oTabStrip.TabPages.Remove(oTab)

@@ -219,6 +219,24 @@ Partial Friend Class Mouse
 
     End Sub
 
+    ''' <summary>
+    ''' A client chosen from the list is stored under the Webcam keys that Mouse_Load reads back:
+    ''' column 1 of arChatClients is its path, column 0 its name, in the combo's order.
+    ''' </summary>
+    Private Sub cboChatList_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboChatList.SelectedIndexChanged
+        Try
+            ' cmdAddChat's text that is no list entry leaves no index.
+            If cboChatList.SelectedIndex = -1 Then Exit Sub
+            sChatClient = arChatClients(1, cboChatList.SelectedIndex)
+            sChatClientName = arChatClients(0, cboChatList.SelectedIndex)
+            writeINI("Webcam", "Webcam", sChatClient)
+            writeINI("Webcam", "WebcamName", sChatClientName)
+            lblWebcamSelected.Text = "Opens the program: " & sChatClientName
+        Catch ex As Exception
+            Call RuntimeError("daltavo Error", ex.Message & vbNewLine & "fmou_CCL_SIC" & vbNewLine & "err", "", "", ex.StackTrace, "", False)
+        End Try
+    End Sub
+
     Private Sub cmdAddCommand_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAddCommand.Click
 
 

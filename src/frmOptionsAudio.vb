@@ -108,13 +108,13 @@ Public Class frmOptionsAudio
             ' The use is counted before the checks below, so a save that is refused still counts.
             Call Utilities.oManageTrial.addUse()
 
-            ' Refuses to store custom mode with no path behind it.
-            If lblIntro.Text = "" And optIntroCustom.Checked = True Then
+            ' Refuses to store custom mode with no path behind it (an empty label or Load's placeholder).
+            If (lblIntro.Text = "" Or lblIntro.Text = "File Path Of Selected Custom WAV File") And optIntroCustom.Checked = True Then
                 Call Utilities.callTimedDialog("Unable To Save Settings", "No custom WAV file was selected for Intro", 5000, True)
                 Exit Sub
             End If
 
-            If lblBeep.Text = "" And optBeepCustom.Checked = True Then
+            If (lblBeep.Text = "" Or lblBeep.Text = "File Path Of Selected Custom WAV File") And optBeepCustom.Checked = True Then
                 Call Utilities.callTimedDialog("Unable To Save Settings", "No custom WAV file was selected for Voice Search Sound", 5000, True)
                 Exit Sub
             End If

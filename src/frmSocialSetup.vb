@@ -8,14 +8,16 @@ Friend Class frmSocialSetup
 	Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
 		Try
 			' A site is written only when both its boxes are filled, so an empty row keeps the
-			' saved log-in.
+			' saved log-in. Key l marks the log-in as stored, for loadSocialList's login phrases.
 			If txtMySpaceUser.Text <> "" And txtMySpacePassword.Text <> "" Then
 				Utilities.writeINI("Miami", "a", oCrypt.EncryptMessage(txtMySpaceUser.Text))
 				Utilities.writeINI("Miami", "b", oCrypt.EncryptMessage(txtMySpacePassword.Text))
+				Utilities.writeINI("Miami", "l", EncryptXML("1"))
 			End If
 			If txtFacebookUser.Text <> "" And txtFacebookPassword.Text <> "" Then
 				Utilities.writeINI("Flatrock", "a", oCrypt.EncryptMessage(txtFacebookUser.Text))
 				Utilities.writeINI("Flatrock", "b", oCrypt.EncryptMessage(txtFacebookPassword.Text))
+				Utilities.writeINI("Flatrock", "l", EncryptXML("1"))
 			End If
 			If txtBeboUser.Text <> "" And txtBeboPassword.Text <> "" Then
 				Utilities.writeINI("bismuth", "a", oCrypt.EncryptMessage(txtBeboUser.Text))

@@ -55,11 +55,25 @@ Friend Class frmTabOptionsControl
 	
 	Private Sub cmdConflicts_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdConflicts.Click
 		Try
-			' A phrase that two tabs share is still heard through the other tab when one of them
-			' is turned off. Each such phrase is listed once with the tabs that have it.
+			' Lists, with its tab, each built-in speech command that a custom, gaming or API speech
+			' command the user created also uses, as frmOptionsTabConflicts explains. The web tabs'
+			' commands come from commands.xml, the other built-in tabs' from the lists on their
+			' pages, which are filled whether the tab is on or off.
 			Dim xmlDoc As New Xml.XmlDocument
-			Dim dPhraseTabs As New Dictionary(Of String, String)
-			Dim sPhrase, sTab As String
+			Dim lUserCommands As New List(Of String)
+			Dim lBuiltInCommands As New List(Of String())
+			Dim sTab As String
+			Dim arLists() As ListView = {Mouse.lstViewBasic, Mouse.lstViewDictation, Mouse.lstViewMusicBasic, Mouse.lstViewMusicOther, Mouse.lstViewMusicSearch, Mouse.lstViewPlay, Mouse.lstViewFacebook, Mouse.lstviewMySpace, Mouse.lstViewLogin}
+			Dim arListTabs() As String = {"Basic", "Jot-A-Note", "Music", "Music", "Music", "Music", "Social", "Social", "Social"}
+			For Each oCustomCommand As cCustomCommand In daltavo.Load.lCustomCommandList
+				lUserCommands.Add(oCustomCommand.displayName)
+			Next
+			For Each oGameProfile As cGameProfile In lGameProfiles
+				lUserCommands.Add(oGameProfile.startCommand)
+			Next
+			For Each oApi As cAPI In lAPIS
+				lUserCommands.Add(oApi.voiceCommand)
+			Next
 			xmlDoc.Load(dataFilesLoc & "\commands.xml")
 			For Each xmlEl As Xml.XmlElement In xmlDoc.GetElementsByTagName("c")
 				Select Case decryptXML(xmlEl.GetAttribute("c2"))
@@ -74,22 +88,20 @@ Friend Class frmTabOptionsControl
 					Case Else
 						sTab = ""
 				End Select
-				sPhrase = decryptXML(xmlEl.InnerText)
-				If sTab <> "" Then
-					If Not dPhraseTabs.ContainsKey(sPhrase) Then
-						dPhraseTabs.Add(sPhrase, sTab)
-					ElseIf InStr(dPhraseTabs(sPhrase), sTab) = 0 Then
-						dPhraseTabs(sPhrase) = dPhraseTabs(sPhrase) & ", " & sTab
-					End If
-				End If
+				If sTab <> "" Then lBuiltInCommands.Add({decryptXML(xmlEl.InnerText), sTab})
+			Next
+			For iList As Integer = 0 To UBound(arLists)
+				For Each oItem As ListViewItem In arLists(iList).Items
+					lBuiltInCommands.Add({oItem.Text, arListTabs(iList)})
+				Next
 			Next
 			
 			ReDim arTabConflicts(0)
-			For Each kvp As KeyValuePair(Of String, String) In dPhraseTabs
-				If InStr(kvp.Value, ",") <> 0 Then
+			For Each arCommandTab As String() In lBuiltInCommands
+				If lUserCommands.Contains(arCommandTab(0)) Then
 					If arTabConflicts(0).voiceCommand <> "" Then ReDim Preserve arTabConflicts(UBound(arTabConflicts) + 1)
-					arTabConflicts(UBound(arTabConflicts)).voiceCommand = kvp.Key
-					arTabConflicts(UBound(arTabConflicts)).tab_Renamed = kvp.Value
+					arTabConflicts(UBound(arTabConflicts)).voiceCommand = arCommandTab(0)
+					arTabConflicts(UBound(arTabConflicts)).tab_Renamed = arCommandTab(1)
 				End If
 			Next
 			

@@ -157,6 +157,18 @@ Module modSocialNetworking
                     Mouse.giveFeedback_Renamed("go myspace help")
                     ShellExecuteURL(0, Nothing, "http://www.myspace.com/index.cfm?fuseaction=misc.faq", Nothing, Nothing, 1)
                     Return True
+                ' The log-in phrases the Social tab lists: Mouse.login opens the site's sign-in page
+                ' filled with the log-in stored by frmSocialSetup.
+                Case "login to facebook"
+                    AddToCounter()
+                    Mouse.giveFeedback_Renamed("login to facebook")
+                    Mouse.login("facebook")
+                    Return True
+                Case "login to myspace"
+                    AddToCounter()
+                    Mouse.giveFeedback_Renamed("login to myspace")
+                    Mouse.login("myspace")
+                    Return True
             End Select
             ' Reached when no Case matched. Nothing is counted or opened then, so another handler
             ' can still try the phrase.

@@ -89,7 +89,7 @@ Public Class ProfileTests
     End Sub
 
     ' Clicks the button once its dialog shows, for the program waits on the dialog.
-    Private Shared Sub ClickWhenShown(ByVal oButton As Func(Of Button))
+    Friend Shared Sub ClickWhenShown(ByVal oButton As Func(Of Button))
         Dim oTimer As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler oTimer.Tick, Sub()
                                     If oButton().FindForm().Visible Then
