@@ -35,7 +35,7 @@ Partial Friend Class frmRepairResolution
 			Next 
 			' Both files are loaded and edited in memory and saved only after every row is
 			' handled, so an exception in the loop leaves both files on disk unchanged.
-			xmldoc.Load(Repair.dataFilesDir & "\en_click.xml")
+			xmldoc.Load(Repair.dataFilesDir & "\" & Repair.cGram)
 			
 			xmldocCC.Load(Repair.dataFilesDir & "\commands_customfree.xml")
 			
@@ -75,9 +75,9 @@ Partial Friend Class frmRepairResolution
 						For Each cmd_node As Xml.XmlNode In CMD_XMLNodeList
 							objelement = cmd_node
 							strContext = LCase(objelement.GetAttribute("NAME"))
-							If strContext = lstItm.Text Then 'this is it!
-								' In classic installs a whole RULE is removed; its NAME is
-								' lowercased before the comparison.
+							If strContext = LCase(lstItm.Text) Then 'this is it!
+								' In classic installs a whole RULE is removed; its NAME and
+								' the row's text are both lowercased before the comparison.
 								objNode = cmd_node.ParentNode.RemoveChild(cmd_node)
 								Exit For
 							End If
@@ -101,7 +101,7 @@ Partial Friend Class frmRepairResolution
 				End If
 			Next 
 			'now save the XML documents
-			xmldoc.Save(Repair.dataFilesDir & "\en_click.xml")
+			xmldoc.Save(Repair.dataFilesDir & "\" & Repair.cGram)
 			xmldocCC.Save(Repair.dataFilesDir & "\commands_customfree.xml")
 			
 			System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
