@@ -6,96 +6,93 @@ Imports System.Threading.Tasks
 Public Class CustomCommandTests
     <Fact>
     Public Sub AddedWebsiteAndProgramCommandsAreHeardAndOpened()
-        OnCustomTab(Sub()
-                        AddCommand("i5 open news", "http://news.example.org/i5")
-                        AddCommand("i5 run true", "C:\bin\true", True)
-                        Assert.Contains("ShellExecute:  http://news.example.org/i5", WinApiLines(Sub() Say("i5 open news")))
-                        Assert.Contains("ShellExecute:  C:\bin\true", WinApiLines(Sub() Say("i5 run true")))
-                        DeleteCommand("i5 open news")
-                        DeleteCommand("i5 run true")
-                    End Sub)
+        Dim iTab As Integer = ShowCustomTab()
+        AddCommand("i5 open news", "http://news.example.org/i5")
+        AddCommand("i5 run true", "C:\bin\true", True)
+        Assert.Contains("ShellExecute:  http://news.example.org/i5", WinApiLines(Sub() Say("i5 open news")))
+        Assert.Contains("ShellExecute:  C:\bin\true", WinApiLines(Sub() Say("i5 run true")))
+        DeleteCommand("i5 open news")
+        DeleteCommand("i5 run true")
+        OnUi(Sub() MainWindow.TabStrip1.SelectedIndex = iTab)
         Assert.Empty(TestProgram.Errors)
     End Sub
 
     <Fact>
     Public Sub EditedCommandOpensItsNewTarget()
-        OnCustomTab(Sub()
-                        AddCommand("i5 open docs", "http://docs.example.org/old")
-                        OnUi(Sub()
-                                 Dim lvw As ListView = MainWindow.lvwCustCommands1
-                                 lvw.FocusedItem = lvw.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "i5 open docs")
-                                 GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lvw, {EventArgs.Empty})
-                                 Assert.True(Forms.frmCustomEdit.txtCommand.ReadOnly)
-                                 Forms.frmCustomEdit.txtWebsite.Text = "http://docs.example.org/new"
-                                 Forms.frmCustomEdit.cmdSave.PerformClick()
-                             End Sub)
-                        Assert.Contains("docs.example.org/new", WinApiLines(Sub() Say("i5 open docs")))
-                        DeleteCommand("i5 open docs")
-                    End Sub)
+        Dim iTab As Integer = ShowCustomTab()
+        AddCommand("i5 open docs", "http://docs.example.org/old")
+        OnUi(Sub()
+                 FocusRow(MainWindow.lvwCustCommands1, "i5 open docs")
+                 GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainWindow.lvwCustCommands1, {EventArgs.Empty})
+                 Assert.True(Forms.frmCustomEdit.txtCommand.ReadOnly)
+                 Forms.frmCustomEdit.txtWebsite.Text = "http://docs.example.org/new"
+                 Forms.frmCustomEdit.cmdSave.PerformClick()
+             End Sub)
+        Assert.Contains("docs.example.org/new", WinApiLines(Sub() Say("i5 open docs")))
+        DeleteCommand("i5 open docs")
+        OnUi(Sub() MainWindow.TabStrip1.SelectedIndex = iTab)
         Assert.Empty(TestProgram.Errors)
     End Sub
 
     <Fact>
     Public Sub DeletedCommandIsNoLongerHeard()
-        OnCustomTab(Sub()
-                        AddCommand("i5 open shop", "http://shop.example.org/i5")
-                        AddCommand("i5 open blog", "http://blog.example.org/i5")
-                        WithDialog(Sub()
-                                       Dim lvw As ListView = MainWindow.lvwCustCommands1
-                                       lvw.FocusedItem = lvw.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "i5 open shop")
-                                       MainWindow.cmdRemoveCommand.PerformClick()
-                                   End Sub, Function() Forms.frmDeleteCommand, Sub() OnUi(Sub() Forms.frmDeleteCommand.cmdYes.PerformClick()))
-                        Assert.DoesNotContain("shop.example.org", WinApiLines(Sub() Say("i5 open shop")))
-                        Assert.DoesNotContain("i5 open shop", File.ReadAllText(CustomFile))
-                        DeleteCommand("i5 open blog")
-                    End Sub)
+        Dim iTab As Integer = ShowCustomTab()
+        AddCommand("i5 open shop", "http://shop.example.org/i5")
+        AddCommand("i5 open blog", "http://blog.example.org/i5")
+        WithDialog(Sub()
+                       FocusRow(MainWindow.lvwCustCommands1, "i5 open shop")
+                       MainWindow.cmdRemoveCommand.PerformClick()
+                   End Sub, Function() Forms.frmDeleteCommand, Sub() OnUi(Sub() Forms.frmDeleteCommand.cmdYes.PerformClick()))
+        Assert.DoesNotContain("shop.example.org", WinApiLines(Sub() Say("i5 open shop")))
+        Assert.DoesNotContain("i5 open shop", File.ReadAllText(CustomFile))
+        DeleteCommand("i5 open blog")
+        OnUi(Sub() MainWindow.TabStrip1.SelectedIndex = iTab)
         Assert.Empty(TestProgram.Errors)
     End Sub
 
     <Fact>
     Public Sub CommandWithoutTargetOrWithAPhraseInUseOrOverTheLimitIsRefused()
-        OnCustomTab(Sub()
-                        Dim sSaved As String = File.ReadAllText(CustomFile)
-                        AddCommand("i5 no target", "")
-                        Assert.True(OnUi(Function() Forms.frmPopupButton.Visible And Forms.frmPopupButton.Text = "Missing Required Text"))
-                        OnUi(Sub() Forms.frmPopupButton.Close())
-                        AddCommand("go custom tab", "http://taken.example.org/i5")
-                        Assert.DoesNotContain("taken.example.org", File.ReadAllText(CustomFile))
-                        Dim iLimit As Integer = OnUi(Function() If(oManageTrial.isTrial, 35, 75))
-                        File.WriteAllText(CustomFile, "<cset>" & String.Join("", Enumerable.Range(1, iLimit).Select(Function(i) "<c d=""i5 c" & i & """ u=""x"">i5 c" & i & "</c>")) & "</cset>")
-                        AddCommand("i5 over limit", "http://limit.example.org/i5")
-                        Assert.DoesNotContain("limit.example.org", File.ReadAllText(CustomFile))
-                        File.WriteAllText(CustomFile, sSaved)
-                        OnUi(Sub() Forms.frmCustomEdit.Close())
-                    End Sub)
+        Dim iTab As Integer = ShowCustomTab()
+        Dim sSaved As String = File.ReadAllText(CustomFile)
+        AddCommand("i5 no target", "")
+        Assert.True(OnUi(Function() Forms.frmPopupButton.Visible And Forms.frmPopupButton.Text = "Missing Required Text"))
+        OnUi(Sub() Forms.frmPopupButton.Close())
+        AddCommand("go custom tab", "http://taken.example.org/i5")
+        Assert.DoesNotContain("taken.example.org", File.ReadAllText(CustomFile))
+        Dim iLimit As Integer = OnUi(Function() If(oManageTrial.isTrial, 35, 75))
+        File.WriteAllText(CustomFile, "<cset>" & String.Concat(Enumerable.Range(1, iLimit).Select(Function(i) "<c d=""i5 " & i & """ u=""x"">i5 " & i & "</c>")) & "</cset>")
+        AddCommand("i5 over limit", "http://limit.example.org/i5")
+        Assert.DoesNotContain("limit.example.org", File.ReadAllText(CustomFile))
+        File.WriteAllText(CustomFile, sSaved)
+        OnUi(Sub()
+                 Forms.frmCustomEdit.Close()
+                 MainWindow.TabStrip1.SelectedIndex = iTab
+             End Sub)
         Assert.Empty(TestProgram.Errors)
     End Sub
 
     <Fact>
     Public Sub RepairAtStartListsGrammarEntriesWithoutCommandAndSavesTheFixedOnes()
         TestProgram.Start()
-        OnUi(Sub()
-                 Dim xdoc As New XmlDocument
-                 xdoc.Load(GrammarFile)
-                 Dim xList As XmlNode = xdoc.SelectSingleNode("//RULE[@NAME='x6']/L")
-                 For Each sPhrase As String In {"i5 repair fixed", "i5 repair dropped"}
-                     xList.AppendChild(xdoc.CreateElement("P")).InnerText = sPhrase
-                 Next
-                 xdoc.Save(GrammarFile)
-             End Sub)
+        Dim xdoc As New XmlDocument
+        xdoc.Load(GrammarFile)
+        For Each sPhrase As String In {"i5 repair fixed", "i5 repair dropped"}
+            xdoc.SelectSingleNode("//RULE[@NAME='x6']/L").AppendChild(xdoc.CreateElement("P")).InnerText = sPhrase
+        Next
+        xdoc.Save(GrammarFile)
         WithDialog(Sub() Repair.repairDaltavo(), Function() Forms.frmRepairResolution,
                    Sub()
                        WithDialog(Sub()
-                                      Dim lvw As ListView = Forms.frmRepairResolution.lvwConflicts
-                                      Assert.Equal({"i5 repair fixed", "i5 repair dropped"}, lvw.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
-                                      lvw.FocusedItem = lvw.Items(0)
+                                      Assert.Equal({"i5 repair fixed", "i5 repair dropped"}, Forms.frmRepairResolution.lvwConflicts.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                                      FocusRow(Forms.frmRepairResolution.lvwConflicts, "i5 repair fixed")
                                       Forms.frmRepairResolution.cmdEditCommand.PerformClick()
-                                  End Sub, Function() Forms.frmRepairCustomEdit, Sub() OnUi(Sub()
-                                                                                              Forms.frmRepairCustomEdit.txtWebsite.Text = "http://fixed.example.org/i5"
-                                                                                              Forms.frmRepairCustomEdit.cmdOK.PerformClick()
-                                                                                          End Sub))
+                                  End Sub, Function() Forms.frmRepairCustomEdit,
+                                  Sub() OnUi(Sub()
+                                                 Forms.frmRepairCustomEdit.txtWebsite.Text = "http://fixed.example.org/i5"
+                                                 Forms.frmRepairCustomEdit.cmdOK.PerformClick()
+                                             End Sub))
                        OnUi(Sub()
-                                Forms.frmRepairResolution.lvwConflicts.FocusedItem = Forms.frmRepairResolution.lvwConflicts.Items(1)
+                                FocusRow(Forms.frmRepairResolution.lvwConflicts, "i5 repair dropped")
                                 Forms.frmRepairResolution.cmdRemoveCommand.PerformClick()
                                 Forms.frmRepairResolution.btnSave.PerformClick()
                             End Sub)
@@ -119,7 +116,7 @@ Public Class CustomCommandTests
                  Repair.installVersion = "classic"
                  Repair.arGramC = {New Repair.gramCommand With {.text = "Open Pics", .action = "tbd"}}
                  Forms.frmRepairResolution.Show()
-                 Forms.frmRepairResolution.lvwConflicts.FocusedItem = Forms.frmRepairResolution.lvwConflicts.Items(0)
+                 FocusRow(Forms.frmRepairResolution.lvwConflicts, "Open Pics")
                  Forms.frmRepairResolution.cmdRemoveCommand.PerformClick()
                  Forms.frmRepairResolution.btnSave.PerformClick()
                  Repair.dataFilesDir = sDataDir
@@ -141,17 +138,12 @@ Public Class CustomCommandTests
         End Get
     End Property
 
-    ''' <summary>Runs the steps on the Custom tab, then shows the tab that was shown before.</summary>
-    Private Sub OnCustomTab(ByVal oSteps As Action)
+    ''' <summary>Says "go custom tab"; returns the tab that was shown before.</summary>
+    Private Function ShowCustomTab() As Integer
         TestProgram.Start()
-        Dim iTab As Integer = OnUi(Function() MainWindow.TabStrip1.SelectedIndex)
+        ShowCustomTab = OnUi(Function() MainWindow.TabStrip1.SelectedIndex)
         Say("go custom tab")
-        Try
-            oSteps()
-        Finally
-            OnUi(Sub() MainWindow.TabStrip1.SelectedIndex = iTab)
-        End Try
-    End Sub
+    End Function
 
     ''' <summary>Adds a command as the Custom tab's Add button and the edit form's Save do.</summary>
     Private Sub AddCommand(ByVal sPhrase As String, ByVal sTarget As String, Optional ByVal bProgram As Boolean = False)
@@ -164,7 +156,7 @@ Public Class CustomCommandTests
              End Sub)
     End Sub
 
-    ''' <summary>Removes a command as the Custom tab's Remove button and the delete dialog do.</summary>
+    ''' <summary>Removes a command as the delete dialog's Delete button does.</summary>
     Private Sub DeleteCommand(ByVal sPhrase As String)
         WithDialog(Sub()
                        Forms.frmDeleteCommand.Tag = sPhrase
@@ -172,18 +164,18 @@ Public Class CustomCommandTests
                    End Sub, Function() Forms.frmDeleteCommand, Sub() OnUi(Sub() Forms.frmDeleteCommand.cmdYes.PerformClick()))
     End Sub
 
+    Private Sub FocusRow(ByVal lvw As ListView, ByVal sText As String)
+        lvw.FocusedItem = lvw.Items.Cast(Of ListViewItem).First(Function(i) i.Text = sText)
+    End Sub
+
     ''' <summary>Runs a step that opens a dialog with ShowDialog, then, once it shows, the steps that close it.</summary>
     Private Sub WithDialog(ByVal oOpen As Action, ByVal oDialog As Func(Of Form), ByVal oInDialog As Action)
         Dim oTask As Task = Task.Run(Sub() OnUi(oOpen))
-        WaitFor(Function() oDialog().Visible)
-        oInDialog()
-        oTask.Wait()
-    End Sub
-
-    Private Sub WaitFor(ByVal oCondition As Func(Of Boolean))
         Dim dtUntil As Date = Now.AddSeconds(20)
-        Do Until OnUi(oCondition) Or Now > dtUntil
+        Do Until OnUi(Function() oDialog().Visible) Or Now > dtUntil
             Threading.Thread.Sleep(100)
         Loop
+        oInDialog()
+        oTask.Wait()
     End Sub
 End Class
