@@ -168,8 +168,8 @@ Friend Class frmGamingNewProfile
                             ' first child must be an element, or the assignment throws.
                             profileCmdElem = cfgRuleNode.childNodes(0)
                             
-                            'create element with "p" tag
-                            tempNode = oDoc.createElement("p")
+                            'create element with "P" tag, as the main grammar's other phrases
+                            tempNode = oDoc.createElement("P")
                             tempNode.InnerText = sStartVC
                             
                             

@@ -41,7 +41,7 @@ Partial Friend Class frmGamingProfileCommands
             RuntimeError("daltavo Error", ex.Message & vbNewLine & "fGPC_C" & vbNewLine & "err", "", "", ex.StackTrace, "", False)
         End Try
 	End Sub
-	Private Sub btnPrintProfile_Click()
+	Private Sub btnPrintProfile_Click() Handles btnPrintProfile.Click
         Try
             printGamingProfile(lGameProfiles(ProfileIndex).cpc, lGameProfiles(ProfileIndex).displayName, lGameProfiles(ProfileIndex).startCommand)
         Catch ex As Exception
@@ -134,7 +134,7 @@ Partial Friend Class frmGamingProfileCommands
                 If sKeystorage3 <> "" Then
                     ' The third key starts at twice the stagger, so with sDuration2 = 0.5 it
                     ' starts at 1.
-                    sKeystorage3 = CStr(CDbl(sDuration2) * 2) & "-" & (sDuration1 Or 1) & "||" & enCipher(sKeystorage3)
+                    sKeystorage3 = CStr(CDbl(sDuration2) * 2) & "-" & sDuration1 & "||" & enCipher(sKeystorage3)
                 End If
                 If sKeystorage1 <> "" And sKeystorage2 <> "" And sKeystorage3 <> "" Then
                     sKeysequence = "[[" & sKeystorage1 & "][" & sKeystorage2 & "][" & sKeystorage3 & "]]"

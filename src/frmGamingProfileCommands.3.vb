@@ -187,7 +187,7 @@ Partial Friend Class frmGamingProfileCommands
 
     End Sub
 
-	Private Sub btnNew_Click()
+	Private Sub btnNew_Click() Handles btnNew.Click
         Try
 
             ' While True, the save runs the duplicate check instead of removing the focused
@@ -323,7 +323,11 @@ Partial Friend Class frmGamingProfileCommands
 
             'if the select condition is for the last item in the list then select the new last item, else keep the select condition constant
 
-            If deleteIndex = maxIndex - 1 Then
+            If lstViewGaming.Items.Count = 0 Then
+
+                ' Deleting the only row leaves nothing to select.
+
+            ElseIf deleteIndex = maxIndex - 1 Then
 
                 ' Deleting the last row moves the selection to the new last row.
                 lstViewGaming.Items(deleteIndex - 1).Selected = True

@@ -526,8 +526,8 @@ Partial Friend Class frmGamingProfileCommands
         Try
 
             ' The spans 0 to 8 keep their value. 12, 16, 20, 24, 28, 32, 36 and 40 map to 9
-            ' through 16, 48 maps to 17 and 60 maps to 18. Any other span, including negatives,
-            ' falls through and returns 0, which selects the first item.
+            ' through 16, 48 maps to 17, 60 maps to 18 and 80 maps to 19. Any other span,
+            ' including negatives, falls through and returns 0, which selects the first item.
             Select Case sIntervals
                 Case 0, 1, 2, 3, 4, 5, 6, 7, 8
                     convertDuration = sIntervals
@@ -551,6 +551,8 @@ Partial Friend Class frmGamingProfileCommands
                     convertDuration = 17
                 Case 60
                     convertDuration = 18
+                Case 80
+                    convertDuration = 19
 
             End Select
 

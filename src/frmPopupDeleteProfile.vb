@@ -73,8 +73,11 @@ Friend Class frmPopupDeleteProfile
 			If Me.Tag = "api" Then
 				loadApiProfiles()
 			Else
-				' loadGamingProfiles keeps the old list when no profile is left.
+				' loadGamingProfiles keeps the old list when no profile is left, and only selecting a
+				' profile refills the main window's command list and trigger text.
 				lGameProfiles.Clear()
+				Mouse.lstViewGaming.Items.Clear()
+				Mouse.lblProfileTrigger.Text = ""
 				loadGamingProfiles()
 			End If
 			' A profile or the mute grammar picks up the change when the main grammar is loaded

@@ -862,19 +862,22 @@ Module gaming
                             checkCustomProfile = True
                         Else
 
-                            ' Any other range must be "start-end" with integer ends. Only field 1
-                            ' is queued as the action's keystroke. A non-numeric range makes CInt
-                            ' throw, and the remaining groups are dropped.
+                            ' Any other range must be "start-end" with integer ends. Each key of
+                            ' the group is queued with that range, so a held combination holds
+                            ' all its keys. A non-numeric range makes CInt throw, and the
+                            ' remaining groups are dropped.
                             Dim sTempSplit_03() As String = Split(sTempSplit_02(0), "-")
 
 
-                            oGameAction = New cGameAction
+                            For i3 = 1 To UBound(sTempSplit_02)
+                                oGameAction = New cGameAction
 
-                            oGameAction.startFrame = CInt(sTempSplit_03(0))
-                            oGameAction.endFrame = CInt(sTempSplit_03(1))
+                                oGameAction.startFrame = CInt(sTempSplit_03(0))
+                                oGameAction.endFrame = CInt(sTempSplit_03(1))
 
-                            oGameAction.keystroke = (sTempSplit_02(1))
-                            lGameActions.Add(oGameAction)
+                                oGameAction.keystroke = (sTempSplit_02(i3))
+                                lGameActions.Add(oGameAction)
+                            Next
                         End If
 
 
