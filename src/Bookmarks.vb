@@ -415,9 +415,9 @@ Module Bookmarks
                foldername)
 
       For Each foundFile As String In fileNames
-        ' The file name is taken after the last backslash, and a ".url" ending is cut off, e.g.
-        ' "C:\Fav\News.url" gives "News".
-        tempfilename = Microsoft.VisualBasic.Right(foundFile, Len(foundFile) - InStrRev(foundFile, "\"))
+        ' The file name is taken after the last path separator, and a ".url" ending is cut off,
+        ' e.g. "C:\Fav\News.url" gives "News".
+        tempfilename = Microsoft.VisualBasic.Right(foundFile, Len(foundFile) - InStrRev(foundFile, Path.DirectorySeparatorChar))
         tempfilename = Microsoft.VisualBasic.Left(tempfilename, CInt(IIf(InStrRev(tempfilename, ".url") <> 0, Len(tempfilename) - 4, Len(tempfilename))))
 
         ' Any path containing desktop.ini is skipped, since it holds folder settings rather than a
@@ -753,6 +753,7 @@ hand:
 
             lChromeBookmarks.Add(oBookmark)
           Else
+            sHTMLURL = ""
             For Each child As XmlNode In element.ChildNodes
               If child.Name = "name" Then
                 sHTMLTitle = StrConv(child.InnerText.ToString(), VbStrConv.ProperCase)

@@ -498,6 +498,8 @@ onerror_betaExpiredDate:
 
     Function GetSpecialFolderLocation(ByVal folder_type As System.Environment.SpecialFolder) As String
         Try
+            ' Mono has no Favorites folder; Windows keeps it in the user's profile.
+            If folder_type = Environment.SpecialFolder.Favorites And Environment.GetFolderPath(folder_type) = "" Then Return Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) & "\Favorites"
             Return Environment.GetFolderPath(folder_type)
         Catch ex As Exception
             RuntimeError("daltavo Error", ex.Message + vbCrLf + "mMGSFL" + vbCrLf + "err", "", "", ex.StackTrace)

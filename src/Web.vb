@@ -148,14 +148,14 @@ postToWeb_Error:
     ''' <summary>
     ''' Returns the recent posts body, or an empty string after logging any failure.
     ''' </summary>
-    Public Function deliciousAPI() As String
+    Public Function deliciousAPI(ByVal sUser As String, ByVal sPassword As String) As String
 
         Dim resStream As IO.StreamReader
         Dim response As HttpWebResponse = Nothing
 
         Try
             Dim serverurl As HttpWebRequest = CType(WebRequest.Create("https://api.del.icio.us/v1/posts/recent"), HttpWebRequest)
-            serverurl.Credentials = New NetworkCredential("sampleuser", "YOUR_PASSWORD")
+            serverurl.Credentials = New NetworkCredential(sUser, sPassword)
             response = CType(serverurl.GetResponse, HttpWebResponse)
             resStream = New IO.StreamReader(response.GetResponseStream)
             deliciousAPI = resStream.ReadToEnd.ToString

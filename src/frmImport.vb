@@ -145,18 +145,8 @@ Friend Class frmImport
             href = ""
             Dim xmlD As XmlDocument = New XmlDocument()
             Dim strXmlFileIn As String = ""
-            Dim strGood As String = daltavo.Load.decryptXML(readINI("Etowah", "delaware", "", 150))
-            ' The jump leaves strXmlFileIn empty, so the code ends in the empty-response branch
-            ' below and shows the connect failure.
-            If strGood = "" Then
-                strGood = "503 Service Temporarily Unavailable"
-                GoTo badresponse
-            End If
-            strGood = Replace$(strGood, "user", txtDlUsername.Text)
-            strGood = Replace$(strGood, "pass", txtDlPassword.Text)
-            strXmlFileIn = Web.deliciousAPI()
+            strXmlFileIn = Web.deliciousAPI(txtDlUsername.Text, txtDlPassword.Text)
 
-badresponse:
             Dim sProblem As String = badResponse(strXmlFileIn)
             If sProblem = "503" Then
                 callTimedDialog("Unable to connect with Del.icio.us.", "Please try again later.", 4000, True)

@@ -232,6 +232,7 @@ Friend Class frmImportMatchBookmarks
 
             'Get Google Chrome Favorites
             If frmImport.ckChrome.CheckState = CheckState.Checked Then
+                lChromeBookmarks.Clear()
                 If GetKeyValue(HKEY_LOCAL_MACHINE, "SOFTWARE\Clients\StartMenuInternet\Google Chrome\DefaultIcon", "", sKeyName) Then
                     If sKeyName <> "" Then
                         searchChrome(sKeyName, "", 0, False)
