@@ -227,11 +227,11 @@ Module ImportExportProfile
                 strCPC = xmlelementProfile.GetAttribute("cpc")
                 blnConflict = CheckProfileConflict(conflict, strProfileName, strStartCommand)
                 If blnConflict Then
-                    addConflict(xmlelementGrammar.InnerXml, xmlelementCommands.InnerXml, xmlelementProfile.InnerXml, strProfileName, strStartCommand, conflict.profilenameconflict, conflict.profilestartconflict, conflict.vcConflict, strCPC, strCPG)
+                    addConflict(xmlelementCommands.OuterXml, xmlelementGrammar.OuterXml, xmlelementProfile.InnerXml, strProfileName, strStartCommand, conflict.profilenameconflict, conflict.profilestartconflict, conflict.vcConflict, strCPC, strCPG)
                 Else
                     lcommands = xmlelementCommands.OuterXml
                     lgrammar = xmlelementGrammar.OuterXml
-                    saveProfile(lcommands, lgrammar, strCPG, strCPC, strStartCommand, strProfileName, frmImportExportProfile.lboxGamingProfiles, -1)
+                    saveProfile(lgrammar, lcommands, strCPG, strCPC, strStartCommand, strProfileName, frmImportExportProfile.lboxGamingProfiles, -1)
                 End If
 
 

@@ -76,23 +76,23 @@ Friend Class frmImportExportProfile
             oDoc = Nothing
             frmProgressBar.prgUpdate.Value = 20 : System.Windows.Forms.Application.DoEvents()
 
-            ' Fields are joined as key=value pairs separated by &, in this order, with the text
-            ' appended exactly as typed or read from the files.
-            sPostData = "email=" & txtEmail.Text
-            sPostData = sPostData & "&profile=" & sProfile
-            sPostData = sPostData & "&grammar=" & sGrammar
-            sPostData = sPostData & "&commands=" & sCommands
-            sPostData = sPostData & "&title=" & txtProfileName.Text
-            sPostData = sPostData & "&description=" & txtProfileDescription.Text
-            sPostData = sPostData & "&summary=" & txtProfileSummary.Text
-            sPostData = sPostData & "&keywords=" & txtProfileKeywords.Text
-            sPostData = sPostData & "&password=" & txtProfilePassword.Text
+            ' Fields are joined as key=value pairs separated by &, in this order, each value
+            ' URL-encoded.
+            sPostData = "email=" & URLEncode(txtEmail.Text)
+            sPostData = sPostData & "&profile=" & URLEncode(sProfile)
+            sPostData = sPostData & "&grammar=" & URLEncode(sGrammar)
+            sPostData = sPostData & "&commands=" & URLEncode(sCommands)
+            sPostData = sPostData & "&title=" & URLEncode(txtProfileName.Text)
+            sPostData = sPostData & "&description=" & URLEncode(txtProfileDescription.Text)
+            sPostData = sPostData & "&summary=" & URLEncode(txtProfileSummary.Text)
+            sPostData = sPostData & "&keywords=" & URLEncode(txtProfileKeywords.Text)
+            sPostData = sPostData & "&password=" & URLEncode(txtProfilePassword.Text)
             ' The genre fields use the combo index on lGenre. This holds because loadGenres fills
             ' cboGenre from lGenre after sorting it.
             sPostData = sPostData & "&type=" & lGenre.Item(cboGenre.SelectedIndex).type
             sPostData = sPostData & "&subtype=" & lGenre.Item(cboGenre.SelectedIndex).subtype
             sPostData = sPostData & "&genre=" & lGenre.Item(cboGenre.SelectedIndex).genre
-            sPostData = sPostData & "&genretitle=" & lGenre.Item(cboGenre.SelectedIndex).title
+            sPostData = sPostData & "&genretitle=" & URLEncode(lGenre.Item(cboGenre.SelectedIndex).title)
             frmProgressBar.prgUpdate.Value = 25 : System.Windows.Forms.Application.DoEvents()
 
             frmProgressBar.prgUpdate.Value = 30 : System.Windows.Forms.Application.DoEvents()
@@ -102,8 +102,8 @@ Friend Class frmImportExportProfile
             frmProgressBar.prgUpdate.Value = 70 : System.Windows.Forms.Application.DoEvents()
 
             ' A non-empty reply is matched against three exact strings. Any other non-empty reply
-            ' only closes the progress bar, with no message. An empty reply falls through to the
-            ' "uploaded" message below.
+            ' only closes the progress bar, with no message. An empty reply (no server, an error
+            ' status or a timeout) falls through to the failure message below.
             If sHtml <> "" Then
 
                 frmProgressBar.prgUpdate.Value = 100 : System.Windows.Forms.Application.DoEvents()
@@ -131,7 +131,7 @@ Friend Class frmImportExportProfile
             frmProgressBar.prgUpdate.Value = 100 : System.Windows.Forms.Application.DoEvents()
             frmProgressBar.Close()
 
-            Utilities.callTimedDialog("The profile has been uploaded.", "We will contact you by email when it has been approved.", 4000, True)
+            Utilities.callTimedDialog("The upload failed.", "Please try again later, or contact daltavo.example", 4000, True)
 
 
         Catch ex As Exception
