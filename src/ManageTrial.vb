@@ -27,16 +27,10 @@ Public Class ManageTrial
     ''' The first use starts the trial; it is written once and read back on every later start.
     ''' </summary>
     Public Sub getPremiumUseDate()
-        Dim sDay As String = readINI("date", "firstuseday", "", 100)
-        Dim sMonth As String = readINI("date", "firstusemonth", "", 100)
-        Dim sYear As String = readINI("date", "firstuseyear", "", 100)
-        If IsNumeric(sDay) And IsNumeric(sMonth) And IsNumeric(sYear) Then
-            dtFirstUse = DateSerial(sYear, sMonth, sDay)
-        Else
+        dtFirstUse = readDate("firstuse")
+        If dtFirstUse = Nothing Then
             dtFirstUse = Today
-            writeINI("date", "firstuseday", dtFirstUse.Day.ToString)
-            writeINI("date", "firstusemonth", dtFirstUse.Month.ToString)
-            writeINI("date", "firstuseyear", dtFirstUse.Year.ToString)
+            writeDate("firstuse", dtFirstUse.Day.ToString, dtFirstUse.Month.ToString, dtFirstUse.Year.ToString)
         End If
     End Sub
 
@@ -55,20 +49,28 @@ Public Class ManageTrial
     ''' Leaves dtCheckAgainstDate at Nothing when no check date has been saved.
     ''' </summary>
     Public Sub getCheckAgainstDate()
-        Dim sDay As String = readINI("date", "checkday", "", 100)
-        Dim sMonth As String = readINI("date", "checkmonth", "", 100)
-        Dim sYear As String = readINI("date", "checkyear", "", 100)
-        If IsNumeric(sDay) And IsNumeric(sMonth) And IsNumeric(sYear) Then
-            dtCheckAgainstDate = DateSerial(sYear, sMonth, sDay)
-        Else
-            dtCheckAgainstDate = Nothing
-        End If
+        dtCheckAgainstDate = readDate("check")
     End Sub
 
     Public Sub saveCheckAgainstDate(ByVal sDay As String, ByVal sMonth As String, ByVal sYear As String)
-        writeINI("date", "checkday", sDay)
-        writeINI("date", "checkmonth", sMonth)
-        writeINI("date", "checkyear", sYear)
+        writeDate("check", sDay, sMonth, sYear)
+    End Sub
+
+    ''' <summary>
+    ''' A date kept as the [date] keys sKey + "day", "month" and "year"; Nothing when one is missing.
+    ''' </summary>
+    Private Function readDate(ByVal sKey As String) As Date
+        Dim sDay As String = readINI("date", sKey & "day", "", 100)
+        Dim sMonth As String = readINI("date", sKey & "month", "", 100)
+        Dim sYear As String = readINI("date", sKey & "year", "", 100)
+        If IsNumeric(sDay) And IsNumeric(sMonth) And IsNumeric(sYear) Then Return DateSerial(sYear, sMonth, sDay)
+        Return Nothing
+    End Function
+
+    Private Sub writeDate(ByVal sKey As String, ByVal sDay As String, ByVal sMonth As String, ByVal sYear As String)
+        writeINI("date", sKey & "day", sDay)
+        writeINI("date", sKey & "month", sMonth)
+        writeINI("date", sKey & "year", sYear)
     End Sub
 
     Public Function readINI(ByVal sSection As String, ByVal sKey As String, ByVal sDefault As String, ByVal iStringLength As Short) As String

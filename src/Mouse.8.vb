@@ -520,7 +520,7 @@ Partial Friend Class Mouse
 		btnHide_Click(btnHide, New System.EventArgs())
 	End Sub
 	
-	Private Sub mnuMenuHelp_Click()
+	Friend Sub mnuMenuHelp_Click()
 		Dim iResult As Integer
 		Dim sHelpFile As String
 		

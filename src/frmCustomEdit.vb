@@ -50,19 +50,28 @@ Friend Class frmCustomEdit
 	
 	Private Sub cmdBrowse_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdBrowse.Click
 		Try
-			' A folder keeps its trailing backslash, which is how the edit mode recognises it.
-			If Option3.Checked Then
-				Dim dlgFolder As New FolderBrowserDialog
-				If dlgFolder.ShowDialog() = System.Windows.Forms.DialogResult.OK Then txtWebsite.Text = dlgFolder.SelectedPath & "\"
-			Else
-				Dim dlgFile As New OpenFileDialog
-				dlgFile.Filter = "Programs (*.exe)|*.exe|All Files (*.*)|*.*"
-				If dlgFile.ShowDialog() = System.Windows.Forms.DialogResult.OK Then txtWebsite.Text = dlgFile.FileName
-			End If
+			Dim sTarget As String = browseTarget(Option3.Checked)
+			If sTarget IsNot Nothing Then txtWebsite.Text = sTarget
 		Catch ex As Exception
 			RuntimeError("daltavo Error", ex.Message & vbCrLf & "fCE_CB_C" & vbCrLf & "err", "", "", ex.StackTrace, "", False)
 		End Try
 	End Sub
+	
+	''' <summary>
+	''' Asks for the folder or the program a custom command opens; Nothing when cancelled. A folder
+	''' keeps its trailing backslash, which is how the edit mode recognises it.
+	''' </summary>
+	Friend Shared Function browseTarget(ByVal bFolder As Boolean) As String
+		If bFolder Then
+			Dim dlgFolder As New FolderBrowserDialog
+			If dlgFolder.ShowDialog() = System.Windows.Forms.DialogResult.OK Then Return dlgFolder.SelectedPath & "\"
+		Else
+			Dim dlgFile As New OpenFileDialog
+			dlgFile.Filter = "Programs (*.exe)|*.exe|All Files (*.*)|*.*"
+			If dlgFile.ShowDialog() = System.Windows.Forms.DialogResult.OK Then Return dlgFile.FileName
+		End If
+		Return Nothing
+	End Function
 	
 	Private Sub cmdParameters_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdParameters.Click
 		' frmCommandLineParameters appends the parameters to txtWebsite and copies them to

@@ -36,15 +36,8 @@ Friend Class frmRepairCustomEdit
 	
 	Private Sub cmdBrowse_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdBrowse.Click
 		Try
-			' A folder keeps its trailing backslash, as in frmCustomEdit.
-			If Option3.Checked Then
-				Dim dlgFolder As New FolderBrowserDialog
-				If dlgFolder.ShowDialog() = System.Windows.Forms.DialogResult.OK Then txtWebsite.Text = dlgFolder.SelectedPath & "\"
-			Else
-				Dim dlgFile As New OpenFileDialog
-				dlgFile.Filter = "Programs (*.exe)|*.exe|All Files (*.*)|*.*"
-				If dlgFile.ShowDialog() = System.Windows.Forms.DialogResult.OK Then txtWebsite.Text = dlgFile.FileName
-			End If
+			Dim sTarget As String = frmCustomEdit.browseTarget(Option3.Checked)
+			If sTarget IsNot Nothing Then txtWebsite.Text = sTarget
 		Catch ex As Exception
 			Utilities.RuntimeError("daltavo Error", ex.Message & vbCrLf & "fRCE_CB_C" & vbCrLf & "err", "", "", ex.StackTrace, "", False)
 		End Try

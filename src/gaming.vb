@@ -2555,7 +2555,7 @@ Module gaming
                 Case "go to my documents"
                     ShellExecuteURL(0, Nothing, GetSpecialFolderLocation(Environment.SpecialFolder.Personal), Nothing, Nothing, 1)
                 Case "get help"
-                    HtmlHelp(Mouse.Handle.ToInt32, My.Application.Info.DirectoryPath & "\daltavo_r1.chm", 0, 0)
+                    Mouse.mnuMenuHelp_Click()
                 Case "conceal tasty (daltavo)"
                     Mouse.Hide()
                 Case "display tasty (daltavo)"
