@@ -34,9 +34,9 @@ Partial Friend Class Mouse
                     If Not hSearch = -1 Then
                         Utilities.ShellExecuteURL(0, vbNullString, daltavo.Load.oCustomCommand.url, vbNullString, vbNullString, 1)
                     Else
-                        ' With no match, a path containing a backslash runs as a program;
+                        ' With no match, a path containing a backslash or starting with "/" runs as a program;
                         ' otherwise a backslash is appended and opened.
-                        If InStr(daltavo.Load.oCustomCommand.url, "\") <> 0 Then
+                        If InStr(daltavo.Load.oCustomCommand.url, "\") <> 0 Or InStr(daltavo.Load.oCustomCommand.url, "/") = 1 Then
                             Shell(daltavo.Load.oCustomCommand.url, AppWinStyle.NormalFocus)
                         Else
                             Utilities.ShellExecuteURL(0, vbNullString, daltavo.Load.oCustomCommand.url & "\", vbNullString, vbNullString, 1)

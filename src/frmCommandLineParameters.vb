@@ -7,6 +7,11 @@ Friend Class frmCommandLineParameters
 
 
 
+	Private Sub frmCommandLineParameters_VisibleChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.VisibleChanged
+		' ShowDialog reuses this instance for every command, so each opening starts empty.
+		If Me.Visible Then txtCommandLineParameters.Text = ""
+	End Sub
+
 	Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
 		Me.Close()
 	End Sub

@@ -114,6 +114,7 @@ L1:
         Dim sType As String = ""
         Dim sData As String = ""
         Dim bCommandsXMLNeedsUpdate As Boolean = False
+        Dim bCommandsXMLReplaced As Boolean = False
         Dim sCommandsFileName As String = dataFilesLoc & "\commands.xml"
         Dim docCommands As New XmlDocument
         docCommands.Load(sCommandsFileName)
@@ -158,6 +159,7 @@ L1:
                         System.IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(sDir & sFile))
                     End If
                     sType = itemChild.GetAttribute("type")
+                    If LCase(sFile) = "commands.xml" Then bCommandsXMLReplaced = True
                     Dim b() As Byte = Convert.FromBase64String(itemChild.InnerText)
                     Dim fs As New FileStream(sDir & sFile, FileMode.CreateNew)
                     Dim br As New BinaryWriter(fs)
@@ -241,6 +243,7 @@ L1:
         End If
         docCommands = Nothing
         Xmldocupdate = Nothing
+        If bCommandsXMLReplaced Then disambiguateCustomCommands()
         If bSendMessage Then
             If frmProgressBar2.Visible Then
                 frmProgressBar2.Close()

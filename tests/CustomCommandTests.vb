@@ -72,6 +72,36 @@ Public Class CustomCommandTests
     End Sub
 
     <Fact>
+    Public Sub AProgramWithParametersRunsWithThem()
+        Dim iTab As Integer = ShowCustomTab()
+        Dim sDir As String = Path.Combine(Path.GetTempPath(), "i19greeter" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(sDir)
+        File.WriteAllText(Path.Combine(sDir, "greeter.sh"), "#!/bin/sh" & vbLf & "echo ""$# $*"" > " & sDir & "/out.txt" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x " & sDir & "/greeter.sh").WaitForExit()
+        AddProgramWithParameters("i19 run greeter", sDir & "/greeter.sh", "/loud 3")
+        Say("i19 run greeter")
+        Dim dtUntil As Date = Now.AddSeconds(10)
+        Do Until (File.Exists(sDir & "/out.txt") AndAlso New FileInfo(sDir & "/out.txt").Length > 0) Or Now > dtUntil
+            Threading.Thread.Sleep(100)
+        Loop
+        Assert.Equal("2 /loud 3", File.ReadAllText(sDir & "/out.txt").Trim())
+        DeleteCommand("i19 run greeter")
+        OnUi(Sub() MainWindow.TabStrip1.SelectedIndex = iTab)
+        Assert.Empty(TestProgram.Errors)
+    End Sub
+
+    <Fact>
+    Public Sub TheNextCommandsParametersBoxStartsEmpty()
+        Dim iTab As Integer = ShowCustomTab()
+        AddProgramWithParameters("i19 first params", "/bin/true", "/first")
+        Assert.Equal("", AddProgramWithParameters("i19 second params", "/bin/true", "/second"))
+        DeleteCommand("i19 first params")
+        DeleteCommand("i19 second params")
+        OnUi(Sub() MainWindow.TabStrip1.SelectedIndex = iTab)
+        Assert.Empty(TestProgram.Errors)
+    End Sub
+
+    <Fact>
     Public Sub RepairAtStartListsGrammarEntriesWithoutCommandAndSavesTheFixedOnes()
         TestProgram.Start()
         Dim xdoc As New XmlDocument
@@ -155,6 +185,28 @@ Public Class CustomCommandTests
                  Forms.frmCustomEdit.cmdSave.PerformClick()
              End Sub)
     End Sub
+
+    ''' <summary>
+    ''' Adds a program-with-parameters command: the program as Browse fills it in, the parameters
+    ''' typed into the Parameters dialog. Returns what that dialog's box held when it opened.
+    ''' </summary>
+    Private Function AddProgramWithParameters(ByVal sPhrase As String, ByVal sProgram As String, ByVal sParams As String) As String
+        Dim sShown As String = Nothing
+        OnUi(Sub()
+                 MainWindow.cmdAddCommand.PerformClick()
+                 Forms.frmCustomEdit.txtCommand.Text = sPhrase
+                 Forms.frmCustomEdit.Option4.Checked = True
+                 Forms.frmCustomEdit.txtWebsite.Text = sProgram
+             End Sub)
+        WithDialog(Sub() Forms.frmCustomEdit.cmdParameters.PerformClick(), Function() Forms.frmCommandLineParameters,
+                   Sub() OnUi(Sub()
+                                  sShown = Forms.frmCommandLineParameters.txtCommandLineParameters.Text
+                                  Forms.frmCommandLineParameters.txtCommandLineParameters.Text = sParams
+                                  Forms.frmCommandLineParameters.cmdOk.PerformClick()
+                              End Sub))
+        OnUi(Sub() Forms.frmCustomEdit.cmdSave.PerformClick())
+        Return sShown
+    End Function
 
     ''' <summary>Removes a command as the delete dialog's Delete button does.</summary>
     Private Sub DeleteCommand(ByVal sPhrase As String)

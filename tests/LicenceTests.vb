@@ -4,13 +4,18 @@ Public Class LicenceTests
 
     ''' <summary>Runs a step that opens the program's timed dialog, and returns its title and text.</summary>
     Private Shared Function TimedDialogDuring(ByVal oStep As Action) As String
+        Return DialogDuring(Of daltavo.frmPopupTimedAndTerminate)(oStep, Function(d) d.Label3.Text & ": " & d.Label1.Text)
+    End Function
+
+    ''' <summary>Runs a step that opens a dialog of the given kind (also with ShowDialog); returns what oRead reads from it, then closes it.</summary>
+    Private Shared Function DialogDuring(Of TDialog As Form)(ByVal oStep As Action, ByVal oRead As Func(Of TDialog, String)) As String
         Dim sShown As String = ""
         OnUi(Sub()
                  Dim oTimer As New Timer With {.Interval = 200}
                  AddHandler oTimer.Tick, Sub()
-                                             Dim oDialog = Application.OpenForms.OfType(Of daltavo.frmPopupTimedAndTerminate).FirstOrDefault()
+                                             Dim oDialog = Application.OpenForms.OfType(Of TDialog).FirstOrDefault()
                                              If oDialog IsNot Nothing AndAlso oDialog.Visible Then
-                                                 sShown = oDialog.Label3.Text & ": " & oDialog.Label1.Text
+                                                 sShown = oRead(oDialog)
                                                  oDialog.Close()
                                              End If
                                          End Sub
@@ -99,6 +104,28 @@ Public Class LicenceTests
         Finally
             File.Delete(Path.Combine(sStandIn, "update.xml"))
             File.WriteAllText(sCommands, sSaved)
+            OnUi(Sub() Load.loadCommands())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AnUpdatedCommandsFileRenamesTheCustomCommandsItTakesAndShowsThem()
+        TestProgram.Start()
+        Dim sCommands As String = OnUi(Function() dataFilesLoc & "/commands.xml")
+        Dim sCustom As String = OnUi(Function() dataFilesLoc & "/commands_customfree.xml")
+        Dim sSavedCommands As String = File.ReadAllText(sCommands), sSavedCustom As String = File.ReadAllText(sCustom)
+        Try
+            File.WriteAllText(sCustom, sSavedCustom.Replace("</cset>", "<c d=""i19 clash"" u=""http://mine.example.org/"">i19 clash</c></cset>"))
+            Dim sServed As String = sSavedCommands.Replace("</cset>", "<c>" & EncryptXML("i19 clash") & "</c></cset>")
+            File.WriteAllText(Path.Combine(sStandIn, "update.xml"),
+                "<update day=""1"" month=""2"" year=""2030"" count=""1""><item action=""updatefile""><f name=""commands.xml"">" & Convert.ToBase64String(Text.Encoding.UTF8.GetBytes(sServed)) & "</f></item></update>")
+            Dim sShown As String = DialogDuring(Of daltavo.frmVcConflicts)(Sub() Updater.runUpdater(), Function(d) d.lblMsg.Text)
+            Assert.Contains("i19 clash is now => 'my i19 clash'", sShown)
+            Assert.Contains("<c d=""my i19 clash"" u=""http://mine.example.org/"">my i19 clash</c>", File.ReadAllText(sCustom))
+        Finally
+            File.Delete(Path.Combine(sStandIn, "update.xml"))
+            File.WriteAllText(sCommands, sSavedCommands)
+            File.WriteAllText(sCustom, sSavedCustom)
             OnUi(Sub() Load.loadCommands())
         End Try
     End Sub
