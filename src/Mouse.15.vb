@@ -211,12 +211,14 @@ Partial Friend Class Mouse
 
     ''' <summary>
     ''' Runs the music phrases that LoadMusicList shows on iTunes, and starts iTunes first when it
-    ''' is not running. A search phrase switches to dictation and is kept in itunesSearch, so the
-    ''' next phrase is taken as its term. True means the phrase was handled.
+    ''' is not running. A search, create or volume phrase switches to dictation and is kept in
+    ''' itunesSearch, so the next phrase is taken as its term, name or level. True means the
+    ''' phrase was handled.
     ''' </summary>
     Public Function checkiTunes(ByVal result As String) As Boolean
         Dim sSearch As String
         Dim oTracks As Object
+        Dim oPlayList As Object
 
         Try
             If itunesSearch <> "" Then
@@ -231,10 +233,24 @@ Partial Friend Class Mouse
                     Return True
                 End If
                 Call setToCnC()
-                If InStr(sSearch, "playlist") > 0 Then
+                If InStr(sSearch, "create") > 0 Then
+                    objApp.CreatePlaylist(result)
+                ElseIf InStr(sSearch, "volume") > 0 Then
+                    objApp.SoundVolume = CInt(result)
+                ElseIf InStr(sSearch, "playlist") > 0 Then
                     Call playiTunesPlaylist(result)
                 Else
-                    oTracks = objApp.LibraryPlaylist.Search(result, iTunesLib.ITPlaylistSearchField.ITPlaylistSearchFieldAll)
+                    Select Case sSearch
+                        Case "search movies"
+                            oPlayList = getPlayList("Movies", objApp)
+                        Case "search tv"
+                            oPlayList = getPlayList("TV Shows", objApp)
+                        Case "search podcasts"
+                            oPlayList = getPlayList("Podcasts", objApp)
+                        Case Else
+                            oPlayList = objApp.LibraryPlaylist
+                    End Select
+                    oTracks = oPlayList.Search(result, iTunesLib.ITPlaylistSearchField.ITPlaylistSearchFieldAll)
                     If oTracks Is Nothing Then
                         Call callTimedDialog("Not found in iTunes", "daltavo could not find """ & result & """ in your iTunes library.", 4000, True)
                     Else
@@ -245,7 +261,7 @@ Partial Friend Class Mouse
             End If
 
             Select Case result
-                Case "music library", "radio library", "movie library", "tv library", "podcast library", "next track", "previous track", "fast forward", "rewind music", "resume music", "repeat music", "mute music", "unmute music", "play music", "pause music", "stop music", "quit music", "show player", "mini player", "music store", "search music", "spellsearch music", "search music store", "spellsearch music store", "search music playlist", "spellsearch music playlist"
+                Case "music library", "radio library", "movie library", "tv library", "podcast library", "next track", "previous track", "fast forward", "rewind music", "resume music", "repeat music", "mute music", "unmute music", "play music", "pause music", "stop music", "quit music", "show player", "mini player", "music store", "search music", "spellsearch music", "search music store", "spellsearch music store", "search music playlist", "spellsearch music playlist", "search movies", "search tv", "search podcasts", "create playlist", "spellcreate music playlist", "music volume"
                 Case Else
                     Return False
             End Select
@@ -260,9 +276,9 @@ Partial Friend Class Mouse
                 If biTunesRunning = False Then Return True
             End If
 
-            ' Search phrases are not counted, as the web searches are not, so that
-            ' resetGrammarDueToCounter does not turn the commands back on before the term.
-            If InStr(result, "search ") > 0 Then
+            ' Search, create and volume phrases are not counted, as the web searches are not, so
+            ' that resetGrammarDueToCounter does not turn the commands back on before the term.
+            If InStr(result, "search ") > 0 Or InStr(result, "create ") > 0 Or InStr(result, "volume") > 0 Then
                 itunesSearch = result
                 If Microsoft.VisualBasic.Left(result, 5) = "spell" Then Call itunesSpellSearchPart1() Else Call itunesSearchPart1()
                 Return True

@@ -1,7 +1,10 @@
 ' Stand-in for the iTunesLib COM library, the music player the program drives. The library is
-' the user's music folder (ITUNES_STANDIN_MUSIC if set, else the MyMusic folder): "Library"
-' holds every file, and each subfolder is a playlist of its files. Each call that plays, opens
-' or changes the player writes one line to standard error.
+' the user's music folder (ITUNES_STANDIN_MUSIC if set, else the MyMusic folder), whose tracks are
+' its files with an audio or video extension: "Library" holds every track, and the player's own
+' playlists "Music" its audio files, "Movies" its video files, "TV Shows" and "Podcasts" the
+' tracks of the subfolders of those names, "Radio" none. Each other subfolder is a playlist of
+' its tracks; created playlists are empty. Each call that plays, opens or changes the player
+' writes one line to standard error.
 Imports System.IO
 
 Namespace iTunesLib
@@ -25,19 +28,28 @@ Namespace iTunesLib
 		Private ReadOnly library As IITSource
 		Private current As IITTrack
 		Private bMute As Boolean
+		Private volume As Integer = 100
+		Private Shared ReadOnly audio() As String = {".mp3", ".m4a", ".m4b", ".m4p", ".aac", ".aif", ".aiff", ".wav"}
+		Private Shared ReadOnly video() As String = {".mp4", ".m4v", ".mov"}
 		Public ReadOnly BrowserWindow As New IITBrowserWindow
 
 		Public Sub New()
 			Dim folder As String = Environment.GetEnvironmentVariable("ITUNES_STANDIN_MUSIC")
 			If String.IsNullOrEmpty(folder) Then folder = Environment.GetFolderPath(Environment.SpecialFolder.MyMusic)
 			library = New IITSource("Library")
-			Dim all As New IITPlaylist(Me, "Library", folder, SearchOption.AllDirectories)
+			Dim tracks() As String = audio.Concat(video).ToArray()
+			Dim all As New IITPlaylist(Me, "Library", folder, SearchOption.AllDirectories, tracks)
 			library.Playlists.Add(all)
+			library.Playlists.Add(New IITPlaylist(Me, "Music", folder, SearchOption.AllDirectories, audio))
+			library.Playlists.Add(New IITPlaylist(Me, "Movies", folder, SearchOption.AllDirectories, video))
+			library.Playlists.Add(New IITPlaylist(Me, "TV Shows", Path.Combine(folder, "TV Shows"), SearchOption.AllDirectories, tracks))
+			library.Playlists.Add(New IITPlaylist(Me, "Podcasts", Path.Combine(folder, "Podcasts"), SearchOption.AllDirectories, tracks))
+			library.Playlists.Add(New IITPlaylist(Me, "Radio", Nothing, SearchOption.TopDirectoryOnly, tracks))
 			If Directory.Exists(folder) Then
 				Dim subs() As String = Directory.GetDirectories(folder)
 				Array.Sort(subs, StringComparer.OrdinalIgnoreCase)
 				For Each d As String In subs
-					library.Playlists.Add(New IITPlaylist(Me, Path.GetFileName(d), d, SearchOption.TopDirectoryOnly))
+					If library.Playlists.ItemByName(Path.GetFileName(d)) Is Nothing Then library.Playlists.Add(New IITPlaylist(Me, Path.GetFileName(d), d, SearchOption.TopDirectoryOnly, tracks))
 				Next
 			End If
 			Console.Error.WriteLine("iTunes: started, library " & folder & " (" & all.Tracks.Count & " files, " & (library.Playlists.Count - 1) & " playlists)")
@@ -71,6 +83,24 @@ Namespace iTunesLib
 				Say(If(value, "mute", "unmute"))
 			End Set
 		End Property
+
+		' 0 to 100, as the player takes it.
+		Public Property SoundVolume() As Integer
+			Get
+				Return volume
+			End Get
+			Set(ByVal value As Integer)
+				If value < 0 Or value > 100 Then Throw New ArgumentException("The volume is out of range.")
+				volume = value
+				Say("volume " & value)
+			End Set
+		End Property
+
+		Public Function CreatePlaylist(ByVal playlistName As String) As IITPlaylist
+			CreatePlaylist = New IITPlaylist(Me, playlistName, Nothing, SearchOption.TopDirectoryOnly, Nothing)
+			library.Playlists.Add(CreatePlaylist)
+			Say("created playlist " & playlistName)
+		End Function
 
 		Public Sub OpenURL(ByVal URL As String)
 			Say("open URL " & URL)
@@ -190,14 +220,15 @@ Namespace iTunesLib
 		Public ReadOnly Tracks As New IITCollection(Of IITTrack)(New List(Of IITTrack))
 		Private repeat As ITPlaylistRepeatMode
 
-		Friend Sub New(ByVal owner As iTunesApp, ByVal listName As String, ByVal folder As String, ByVal depth As SearchOption)
+		' The files of the folder with one of the extensions are its tracks.
+		Friend Sub New(ByVal owner As iTunesApp, ByVal listName As String, ByVal folder As String, ByVal depth As SearchOption, ByVal extensions() As String)
 			app = owner
 			Name = listName
 			If Not Directory.Exists(folder) Then Exit Sub
 			Dim files() As String = Directory.GetFiles(folder, "*", depth)
 			Array.Sort(files, StringComparer.OrdinalIgnoreCase)
 			For Each f As String In files
-				Tracks.Add(New IITTrack(app, Me, f))
+				If extensions.Contains(Path.GetExtension(f).ToLowerInvariant()) Then Tracks.Add(New IITTrack(app, Me, f))
 			Next
 		End Sub
 

@@ -1,13 +1,14 @@
 ''' <summary>
-''' Music by voice (checkiTunes) through the iTunes stand-in, over a music folder of two playlists:
-''' Jazz (blue, green) and Rock (one). The stand-in's lines are taken from standard error.
+''' Music by voice (checkiTunes) through the iTunes stand-in, over a music folder of two playlists,
+''' Jazz (blue, green and a cover picture) and Rock (one), a movie, a TV show and a podcast. The
+''' stand-in's lines are taken from standard error.
 ''' </summary>
 Public Class MusicTests
     Private Shared ReadOnly sMusic As String = MakeMusicFolder()
 
     Private Shared Function MakeMusicFolder() As String
         Dim sFolder As String = Path.Combine(Path.GetTempPath(), "daltavo-music-" & Path.GetRandomFileName())
-        For Each sFile As String In {"Jazz/blue.mp3", "Jazz/green.mp3", "Rock/one.mp3"}
+        For Each sFile As String In {"Jazz/blue.mp3", "Jazz/green.mp3", "Jazz/cover.jpg", "Rock/one.mp3", "space trip.m4v", "TV Shows/space station.m4v", "Podcasts/news.mp3"}
             Directory.CreateDirectory(Path.GetDirectoryName(Path.Combine(sFolder, sFile)))
             File.WriteAllText(Path.Combine(sFolder, sFile), "")
         Next
@@ -40,7 +41,7 @@ Public Class MusicTests
     Public Sub PlayMusicOpensThePlayerAndNextTrackPlaysTheNextFile()
         ' Quitting first also shows that the player is started again after "quit music".
         Dim asLines() As String = Hear("quit music", "play music", "next track")
-        Assert.Equal({"quit", "started, library " & sMusic & " (3 files, 2 playlists)", Track("Jazz/blue.mp3"), Track("Jazz/green.mp3")}, asLines.Skip(asLines.Length - 4))
+        Assert.Equal({"quit", "started, library " & sMusic & " (6 files, 7 playlists)", Track("Jazz/blue.mp3"), Track("Jazz/green.mp3")}, asLines.Skip(asLines.Length - 4))
         Assert.Empty(TestProgram.Errors)
     End Sub
 
@@ -71,6 +72,51 @@ Public Class MusicTests
         Assert.Empty(Hear("search music playlist", "blues"))
         Assert.Equal("Playlist not found", OnUi(Function() Forms.frmPopupTimedAndTerminate.Label3.Text))
         Assert.Contains("""blues""", OnUi(Function() Forms.frmPopupTimedAndTerminate.Label1.Text))
+        Assert.Empty(TestProgram.Errors)
+    End Sub
+
+    <Fact>
+    Public Sub MusicLibraryPlaysTheFirstAudioFileAndSearchMoviesTheMatchingVideo()
+        Hear("play music")
+        Assert.Equal({"show playlist Music", Track("Jazz/blue.mp3"), Track("space trip.m4v")}, Hear("music library", "search movies", "space"))
+        Assert.Empty(TestProgram.Errors)
+    End Sub
+
+    <Fact>
+    Public Sub SearchTvPlaysTheMatchInTheTvShowsFolder()
+        Hear("play music")
+        Assert.Equal({Track("TV Shows/space station.m4v")}, Hear("search tv", "space"))
+        Assert.Empty(TestProgram.Errors)
+    End Sub
+
+    <Fact>
+    Public Sub SearchPodcastsWithNoMatchingPodcastGivesTheMessage()
+        Hear("play music")
+        Assert.Empty(Hear("search podcasts", "blue"))
+        Assert.Equal("Not found in iTunes", OnUi(Function() Forms.frmPopupTimedAndTerminate.Label3.Text))
+        Assert.Contains("""blue""", OnUi(Function() Forms.frmPopupTimedAndTerminate.Label1.Text))
+        Assert.Empty(TestProgram.Errors)
+    End Sub
+
+    <Fact>
+    Public Sub CreatePlaylistMakesThePlaylistThatSearchMusicPlaylistFinds()
+        Hear("play music")
+        Assert.Equal({"created playlist road trip", "show playlist road trip"}, Hear("create playlist", "road trip", "search music playlist", "road trip"))
+        Assert.Empty(TestProgram.Errors)
+    End Sub
+
+    <Fact>
+    Public Sub SpellcreateMusicPlaylistMakesThePlaylistOfTheSpelledName()
+        Hear("play music")
+        Assert.Equal({"created playlist mix", "show playlist mix"}, Hear("spellcreate music playlist", "m i x", "search music playlist", "mix"))
+        Assert.Empty(TestProgram.Errors)
+    End Sub
+
+    <Fact>
+    Public Sub MusicVolumeSetsTheLevelSaidNext()
+        Hear("play music")
+        Assert.Equal({"volume 40"}, Hear("music volume", "40"))
+        Hear("music volume", "100")
         Assert.Empty(TestProgram.Errors)
     End Sub
 End Class
