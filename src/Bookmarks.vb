@@ -793,7 +793,12 @@ hand:
       myProcesses = Process.GetProcesses()
 
       For Each myProcess In myProcesses
-        oneProcess = myProcess.ProcessName.ToString()
+        Try
+          oneProcess = myProcess.ProcessName.ToString()
+        Catch ex As InvalidOperationException
+          ' The process ended after the list was taken: it is not running.
+          oneProcess = ""
+        End Try
         ' ProcessName has no ".exe" and the comparison is case-sensitive, so "firefox" must match
         ' exactly.
         If oneProcess = sProcess.ToString() Then

@@ -146,7 +146,8 @@ postToWeb_Error:
     End Function
 
     ''' <summary>
-    ''' Returns the recent posts body, or an empty string after logging any failure.
+    ''' Returns the server's answer body (the recent posts, or its error page), or an empty string
+    ''' after logging a failure to reach it.
     ''' </summary>
     Public Function deliciousAPI(ByVal sUser As String, ByVal sPassword As String) As String
 
@@ -156,7 +157,12 @@ postToWeb_Error:
         Try
             Dim serverurl As HttpWebRequest = CType(WebRequest.Create("https://api.del.icio.us/v1/posts/recent"), HttpWebRequest)
             serverurl.Credentials = New NetworkCredential(sUser, sPassword)
-            response = CType(serverurl.GetResponse, HttpWebResponse)
+            Try
+                response = CType(serverurl.GetResponse, HttpWebResponse)
+            Catch e As WebException When e.Response IsNot Nothing
+                ' The server answered with an error status: its answer's body is returned.
+                response = CType(e.Response, HttpWebResponse)
+            End Try
             resStream = New IO.StreamReader(response.GetResponseStream)
             deliciousAPI = resStream.ReadToEnd.ToString
         Catch e As Exception
@@ -164,8 +170,8 @@ postToWeb_Error:
 
             deliciousAPI = ""
         End Try
-        ' Runs whether or not the request failed; response stays Nothing when GetResponse threw,
-        ' so Close is skipped.
+        ' Runs whether or not the request failed; response stays Nothing when no answer came, so
+        ' Close is skipped.
         If Not response Is Nothing Then
             response.Close()
         End If

@@ -11,9 +11,14 @@ Public Class BookmarksTests
     Private oTab As TabPage
 
     Private Sub MakeBrowsers()
-        Directory.CreateDirectory(sHome & "/Favorites/News")
+        ' The Favorites folder is there, as on Windows (./run makes it).
         File.WriteAllText(sHome & "/Favorites/Weather Report.url", "[InternetShortcut]" & vbCrLf & "URL=http://www.example.org/weather" & vbCrLf)
+        Directory.CreateDirectory(sHome & "/Favorites/News")
         File.WriteAllText(sHome & "/Favorites/News/Daily News.url", "[InternetShortcut]" & vbCrLf & "URL=http://news.example.org/" & vbCrLf)
+        MakeFirefoxAndChrome()
+    End Sub
+
+    Private Sub MakeFirefoxAndChrome()
         Registry.LocalMachine.CreateSubKey("SOFTWARE\Classes\FirefoxHTML\DefaultIcon").SetValue("", "C:\Firefox\firefox.exe,1")
         Registry.LocalMachine.CreateSubKey("SOFTWARE\Clients\StartMenuInternet\FIREFOX.EXE\DefaultIcon").SetValue("", "C:\Firefox\firefox.exe,0")
         Registry.LocalMachine.CreateSubKey("Software\mozilla\Mozilla Firefox").SetValue("CurrentVersion", "3.6.13 (en-US)")
@@ -148,6 +153,50 @@ Public Class BookmarksTests
             CloseImport()
         End Try
         Assert.Equal("No items were found to import.", sMessage)
+        Assert.Empty(TestProgram.Errors)
+    End Sub
+
+    <Fact>
+    Public Sub BuildGivesNoErrorBoxWhileProcessesComeAndGo()
+        MakeBrowsers()
+        Dim oLoop As Process = Process.Start("sh", "-c ""while :; do /bin/true; done""")
+        OpenImport()
+        Try
+            OnUi(Sub()
+                     Forms.frmImport.ckFF.Checked = True
+                     For i As Integer = 1 To 5
+                         Forms.frmImport.Command2.PerformClick()
+                     Next
+                 End Sub)
+        Finally
+            oLoop.Kill()
+            CloseImport()
+        End Try
+        Assert.Empty(TestProgram.Errors)
+    End Sub
+
+    <Fact>
+    Public Sub ANewUsersVoiceSearchRunsWithNoErrorBox()
+        MakeFirefoxAndChrome()
+        Say("search bookmarks")
+        Say("recipes")
+        Assert.Contains(">Weather Recipes</a>", File.ReadAllText(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "/daltavo/bookmark_results.html"))
+        Assert.Empty(TestProgram.Errors)
+    End Sub
+
+    <Fact>
+    Public Sub AWrongDeliciousPasswordGivesTheCodesMessage()
+        OpenImport()
+        Try
+            WithDeliciousAccount(Sub() OnUi(Sub()
+                                                Forms.frmImport.ckDL.Checked = True
+                                                Forms.frmImport.txtDlUsername.Text = "i11reader" : Forms.frmImport.txtDlPassword.Text = "coffee"
+                                                Forms.frmImport.Command2.PerformClick()
+                                            End Sub))
+        Finally
+            CloseImport()
+        End Try
+        Assert.Equal("The Del.icio.us username and/or password you entered was not valid.", OnUi(Function() Forms.frmPopupTimedAndTerminate.Label3.Text))
         Assert.Empty(TestProgram.Errors)
     End Sub
 End Class
