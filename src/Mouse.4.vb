@@ -115,14 +115,14 @@ Partial Friend Class Mouse
     Public Sub showHideTabs()
         Try
 
-            For Each t As TabPage In tabStripBasic.TabPages
+            For Each t As TabPage In tabStripBasic.TabPages.Cast(Of TabPage).ToList()
                 If t.Name <> "tabBasic" And t.Name <> "tabBasicBasic" Then
                     tpc.Add(t)
                     tabStripBasic.TabPages.Remove(t)
                 End If
             Next
 
-            For Each t As TabPage In TabStrip1.TabPages
+            For Each t As TabPage In TabStrip1.TabPages.Cast(Of TabPage).ToList()
                 If t.Name <> "tabBasic" And t.Name <> "tabBasicBasic" Then
                     tpc.Add(t)
                     TabStrip1.TabPages.Remove(t)

@@ -498,8 +498,10 @@ onerror_betaExpiredDate:
 
     Function GetSpecialFolderLocation(ByVal folder_type As System.Environment.SpecialFolder) As String
         Try
-            ' Mono has no Favorites folder; Windows keeps it in the user's profile.
+            ' Mono has no Favorites or Startup folder; Windows keeps them in the user's profile,
+            ' where the Startup folder always exists.
             If folder_type = Environment.SpecialFolder.Favorites And Environment.GetFolderPath(folder_type) = "" Then Return Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) & "\Favorites"
+            If folder_type = Environment.SpecialFolder.Startup And Environment.GetFolderPath(folder_type) = "" Then Return System.IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Microsoft\Windows\Start Menu\Programs\Startup").FullName
             Return Environment.GetFolderPath(folder_type)
         Catch ex As Exception
             RuntimeError("daltavo Error", ex.Message + vbCrLf + "mMGSFL" + vbCrLf + "err", "", "", ex.StackTrace)

@@ -1225,6 +1225,12 @@ Module gaming
                     oBasicCommand.description = "get help"
                     lBasicCommands.Add(oBasicCommand)
 
+                    oBasicCommand = New cBasicCommand
+                    oBasicCommand.Name = "get webcam"
+                    oBasicCommand.command = "get webcam"
+                    oBasicCommand.description = "opens the chosen webcam or chat program"
+                    lBasicCommands.Add(oBasicCommand)
+
 
                     oBasicCommand = New cBasicCommand
                     oBasicCommand.Name = "go calculator"
@@ -2556,6 +2562,8 @@ Module gaming
                     ShellExecuteURL(0, Nothing, GetSpecialFolderLocation(Environment.SpecialFolder.Personal), Nothing, Nothing, 1)
                 Case "get help"
                     Mouse.mnuMenuHelp_Click()
+                Case "get webcam"
+                    ShellExecuteURL(0, Nothing, Mouse.sChatClient, Nothing, Nothing, 1)
                 Case "conceal tasty (daltavo)"
                     Mouse.Hide()
                 Case "display tasty (daltavo)"

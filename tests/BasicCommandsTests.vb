@@ -46,6 +46,46 @@ Public Class BasicCommandsTests
     End Sub
 
     <Fact>
+    Public Sub GetWebcamOpensTheChosenChatProgramAndNothingWhenNoneIsChosen()
+        TestProgram.Start()
+        Dim sChosen As String = OnUi(Function() MainWindow.sChatClient)
+        Try
+            OnUi(Sub() MainWindow.sChatClient = "/opt/i21/chat")
+            Assert.Contains("ShellExecute:  /opt/i21/chat", WinApiLines(Sub() Say("get webcam")))
+            ' "No webcam or chat program is selected"
+            OnUi(Sub() MainWindow.sChatClient = Nothing)
+            Say("get webcam")
+        Finally
+            OnUi(Sub() MainWindow.sChatClient = sChosen)
+        End Try
+        Assert.Empty(Errors)
+    End Sub
+
+    <Fact>
+    Public Sub ALeftHandedMouseIsKeptForTheNextStart()
+        Dim sKept As String = Environment.GetEnvironmentVariable("HOME") & "/.winapi-standin-swapped"
+        Dim oTab As TabPage = OnUi(Function() MainWindow.TabStrip1.SelectedTab)
+        Say("go options tab")
+        Capture(Sub() MainWindow.btnApplyNewSetting.PerformClick())
+        Try
+            Assert.True(File.Exists(sKept))
+            ' The next start sets the click button from the buttons the system keeps.
+            OnUi(Sub()
+                     gMouseClick = 0
+                     Utilities.SetApplyChangeButton()
+                 End Sub)
+            Assert.Equal({"cKS: mouse right down", "cKS: mouse right up"}, Heard("click"))
+        Finally
+            OnUi(Sub()
+                     MainWindow.btnApplyNewSetting.PerformClick()
+                     MainWindow.TabStrip1.SelectedTab = oTab
+                 End Sub)
+        End Try
+        Assert.False(File.Exists(sKept))
+        Assert.Empty(Errors)
+    End Sub
+
+    <Fact>
     Public Sub ContextMenuClicksTheOtherButtonAndOtherPhrasesAreLeftToTheCaller()
         Assert.Equal({"cKS: mouse right down", "cKS: mouse right up"}, Heard("context menu"))
         Dim iOld As Integer = OnUi(Function() gMouseClick)

@@ -1,6 +1,6 @@
 ''' <summary>
-''' The Options tab: voice commands of tabs on and off with their conflicts, the chat client, the
-''' social log-ins and the audio options.
+''' The Options tab: voice commands of tabs on and off with their conflicts and order, start with the
+''' computer, the chat client, the social log-ins and the audio options.
 ''' </summary>
 Public Class OptionsTests
     <Fact>
@@ -102,6 +102,41 @@ Public Class OptionsTests
         Assert.Equal("No custom WAV file was selected for Intro", OnUi(Function() Forms.frmPopupTimedAndTerminate.Label1.Text))
         Assert.Equal(sIntro, OnUi(Function() Utilities.readINI("Auglaize", "intellect", "x", 10)))
         OnUi(Sub() Forms.frmOptionsAudio.btnCancel.PerformClick())
+        Assert.Empty(TestProgram.Errors)
+    End Sub
+
+    <Fact>
+    Public Sub TheTabsKeepTheirOrderAfterTwoAreTurnedOffAndOn()
+        TestProgram.Start()
+        Dim lOrder As List(Of String) = OnUi(Function() MainWindow.TabStrip1.TabPages.Cast(Of TabPage).Select(Function(t) t.Text).ToList())
+        For Each bOn As Boolean In {False, True}
+            OnUi(Sub()
+                     Forms.frmTabOptionsControl.Show()
+                     Forms.frmTabOptionsControl.ckPlaces.Checked = bOn
+                     Forms.frmTabOptionsControl.ckMusic.Checked = bOn
+                     Forms.frmTabOptionsControl.cmdOK.PerformClick()
+                 End Sub)
+        Next
+        Assert.Equal(lOrder, OnUi(Function() MainWindow.TabStrip1.TabPages.Cast(Of TabPage).Select(Function(t) t.Text).ToList()))
+        Assert.Empty(TestProgram.Errors)
+    End Sub
+
+    <Fact>
+    Public Sub StartWithTheComputerPutsTheShortcutInTheStartupFolderAndTheNextStartShowsTheBoxTicked()
+        TestProgram.Start()
+        Dim sShortcut As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "/Microsoft/Windows/Start Menu/Programs/Startup/daltavo.lnk"
+        Dim oClick As Reflection.MethodInfo = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        OnUi(Sub() oClick.Invoke(MainWindow.ckAutoStart, {EventArgs.Empty}))
+        Assert.True(File.Exists(sShortcut))
+        ' The next start: the main window's Load ticks the box from the shortcut (the chat list it
+        ' fills is emptied first).
+        OnUi(Sub()
+                 MainWindow.cboChatList.Items.Clear()
+                 GetType(daltavo.Mouse).GetMethod("Mouse_Load", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainWindow, {MainWindow, EventArgs.Empty})
+             End Sub)
+        Assert.Equal(CheckState.Checked, OnUi(Function() MainWindow.ckAutoStart.CheckState))
+        OnUi(Sub() oClick.Invoke(MainWindow.ckAutoStart, {EventArgs.Empty}))
+        Assert.False(File.Exists(sShortcut))
         Assert.Empty(TestProgram.Errors)
     End Sub
 

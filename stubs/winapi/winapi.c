@@ -434,19 +434,33 @@ int GetSystemDefaultLCID(void)
 
 /* ---- user32: there are no Windows windows here, so window calls give neutral answers ---- */
 
-static int swapped;
+/* Windows keeps swapped mouse buttons for the user across runs; here the file
+ * ~/.winapi-standin-swapped exists while they are swapped. */
+static char *swap_file(char *path, size_t n)
+{
+	snprintf(path, n, "%s/.winapi-standin-swapped", S(getenv("HOME")));
+	return path;
+}
 
 int GetSystemMetrics(int index)
 {
-	return index == 23 ? swapped : 0; /* SM_SWAPBUTTON */
+	char path[PATH_MAX];
+
+	return index == 23 && access(swap_file(path, sizeof path), F_OK) == 0; /* SM_SWAPBUTTON */
 }
 
 int SwapMouseButton(int swap)
 {
-	int before = swapped;
+	char path[PATH_MAX];
+	int before = GetSystemMetrics(23);
+	FILE *f;
 
 	report("SwapMouseButton: %d\n", swap);
-	swapped = swap != 0;
+	swap_file(path, sizeof path);
+	if (!swap)
+		unlink(path);
+	else if ((f = fopen(path, "w")))
+		fclose(f);
 	return before;
 }
 
