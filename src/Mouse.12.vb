@@ -7,9 +7,10 @@ Partial Friend Class Mouse
     ''' <summary>
     ''' Handles three actions, "CreateProfile", "ChangeProfile" and "TrainProfile"; any other
     ''' sAction does nothing. For CreateProfile, profile is the base name and gains the recognizer
-    ''' suffix; for the other two it names an existing profile passed to getProfileRef.
+    ''' suffix; for the other two it names an existing profile passed to getProfileRef. Returns
+    ''' True when CreateProfile refuses a name that is already taken.
     ''' </summary>
-    Sub profileTraining(ByRef sAction As String, Optional ByRef profile As String = "")
+    Function profileTraining(ByRef sAction As String, Optional ByRef profile As String = "") As Boolean
         Dim recoProfile As New SpObjectToken
         ' Index into profileTokens for the duplicate check, starting at 0.
         Dim tokenID As Short = 0
@@ -93,7 +94,7 @@ Partial Friend Class Mouse
                             ' This exit comes before the engine is shut down, so a rejected name
                             ' leaves the running engine, the registry and the stored default
                             ' untouched.
-                            Exit Sub
+                            Return True
                         End If
                         tokenID = tokenID + 1
                     Next loop_Profile
@@ -492,7 +493,7 @@ Partial Friend Class Mouse
                     Call RuntimeError("daltavo Error", ex.Message & vbNewLine & "FmouPT-TP" & vbNewLine & "err", "", "", ex.StackTrace, "", False)
                 End Try
         End Select
-    End Sub
+    End Function
 #End Region
 #End Region
 End Class

@@ -44,7 +44,7 @@
 		Me.MinimizeBox = False
 		Me.Name = "frmPopupTimedAndTerminate"
 		Me.Label3.BackColor = System.Drawing.Color.Transparent
-		Me.Label3.Size = New System.Drawing.Size(345, 21)
+		Me.Label3.Size = New System.Drawing.Size(345, 33)
 		Me.Label3.Location = New System.Drawing.Point(8, 8)
 		Me.Label3.TabIndex = 2
 		Me.Label3.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -53,8 +53,8 @@
 		Me.Label3.AutoSize = False
 		Me.Label3.Name = "Label3"
 		Me.Label1.BackColor = System.Drawing.Color.Transparent
-		Me.Label1.Size = New System.Drawing.Size(345, 73)
-		Me.Label1.Location = New System.Drawing.Point(8, 36)
+		Me.Label1.Size = New System.Drawing.Size(345, 65)
+		Me.Label1.Location = New System.Drawing.Point(8, 44)
 		Me.Label1.TabIndex = 1
 		Me.Label1.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Label1.TextAlign = System.Drawing.ContentAlignment.TopLeft

@@ -21,7 +21,8 @@ Friend Class frmProfileCreateNewProfile
 				Exit Sub
 			End If
 
-			Mouse.profileTraining("CreateProfile", sProfile)
+			' A taken name keeps the form open as well.
+			If Mouse.profileTraining("CreateProfile", sProfile) Then Exit Sub
 
 			' Main opens this form on every start while [Ohio] First is "x"; any other value lets
 			' the next start go the normal way.

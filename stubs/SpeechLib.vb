@@ -1,8 +1,9 @@
 ' Stand-in for SpeechLib, the SAPI 5 speech recognition COM library. There is no speech engine:
 ' a phrase is "spoken" by typing it as one line on standard input (or by calling
 ' SpInProcRecoContext.Hear). A line that matches a phrase of an active rule of a loaded SAPI XML
-' grammar is recognized; while dictation is active any other line is taken as said; anything else
-' is a false recognition. Voice profiles persist in ApplicationData/SpeechLibStandIn/profiles.txt.
+' grammar is recognized; while dictation is active any other line is taken as said, its spoken
+' punctuation words as their marks; anything else is a false recognition, and the third in a row
+' asks for training. Voice profiles persist in ApplicationData/SpeechLibStandIn/profiles.txt.
 Imports System.IO
 Imports System.Threading
 Imports System.Xml
@@ -382,6 +383,11 @@ Namespace SpeechLib
 		Private ReadOnly owner As ISpeechRecognizer
 		Private ReadOnly grammars As New List(Of SpeechRecoGrammar)
 		Private interests As SpeechRecoEvents = SpeechRecoEvents.SREAllEvents And Not SpeechRecoEvents.SREAudioLevel
+		' Phrases in a row that no active rule matched; at three the engine asks for training.
+		Private misses As Integer
+
+		' SAPI's dictation writes these spoken words as their marks, against the word before.
+		Private Shared ReadOnly Marks As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {{"period", "."}, {"comma", ","}, {"colon", ":"}, {"semicolon", ";"}}
 
 		Public Sub New()
 			Me.New(New SpInprocRecognizer)
@@ -441,20 +447,34 @@ Namespace SpeechLib
 				phrase = g.Match(said)
 				If phrase IsNot Nothing Then Exit For
 			Next
-			If phrase Is Nothing AndAlso grammars.Exists(Function(g) g.DictationActive) Then phrase = said
+			If phrase Is Nothing AndAlso grammars.Exists(Function(g) g.DictationActive) Then phrase = Dictated(said)
 			If phrase IsNot Nothing Then
+				misses = 0
 				Console.Error.WriteLine("SpeechLib: heard '" & phrase & "'")
 				If (interests And SpeechRecoEvents.SRERecognition) <> 0 Then RaiseEvent Recognition(1, 0, SpeechRecognitionType.SRTStandard, New SpeechRecoResult(phrase))
 			Else
 				Console.Error.WriteLine("SpeechLib: not recognized '" & said & "'")
 				If (interests And SpeechRecoEvents.SREFalseRecognition) <> 0 Then RaiseEvent FalseRecognition(1, 0, New SpeechRecoResult(said))
+				misses += 1
+				If misses = 3 Then
+					misses = 0
+					Console.Error.WriteLine("SpeechLib: three phrases not recognized, asking for UserTraining")
+					If (interests And SpeechRecoEvents.SRERequestUI) <> 0 Then RaiseEvent RequestUI(1, 0, "UserTraining")
+				End If
 			End If
 		End Sub
 
-		' SAPI's engine asks for training or microphone set-up when it hears poorly; here a caller asks.
-		Public Sub AskForUI(ByVal UIType As String)
-			If (interests And SpeechRecoEvents.SRERequestUI) <> 0 Then RaiseEvent RequestUI(1, 0, UIType)
-		End Sub
+		Private Shared Function Dictated(ByVal said As String) As String
+			Dim text As String = ""
+			For Each word As String In said.Split(" "c)
+				If Marks.ContainsKey(word) Then
+					text &= Marks(word)
+				Else
+					text &= If(text = "", "", " ") & word
+				End If
+			Next
+			Return text
+		End Function
 	End Class
 
 	Public Interface ISpeechRecoResult

@@ -136,6 +136,8 @@ Public Class ApiTests
         Assert.DoesNotContain("apitest delete", OnUi(Function() MainWindow.lboxApis.Items.Cast(Of String).ToArray()))
         Say("start apitest delete")
         Assert.False(OnUi(Function() bUsingAPI))
+        ' A recognized phrase last: three unrecognized ones in a row, across tests, bring up the quality alert.
+        Say("go basic tab")
     End Sub
 
     ''' <summary>Fills in the open z_frmAPINew: a website, the pattern xxx, gaming-style.</summary>

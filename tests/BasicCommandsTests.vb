@@ -89,4 +89,14 @@ Public Class BasicCommandsTests
             Say("stop dictating")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub SpokenPunctuationWordsAreTypedAsTheirMarks()
+        Try
+            Say("begin dictating")
+            Assert.Equal("Shift W E L L , Space W E Space M E T . Space", Typed("well comma we met period"))
+        Finally
+            Say("stop dictating")
+        End Try
+    End Sub
 End Class

@@ -46,6 +46,8 @@ Public Class CustomCommandTests
         Assert.DoesNotContain("shop.example.org", WinApiLines(Sub() Say("i5 open shop")))
         Assert.DoesNotContain("i5 open shop", File.ReadAllText(CustomFile))
         DeleteCommand("i5 open blog")
+        ' A recognized phrase last: three unrecognized ones in a row, across tests, bring up the quality alert.
+        Say("go basic tab")
         OnUi(Sub() MainWindow.TabStrip1.SelectedIndex = iTab)
         Assert.Empty(TestProgram.Errors)
     End Sub

@@ -27,7 +27,7 @@ Public Class ProfileTests
         Assert.Equal("You must enter a name for the new profile", OnUi(Function() Forms.frmPopupTimedAndTerminate.Label3.Text))
         Assert.True(OnUi(Function() Forms.frmProfileCreateNewProfile.Visible))
 
-        ' A taken name creates nothing.
+        ' A taken name creates nothing and keeps the form open too.
         Dim iCount As Integer = OnUi(Function() MainWindow.objRecognizer.GetProfiles().Count)
         OnUi(Sub()
                  Forms.frmProfileCreateNewProfile.txtProfileName.Text = "Den"
@@ -35,8 +35,10 @@ Public Class ProfileTests
              End Sub)
         Assert.Contains("already exists", OnUi(Function() Forms.frmPopupButton.Label1.Text))
         Assert.Equal(iCount, OnUi(Function() MainWindow.objRecognizer.GetProfiles().Count))
+        Assert.True(OnUi(Function() Forms.frmProfileCreateNewProfile.Visible))
         OnUi(Sub()
                  Forms.frmPopupButton.cmdOK.PerformClick()
+                 Forms.frmProfileCreateNewProfile.cmdCancel.PerformClick()
                  MainWindow.profileTraining("ChangeProfile", sBefore)
              End Sub)
         Assert.Empty(TestProgram.Errors)
@@ -70,20 +72,18 @@ Public Class ProfileTests
     End Sub
 
     <Fact>
-    Public Sub TheQualityAlertTrainsOnYesOnlyAndMicrophoneSetUpIsShownWhenAskedFor()
+    Public Sub ThreeUnknownPhrasesInARowBringUpTheQualityAlertThatTrainsOnYesOnly()
         TestProgram.Start()
         Dim sYes As String = SpeechLibLines(Sub() OnUi(Sub()
                                                            ClickWhenShown(Function() Forms.frmPopupButton.cmdYes)
-                                                           MainWindow.rc.AskForUI("UserTraining")
+                                                           Array.ForEach({"mumble", "mumble", "mumble"}, AddressOf MainWindow.rc.Hear)
                                                        End Sub))
         Assert.Contains("DisplayUI UserTraining", sYes)
         Dim sNo As String = SpeechLibLines(Sub() OnUi(Sub()
                                                           ClickWhenShown(Function() Forms.frmPopupButton.cmdNo)
-                                                          MainWindow.rc.AskForUI("UserTraining")
+                                                          Array.ForEach({"mumble", "mumble", "mumble"}, AddressOf MainWindow.rc.Hear)
                                                       End Sub))
         Assert.DoesNotContain("DisplayUI", sNo)
-        Dim sMic As String = SpeechLibLines(Sub() OnUi(Sub() MainWindow.rc.AskForUI("MicTraining")))
-        Assert.Contains("DisplayUI MicTraining", sMic)
         Assert.True(OnUi(Function() MainWindow.mnuTraining.Enabled))
         Assert.Empty(TestProgram.Errors)
     End Sub

@@ -16,9 +16,9 @@ Public Class VoiceTests
 
     <Fact>
     Public Sub AWebPhraseOpensItsUrlAndShowsWhatWasHeard()
+        Assert.DoesNotContain("ShellExecute", WinApiLines(Sub() Say("blah blah")))
         Assert.Contains("ShellExecute:  https://www.weather.gov/", WinApiLines(Sub() Say("go weather")))
         Assert.Equal("I Heard: go weather", OnUi(Function() MainWindow.lblFeedback.Text))
-        Assert.DoesNotContain("ShellExecute", WinApiLines(Sub() Say("blah blah")))
         Assert.Empty(Errors)
     End Sub
 
@@ -27,6 +27,8 @@ Public Class VoiceTests
         Say("search google")
         Assert.Contains("https://www.google.com/search?q=cheap+flights+paris", WinApiLines(Sub() Say("cheap flights paris")))
         Assert.DoesNotContain("ShellExecute", WinApiLines(Sub() Say("cheap flights paris")))
+        ' A recognized phrase last: three unrecognized ones in a row, across tests, bring up the quality alert.
+        Say("go basic tab")
     End Sub
 
     <Fact>
@@ -68,6 +70,8 @@ Public Class VoiceTests
         Say("pizza")
         OnUi(Sub() RemoveHandler MainWindow.rc.FalseRecognition, oHandler)
         Assert.True(bFalse)
+        ' A recognized phrase last: three unrecognized ones in a row, across tests, bring up the quality alert.
+        Say("go basic tab")
         OnUi(Sub() writeINI("Lobuteha", "location", sOld))
     End Sub
 
