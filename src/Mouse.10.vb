@@ -395,9 +395,8 @@ Private Sub rc_RequestUI(ByVal StreamNumber As Integer, ByVal StreamPosition As 
 
             If bFacebook Then item = lstViewLogin.Items.Add("login to facebook")
             If bMySpace Then item = lstViewLogin.Items.Add("login to myspace")
-            ' The login list is disabled when neither login is available. This method never
-            ' enables it again.
-            If Not bMySpace And Not bFacebook Then lstViewLogin.Enabled = False
+            ' The login list is disabled when neither login is available.
+            lstViewLogin.Enabled = bMySpace Or bFacebook
 
 
         Catch excep As Exception

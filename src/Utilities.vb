@@ -1134,7 +1134,7 @@ onerror_betaExpiredDate:
                     Case Else
                         ' Change to %xx hex representation.
                         URLEncode = Left(URLEncode, lLen - 1) & "%" &
-                            Hex(ascVal) & Mid(URLEncode, lLen + 1)
+                            Right("0" & Hex(ascVal), 2) & Mid(URLEncode, lLen + 1)
                 End Select
 
                 lLen = lLen - 1

@@ -10,8 +10,8 @@ Friend Class frmAPIListCommands
 	Inherits System.Windows.Forms.Form
 	
 	''' <summary>
-	''' This is True between New Speech Command and a successful Save. While it is set, Save creates
-	''' new c and P elements instead of editing the focused one.
+	''' This is True between New Speech Command and a successful Save or a command chosen from the
+	''' list. While it is set, Save creates new c and P elements instead of editing the focused one.
 	''' </summary>
 	Private bNewCommand As Boolean
     Private sRun As String
@@ -641,6 +641,8 @@ err:
 	Private Sub lstViewAPI_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lstViewAPI.Click
 
         Dim position As Integer
+        ' Choosing a command ends a new command that Save refused.
+        bNewCommand = False
         ' This needs at least one selected item. The row index must line up with
         ' lAPICommandsInListBox, which the list was filled from.
         position = lstViewAPI.SelectedItems(0).Index

@@ -13,6 +13,8 @@ Friend Class frmLocalSearchSettings
 	Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
 		Try
 			Dim sLocation As String = Trim(txtLocation.Text)
+			' An empty field saves the "no location" value.
+			If sLocation = "" Then sLocation = "x"
 			' Writes the INI and updates the location label of the main window.
 			Mouse.giveLocationFeedback(sLocation)
 			Me.Close()

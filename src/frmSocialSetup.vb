@@ -23,6 +23,7 @@ Friend Class frmSocialSetup
 				Utilities.writeINI("bismuth", "a", oCrypt.EncryptMessage(txtBeboUser.Text))
 				Utilities.writeINI("bismuth", "b", oCrypt.EncryptMessage(txtBeboPassword.Text))
 			End If
+			Mouse.loadSocialList()
 			Me.Close()
 		Catch ex As Exception
 			RuntimeError("daltavo Error", ex.Message & vbCrLf & "fSS_CS_C" & vbCrLf & "err", "", "", ex.StackTrace, "", False)

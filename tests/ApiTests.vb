@@ -82,11 +82,20 @@ Public Class ApiTests
                      .txtParam.Text = "dogs"
                      .btnSave.PerformClick()
                      Assert.Equal("Speech Command already used", Forms.frmPopupTimedAndTerminate.Label3.Text)
+                     ' A command chosen from the list afterwards is edited, not added.
+                     Forms.frmPopupTimedAndTerminate.cmdOK.PerformClick()
+                     .lstViewAPI.FindItemWithText("find apitest").Selected = True
+                     .lstViewAPI.FocusedItem = .lstViewAPI.SelectedItems(0)
+                     Raise(.lstViewAPI, "OnClick")
+                     .txtParam.Text = "birds"
+                     .btnSave.PerformClick()
+                     Assert.Equal("Command Saved", Forms.frmPopupTimedAndTerminate.Label3.Text)
                      .Close()
                  End With
                  Forms.frmPopupTimedAndTerminate.Close()
              End Sub)
         Assert.DoesNotContain("dogs", File.ReadAllText(sCommands))
+        Assert.Contains("param=""birds"" d=""search"" num-params=""1"">find apitest</c>", File.ReadAllText(sCommands))
 
         ' Edited from the main window's command list: the same phrase, a new value.
         OnUi(Sub()

@@ -123,7 +123,7 @@ Public Class LicenceTests
         Dim iErrors As Integer = TestProgram.Errors.Count
         OnUi(Sub() Utilities.RuntimeError("daltavo Error", "bad input file" & vbCrLf & "test"))
         Assert.Equal(iBefore + 1, Directory.GetFiles(sReports).Length)
-        Assert.Contains("bad input file", File.ReadAllText(Directory.GetFiles(sReports).OrderBy(Function(f) File.GetLastWriteTime(f)).Last()))
+        Assert.Contains("bad input file" & vbCrLf & "test", File.ReadAllText(Directory.GetFiles(sReports).OrderBy(Function(f) File.GetLastWriteTime(f)).Last()))
         SyncLock TestProgram.Errors
             TestProgram.Errors.RemoveRange(iErrors, TestProgram.Errors.Count - iErrors)
         End SyncLock

@@ -77,6 +77,8 @@ Public Class OptionsTests
                  Forms.frmSocialSetup.cmdSave.PerformClick()
              End Sub)
         Assert.True(OnUi(Function() MainWindow.Visible))
+        Assert.Contains("login to facebook", OnUi(Function() MainWindow.lstViewLogin.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()))
+        Assert.True(OnUi(Function() MainWindow.lstViewLogin.Enabled))
         Assert.Contains("facebook.html", WinApiLines(Sub() Say("login to facebook")))
         Dim sPage As String = File.ReadAllText(OnUi(Function() dataFilesLoc) & "\facebook.html")
         Assert.Contains("value=""i1213@example.org""", sPage)

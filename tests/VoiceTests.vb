@@ -52,7 +52,12 @@ Public Class VoiceTests
     <Fact>
     Public Sub ALocalSearchWithoutALocationShowsTheSettingsAndListensForCommandsAgain()
         Dim sOld As String = OnUi(Function() readINI("Lobuteha", "location", "abc", 150))
-        OnUi(Sub() writeINI("Lobuteha", "location", "x"))
+        OnUi(Sub()
+                 Forms.frmLocalSearchSettings.Show()
+                 Forms.frmLocalSearchSettings.txtLocation.Text = ""
+                 Forms.frmLocalSearchSettings.cmdSave.PerformClick()
+             End Sub)
+        Assert.Equal("x", OnUi(Function() readINI("Lobuteha", "location", "abc", 150)))
         Say("search local")
         Dim sLines As String = WinApiLines(Sub() OnUi(Sub()
                                                           AnswerDialog(Sub() Forms.frmPopupTimedAndTerminate.cmdOK.PerformClick())
