@@ -248,7 +248,14 @@ L1:
             Windows.Forms.Application.DoEvents()
             frmBrowserMessage.Tag = ""
             frmBrowserMessage.WebBrowser1.DocumentText = sSendMessage
-            frmBrowserMessage.Show()
+            ' On a first run the main window shows only after the profile wizard. Under Mono, closing
+            ' the message before then leaves the main window's browser without a web engine, and the
+            ' error that follows leaves the main window disabled; so the message waits for it.
+            If readINI("Ohio", "First", "abc", 3) = "x" Then
+                AddHandler Mouse.Shown, Sub() frmBrowserMessage.Show()
+            Else
+                frmBrowserMessage.Show()
+            End If
             Windows.Forms.Application.DoEvents()
         End If
     End Sub

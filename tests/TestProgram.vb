@@ -1,12 +1,17 @@
 Imports System.Threading
 ''' <summary>
 ''' Starts the program once for the whole test run, through its own Sub Main, on a UI thread of its
-''' own (a second start: the first-run wizard is done), and runs each test's steps on that thread,
-''' where the program's default form instances live. An error box that RuntimeError opens is
-''' recorded in Errors and closed, so that no test waits on it.
+''' own (a second start: the first-run wizard is done, unless FirstRun is set), and runs each test's
+''' steps on that thread, where the program's default form instances live. An error box that
+''' RuntimeError opens is recorded in Errors and closed, so that no test waits on it.
 ''' </summary>
 Module TestProgram
     Public ReadOnly Errors As New List(Of String)
+    ''' <summary>
+    ''' Starts as a first run: [Ohio] First stays as the data folder has it, and Start waits for
+    ''' Main's message loop, since the main window shows only after the profile wizard.
+    ''' </summary>
+    Public FirstRun As Boolean
     Private oUiThread As Thread
     Private oInvoker As Control
     Private ReadOnly oReady As New ManualResetEvent(False)
@@ -41,7 +46,7 @@ Module TestProgram
         End SyncLock
         oReady.WaitOne()
         Dim dtUntil As Date = Now.AddSeconds(60)
-        Do Until OnUi(Function() MainWindow.Visible And Not Application.OpenForms.OfType(Of daltavo.frmProgressBar2).Any()) Or Now > dtUntil
+        Do Until OnUi(Function() (MainWindow.Visible Or (FirstRun And Application.MessageLoop)) And Not Application.OpenForms.OfType(Of daltavo.frmProgressBar2).Any()) Or Now > dtUntil
             Thread.Sleep(200)
         Loop
     End Sub
@@ -53,13 +58,13 @@ Module TestProgram
         AddHandler oWatch.Tick, AddressOf CloseErrorBoxes
         oWatch.Start()
         dataFilesLoc = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\daltavo"
-        Utilities.writeINI("Ohio", "First", "1")
+        If Not FirstRun Then Utilities.writeINI("Ohio", "First", "1")
         oReady.Set()
         Utilities.Main()
     End Sub
 
     ''' <summary>Ends the program's message loop, so that Main returns before the runner exits.</summary>
-    Private Sub EndProgram(ByVal sender As Object, ByVal e As EventArgs)
+    Friend Sub EndProgram(ByVal sender As Object, ByVal e As EventArgs)
         ' The tray icon goes first: under Mono its finalizer fails once the display is closed.
         oInvoker.Invoke(Sub() MainWindow.NotifyIcon1.Dispose())
         oInvoker.BeginInvoke(New Action(AddressOf Application.ExitThread))
