@@ -117,9 +117,11 @@ Module MoreUtilities
                     End If
                 Next
             Next
-            ' The custom file is saved even when nothing was renamed. The dialog appears only when
-            ' at least one command was renamed.
+            ' The custom file is saved even when nothing was renamed, and copied to the Documents
+            ' copy that reSynchCustomGrammar restores it from. The dialog appears only when at least
+            ' one command was renamed.
             custCmds.Save(dataFilesLoc & "\commands_customfree.xml")
+            saveCustomCommandsFile()
             custCmds = Nothing
             vaCmds = Nothing
             If sRenamedCommands <> "" Then

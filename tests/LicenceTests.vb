@@ -113,19 +113,28 @@ Public Class LicenceTests
         TestProgram.Start()
         Dim sCommands As String = OnUi(Function() dataFilesLoc & "/commands.xml")
         Dim sCustom As String = OnUi(Function() dataFilesLoc & "/commands_customfree.xml")
+        Dim sDocsCustom As String = OnUi(Function() strMyDocsDir & "/commands_customfree.xml")
+        Dim sGrammar As String = OnUi(Function() dataFilesLoc & sGrammarFile)
         Dim sSavedCommands As String = File.ReadAllText(sCommands), sSavedCustom As String = File.ReadAllText(sCustom)
+        Dim sSavedDocsCustom As String = File.ReadAllText(sDocsCustom), sSavedGrammar As String = File.ReadAllText(sGrammar)
         Try
+            ' As at a start: the store and its Documents copy, the update, then the resynch.
             File.WriteAllText(sCustom, sSavedCustom.Replace("</cset>", "<c d=""i19 clash"" u=""http://mine.example.org/"">i19 clash</c></cset>"))
+            File.Copy(sCustom, sDocsCustom, True)
             Dim sServed As String = sSavedCommands.Replace("</cset>", "<c>" & EncryptXML("i19 clash") & "</c></cset>")
             File.WriteAllText(Path.Combine(sStandIn, "update.xml"),
                 "<update day=""1"" month=""2"" year=""2030"" count=""1""><item action=""updatefile""><f name=""commands.xml"">" & Convert.ToBase64String(Text.Encoding.UTF8.GetBytes(sServed)) & "</f></item></update>")
             Dim sShown As String = DialogDuring(Of daltavo.frmVcConflicts)(Sub() Updater.runUpdater(), Function(d) d.lblMsg.Text)
+            OnUi(Sub() Utilities.reSynchCustomGrammar())
             Assert.Contains("i19 clash is now => 'my i19 clash'", sShown)
             Assert.Contains("<c d=""my i19 clash"" u=""http://mine.example.org/"">my i19 clash</c>", File.ReadAllText(sCustom))
+            Assert.Contains("<c d=""my i19 clash"" u=""http://mine.example.org/"">my i19 clash</c>", File.ReadAllText(sDocsCustom))
         Finally
             File.Delete(Path.Combine(sStandIn, "update.xml"))
             File.WriteAllText(sCommands, sSavedCommands)
             File.WriteAllText(sCustom, sSavedCustom)
+            File.WriteAllText(sDocsCustom, sSavedDocsCustom)
+            File.WriteAllText(sGrammar, sSavedGrammar)
             OnUi(Sub() Load.loadCommands())
         End Try
     End Sub
