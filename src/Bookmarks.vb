@@ -425,19 +425,19 @@ Module Bookmarks
         If InStr(LCase(foundFile), "desktop.ini") = 0 Then
 
           ' The buffer holds 1000 characters, so longer URLs are truncated. When the file has no
-          ' URL key, "abc" is returned.
+          ' URL key, an empty string is returned, and the file is no shortcut to list.
           Buffer = Space(1000)
           x = Len(Buffer)
 
-          y = GetPrivateProfileString("InternetShortcut", "URL", "abc", Buffer, x, foundFile)
+          y = GetPrivateProfileString("InternetShortcut", "URL", "", Buffer, x, foundFile)
 
           value = stripNull(Buffer)
 
 
           ' InStr gives a position, so any non-zero match in the title or the URL counts, ignoring
           ' case. An empty phrase matches every non-empty title. When isSearch is False, every
-          ' file is kept.
-          If InStr(LCase(tempfilename), LCase(result)) Or InStr(LCase(value), LCase(result)) Or Not isSearch Then
+          ' shortcut is kept.
+          If value <> "" And (InStr(LCase(tempfilename), LCase(result)) Or InStr(LCase(value), LCase(result)) Or Not isSearch) Then
 
             oBookmark = New cBookmark
 
@@ -479,6 +479,8 @@ Module Bookmarks
     Dim j As Short
     Dim strLine As String
     Dim fwmain As String
+    Dim sqlc As SQLiteConnection
+    Dim rdr As SQLiteDataReader
 
     On Error GoTo hand
 
@@ -507,7 +509,7 @@ Module Bookmarks
       Next dirName
 
 
-      Dim dt As New DataTable, sqlc As SQLiteConnection, sqlda As SQLiteDataAdapter, rdr As SQLiteDataReader
+      Dim dt As New DataTable, sqlda As SQLiteDataAdapter
       ' Only rows of type 1 are read, and URLs starting with "place:" are excluded.
       fwformat1 = "select moz_bookmarks.title,moz_places.url from moz_bookmarks inner join moz_places on moz_places.id=moz_bookmarks.fk where moz_bookmarks.type='1' " + " and substr(moz_places.url,1,6) <> 'place:'"
 
@@ -595,6 +597,9 @@ hand:
       callTimedDialog("daltavo Cannot Access FireFox", "To include FireFox in your search results, close FireFox and try again", 5000, True)
 
     End If
+    If rdr IsNot Nothing Then rdr.Close()
+    If sqlc IsNot Nothing Then sqlc.Close()
+    FileClose(1)
 
   End Sub
 
