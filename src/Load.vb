@@ -58,10 +58,9 @@ Module Load
             ' blank while lVoiceCommandList keeps its previous entries.
             xmlDoc.Load(dataFilesLoc & "\commands.xml")
             Dim xmlList As XmlNodeList = xmlDoc.GetElementsByTagName("c")
-            ' Returning here skips the Clear below and the whole custom command load, so both
-            ' global lists keep whatever they held before.
-            If xmlList.Count = 0 Then Exit Sub
-            lVoiceCommandList.Clear()
+            ' With no command elements the Clear is skipped, so lVoiceCommandList keeps whatever
+            ' it held before; the custom command load below still runs.
+            If xmlList.Count > 0 Then lVoiceCommandList.Clear()
             For Each xmlNode As XmlNode In xmlList
                 Dim el As XmlElement = CType(xmlNode, XmlElement)
                 Dim webCommandType As Object = decryptXML(el.GetAttribute("c2"))
