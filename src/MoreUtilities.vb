@@ -232,7 +232,7 @@ Module MoreUtilities
             Dim x6newElement As Xml.XmlElement
             Dim sName As String
             xnodes = xdocIn.GetElementsByTagName("RULE")
-            For Each myNode As Xml.XmlNode In xnodes   'strip all rule values 
+            For Each myNode As Xml.XmlNode In xnodes.Cast(Of Xml.XmlNode)().ToList()   'strip all rule values 
                 Dim el As Xml.XmlElement
                 el = CType(myNode, Xml.XmlElement)
                 sName = el.GetAttribute("NAME")
@@ -272,8 +272,9 @@ Module MoreUtilities
             Dim buf(2048) As Byte
             Dim cs As CryptoStream = New CryptoStream(ms, cst, CryptoStreamMode.Read)
             Dim r As Integer = cs.Read(buf, 0, buf.Length)
-            Dim xmlString As String = cs.Read(buf, 0, buf.Length)
+            Dim xmlString As String = Encoding.ASCII.GetString(buf, 0, r)
             MsgBox(xmlString)
+            nonXmlDecryption_old = xmlString
         Catch ex As Exception
             Call RuntimeError("daltavo Error", ex.Message & vbCrLf & "mMU_NXDO" & vbCrLf & "err", "", "", ex.StackTrace, "", False)
         End Try
@@ -645,83 +646,86 @@ Module MoreUtilities
         ' *               Otherwise user could inadvertently include run -> notepad
         ' ***************************************************
         Try
-            ' testPath gets everything up to and including the first extension found, checked in
-            ' this order. For example "c:\tools\run.exe -x" gives "c:\tools\run.exe". If no
-            ' extension is found, testPath keeps whatever the caller passed in. IndexOf is
-            ' case-sensitive, so ".EXE" is not found.
-            If sPath.IndexOf(".exe") <> -1 Then
-                testPath = sPath.Substring(0, sPath.IndexOf(".exe") + 4)
-            ElseIf sPath.IndexOf(".bat") <> -1 Then
-                testPath = sPath.Substring(0, sPath.IndexOf(".bat") + 4)
-            ElseIf sPath.IndexOf(".ahk") <> -1 Then
-                testPath = sPath.Substring(0, sPath.IndexOf(".ahk") + 4)
-            ElseIf sPath.IndexOf(".vbs") <> -1 Then
-                testPath = sPath.Substring(0, sPath.IndexOf(".vbs") + 4)
-            ElseIf sPath.IndexOf(".pl") <> -1 Then
-                testPath = sPath.Substring(0, sPath.IndexOf(".pl") + 3)
-            ElseIf sPath.IndexOf(".py") <> -1 Then
-                testPath = sPath.Substring(0, sPath.IndexOf(".py") + 3)
-            ElseIf sPath.IndexOf(".doc") <> -1 Then
-                testPath = sPath.Substring(0, sPath.IndexOf(".doc") + 4)
-            ElseIf sPath.IndexOf(".xls") <> -1 Then
-                testPath = sPath.Substring(0, sPath.IndexOf(".xls") + 4)
+            ' testPath gets everything up to and including the first extension found, in any case,
+            ' checked in this order. For example "c:\tools\run.exe -x" gives "c:\tools\run.exe".
+            ' If no extension is found, testPath keeps whatever the caller passed in.
+            Dim sLowPath As String = LCase(sPath)
+            If sLowPath.IndexOf(".exe") <> -1 Then
+                testPath = sPath.Substring(0, sLowPath.IndexOf(".exe") + 4)
+            ElseIf sLowPath.IndexOf(".bat") <> -1 Then
+                testPath = sPath.Substring(0, sLowPath.IndexOf(".bat") + 4)
+            ElseIf sLowPath.IndexOf(".ahk") <> -1 Then
+                testPath = sPath.Substring(0, sLowPath.IndexOf(".ahk") + 4)
+            ElseIf sLowPath.IndexOf(".vbs") <> -1 Then
+                testPath = sPath.Substring(0, sLowPath.IndexOf(".vbs") + 4)
+            ElseIf sLowPath.IndexOf(".pl") <> -1 Then
+                testPath = sPath.Substring(0, sLowPath.IndexOf(".pl") + 3)
+            ElseIf sLowPath.IndexOf(".py") <> -1 Then
+                testPath = sPath.Substring(0, sLowPath.IndexOf(".py") + 3)
+            ElseIf sLowPath.IndexOf(".docx") <> -1 Then
+                testPath = sPath.Substring(0, sLowPath.IndexOf(".docx") + 5)
+            ElseIf sLowPath.IndexOf(".doc") <> -1 Then
+                testPath = sPath.Substring(0, sLowPath.IndexOf(".doc") + 4)
+            ElseIf sLowPath.IndexOf(".xlsx") <> -1 Then
+                testPath = sPath.Substring(0, sLowPath.IndexOf(".xlsx") + 5)
+            ElseIf sLowPath.IndexOf(".xls") <> -1 Then
+                testPath = sPath.Substring(0, sLowPath.IndexOf(".xls") + 4)
             End If
             Dim lPattern As String
-            lPattern = ".exe[^ ]"           'look for exe followed by a non-space character
+            lPattern = "\.exe[^ ]"           'look for exe followed by a non-space character
             ' Match results always report Success, so the first match of any pattern returns True,
-            ' meaning the path is rejected. The '.' in each pattern is unescaped and matches any
-            ' character, and matching is case-sensitive. For example "c:\a.exe" and "c:\a.exe
-            ' notes" return False, while "c:\a.exe,notepad" returns True because a comma follows
-            ' exe.
+            ' meaning the path is rejected. Matching is case-sensitive. For example "c:\a.exe" and
+            ' "c:\a.exe notes" return False, while "c:\a.exe,notepad" returns True because a comma
+            ' follows exe.
             For Each m As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(sPath, lPattern)
                 If m.Success Then
                     parseFileNameForIllegalPath = True
                     Exit Function
                 End If
             Next
-            lPattern = ".bat[^ ]"           'look for bat followed by a non-space character
+            lPattern = "\.bat[^ ]"           'look for bat followed by a non-space character
             For Each m As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(sPath, lPattern)
                 If m.Success Then
                     parseFileNameForIllegalPath = True
                     Exit Function
                 End If
             Next
-            lPattern = ".ahk[^ ]"           'look for ahk followed by a non-space character
+            lPattern = "\.ahk[^ ]"           'look for ahk followed by a non-space character
             For Each m As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(sPath, lPattern)
                 If m.Success Then
                     parseFileNameForIllegalPath = True
                     Exit Function
                 End If
             Next
-            lPattern = ".vbs[^ ]"           'look for vbs followed by a non-space character
+            lPattern = "\.vbs[^ ]"           'look for vbs followed by a non-space character
             For Each m As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(sPath, lPattern)
                 If m.Success Then
                     parseFileNameForIllegalPath = True
                     Exit Function
                 End If
             Next
-            lPattern = ".pl[^ ]"           'look for pl followed by a non-space character
+            lPattern = "\.pl[^ ]"           'look for pl followed by a non-space character
             For Each m As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(sPath, lPattern)
                 If m.Success Then
                     parseFileNameForIllegalPath = True
                     Exit Function
                 End If
             Next
-            lPattern = ".py[^ ]"           'look for py followed by a non-space character
+            lPattern = "\.py[^ ]"           'look for py followed by a non-space character
             For Each m As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(sPath, lPattern)
                 If m.Success Then
                     parseFileNameForIllegalPath = True
                     Exit Function
                 End If
             Next
-            lPattern = ".doc[^ ]"           'look for doc followed by a non-space character
+            lPattern = "\.doc(?>x?)[^ ]"           'look for doc or docx followed by a non-space character
             For Each m As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(sPath, lPattern)
                 If m.Success Then
                     parseFileNameForIllegalPath = True
                     Exit Function
                 End If
             Next
-            lPattern = ".xls[^ ]"           'look for xls followed by a non-space character
+            lPattern = "\.xls(?>x?)[^ ]"           'look for xls or xlsx followed by a non-space character
             For Each m As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(sPath, lPattern)
                 If m.Success Then
                     parseFileNameForIllegalPath = True

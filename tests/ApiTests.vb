@@ -34,6 +34,13 @@ Public Class ApiTests
         Assert.False(OnUi(Function() bUsingAPI))
         Assert.Equal(OnUi(Function() sGrammarFile), OnUi(Function() MainWindow.sCurrentlyLoadedGrammar))
         DeleteProfile("apitest create")
+
+        ' A program whose name holds "pl" and a letter is no bad path.
+        Dim sPlayer As String = Path.Combine(Path.GetTempPath(), "mplayer.exe")
+        File.WriteAllText(sPlayer, "")
+        CreateProfile("apitest player", False, sPlayer & " xxx")
+        Assert.Contains("name=""apitest player""", File.ReadAllText(dataFilesAPI & "/api.xml"))
+        DeleteProfile("apitest player")
         Assert.Equal(iErrors, TestProgram.Errors.Count)
     End Sub
 
@@ -149,14 +156,15 @@ Public Class ApiTests
         Say("go basic tab")
     End Sub
 
-    ''' <summary>Fills in the open z_frmAPINew: a website, the pattern xxx, gaming-style.</summary>
-    Private Shared Sub FillIn(ByVal sName As String, ByVal bDictation As Boolean)
+    ''' <summary>Fills in the open z_frmAPINew: a website (or the program given), the pattern xxx, gaming-style.</summary>
+    Private Shared Sub FillIn(ByVal sName As String, ByVal bDictation As Boolean, Optional ByVal sProgram As String = Nothing)
         With Forms.z_frmAPINew
             .txtName.Text = sName
             .txtDescription.Text = "test profile"
             .txtVoiceCommand.Text = "start " & sName
-            .optRunURL.Checked = True
-            .txtWebsite.Text = sUrl
+            .optRunURL.Checked = sProgram Is Nothing
+            .optRunProgram.Checked = sProgram IsNot Nothing
+            .txtWebsite.Text = If(sProgram, sUrl)
             .txtReplacementPattern.Text = "xxx"
             .OptModeGame.Checked = True
             .txtQuitCommand.Text = "stop " & sName
@@ -166,10 +174,10 @@ Public Class ApiTests
     End Sub
 
     ''' <summary>Saves a profile through Add API; the form reloads the grammar and closes itself.</summary>
-    Private Shared Sub CreateProfile(ByVal sName As String, ByVal bDictation As Boolean)
+    Private Shared Sub CreateProfile(ByVal sName As String, ByVal bDictation As Boolean, Optional ByVal sProgram As String = Nothing)
         OnUi(Sub()
                  MainWindow.cmdAPIAdd.PerformClick()
-                 FillIn(sName, bDictation)
+                 FillIn(sName, bDictation, sProgram)
                  Forms.z_frmAPINew.cmdSave.PerformClick()
              End Sub)
         Dim dtUntil As Date = Now.AddSeconds(15)
