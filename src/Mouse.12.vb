@@ -21,6 +21,7 @@ Partial Friend Class Mouse
 
         Select Case sAction
             Case "CreateProfile"
+                Dim sBaseProfile As String = profile
                 Try
                     ' The recognizer description picks the suffix, and since profile is ByRef the
                     ' caller's variable gets it too. Example: "Home" on the v6.1 recognizer
@@ -56,6 +57,7 @@ Partial Friend Class Mouse
                         Application.DoEvents()
                         bEngineStatus = controlEngine("startListening", "")
 
+                        profile = sBaseProfile
                         ' Same mapping as above; keep the two lists in step or a name created on
                         ' this retry path gets a different suffix.
                         Select Case CStr((objRecognizer.Recognizer).GetDescription())
