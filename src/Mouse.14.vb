@@ -32,6 +32,7 @@ Partial Friend Class Mouse
                     hSearch = Utilities.FindFirstFile(sPath, wfd)
 
                     If Not hSearch = -1 Then
+                        Utilities.FindClose(hSearch)
                         Utilities.ShellExecuteURL(0, vbNullString, daltavo.Load.oCustomCommand.url, vbNullString, vbNullString, 1)
                     Else
                         ' With no match, a path containing a backslash or starting with "/" runs as a program;

@@ -322,6 +322,7 @@ Module Utilities
     ''' ANSI.
     ''' </summary>
     Public Declare Function FindFirstFile Lib "kernel32" Alias "FindFirstFileA" (ByVal lpFileName As String, ByRef lpFindFileData As WIN32_FIND_DATA) As Integer
+    Public Declare Function FindClose Lib "kernel32" (ByVal hFindFile As Integer) As Integer
     Public Declare Function SHGetPathFromIDListA Lib "shell32.dll" (ByVal pidl As Integer, ByVal pszBuffer As String) As Integer
     Public Declare Function SHBrowseForFolderA Lib "shell32.dll" (ByRef lpBrowseInfo As BrowseInfo) As Integer
     Public Declare Sub GlobalMemoryStatus Lib "kernel32" (ByRef lpBuffer As MEMORYSTATUS)

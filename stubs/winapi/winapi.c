@@ -318,7 +318,8 @@ static void filetime(uint32_t ft[2], struct timespec t)
 }
 
 /* The first entry matching the pattern (wildcards in the last component, any case), or -1.
- * There is no FindNextFile/FindClose in the code, so the handle carries no state. */
+ * There is no FindNextFile in the code, so the handle carries no state and FindClose has
+ * nothing to free. */
 int FindFirstFileA(const char *pattern, WIN32_FIND_DATAA *fd)
 {
 	char path[PATH_MAX], dir[PATH_MAX], full[PATH_MAX * 2], *slash, *pat;
@@ -355,6 +356,11 @@ int FindFirstFileA(const char *pattern, WIN32_FIND_DATAA *fd)
 	if (d)
 		closedir(d);
 	return -1;
+}
+
+int FindClose(int h)
+{
+	return 1;
 }
 
 /* Runs the program named first on the command line, if it exists; > 31 means started. */
