@@ -124,6 +124,7 @@ Partial Friend Class Mouse
             l = GetSystemMetrics(23)
 
             If l = 0 Then
+                glngSuccess = WritePrivateProfileString("Mouse", "LeftRightHand", "Left", dataFilesLoc & "\mouse.ini")
                 gMouseClick = 2
                 ' SwapMouseButton changes the buttons for the whole system, not just this program.
                 ' The swap and gMouseClick are set before the label and picture, so a missing
@@ -205,7 +206,9 @@ Partial Friend Class Mouse
     Private Sub cmdAddChat_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAddChat.Click
         Try
             CommonDialog1Open.InitialDirectory = strProgramFilesDir
-            CommonDialog1Open.ShowDialog()
+            If CommonDialog1Open.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
+                Exit Sub
+            End If
             ' The same chosen path is stored under both Webcam keys and also shown in the combo
             ' box.
             writeINI("Webcam", "Webcam", CStr(CommonDialog1Open.FileName))

@@ -7,7 +7,7 @@ Public Class frmOptionsAudio
 
     ''' <summary>
     ''' Checking the custom option first also shows the path label through its CheckedChanged
-    ''' handler. The label then takes the dialog's FileName, and that text is what Save stores as
+    ''' handler. A chosen file's name then goes to the label, and that text is what Save stores as
     ''' the custom path.
     ''' </summary>
     Private Sub btnBrowseBeep_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowseBeep.Click
@@ -15,8 +15,9 @@ Public Class frmOptionsAudio
         Mouse.CommonDialog1Open.Title = "Select A WAV File"
         Mouse.CommonDialog1Open.Filter = "Sounds (*.wav)|*.wav"
         Mouse.CommonDialog1Open.DefaultExt = ".wav"
-        Mouse.CommonDialog1Open.ShowDialog()
-        lblBeep.Text = Mouse.CommonDialog1Open.FileName
+        If Mouse.CommonDialog1Open.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            lblBeep.Text = Mouse.CommonDialog1Open.FileName
+        End If
     End Sub
 
     ''' <summary>
@@ -27,8 +28,9 @@ Public Class frmOptionsAudio
         Mouse.CommonDialog1Open.Title = "Select A WAV File"
         Mouse.CommonDialog1Open.Filter = "Sounds (*.wav)|*.wav"
         Mouse.CommonDialog1Open.DefaultExt = ".wav"
-        Mouse.CommonDialog1Open.ShowDialog()
-        lblIntro.Text = Mouse.CommonDialog1Open.FileName
+        If Mouse.CommonDialog1Open.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            lblIntro.Text = Mouse.CommonDialog1Open.FileName
+        End If
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click

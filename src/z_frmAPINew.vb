@@ -553,8 +553,9 @@ SAC:
     Private Sub cmdBrowse_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowse.Click
         CommonDialog1Open.Title = "Find and select the program that the custom command will open"
         CommonDialog1Open.InitialDirectory = strProgramFilesDir
-        CommonDialog1Open.ShowDialog()
-        txtWebsite.Text = CommonDialog1Open.FileName
+        If CommonDialog1Open.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            txtWebsite.Text = CommonDialog1Open.FileName
+        End If
     End Sub
 
     Private Sub optRunURL_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optRunURL.CheckedChanged
