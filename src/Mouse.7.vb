@@ -11,7 +11,7 @@ Partial Friend Class Mouse
             Dim key As Short
             Dim sInputStr As String
             Dim nLen As Integer
-            HelpProvider1.HelpNamespace = "\daltavo_r1.chm"
+            HelpProvider1.HelpNamespace = My.Application.Info.DirectoryPath & "\daltavo_r1.chm"
             ' An empty value or "x" means no location has been saved.
             Dim sLocation As String = readINI("Lobuteha", "location", "abc", 150)
             If sLocation <> "" And sLocation <> "x" Then
