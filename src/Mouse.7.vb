@@ -13,7 +13,7 @@ Partial Friend Class Mouse
             Dim nLen As Integer
             HelpProvider1.HelpNamespace = My.Application.Info.DirectoryPath & "\daltavo_r1.chm"
             ' An empty value or "x" means no location has been saved.
-            Dim sLocation As String = readINI("Lobuteha", "location", "abc", 150)
+            Dim sLocation As String = readINI("Lobuteha", "location", "", 150)
             If sLocation <> "" And sLocation <> "x" Then
                 lblLocation.Text = "Current location: " & sLocation
             Else

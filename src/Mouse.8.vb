@@ -260,7 +260,7 @@ Partial Friend Class Mouse
 							
 							' An empty location or "x" counts as no location. The pending search
 							' is then dropped and the settings screen is shown instead of a url.
-							sZypLocation = readINI("Lobuteha", "location", "abc", 150)
+							sZypLocation = readINI("Lobuteha", "location", "", 150)
 							If sZypLocation <> "" And sZypLocation <> "x" Then
 								Grammar.DictationSetState(SpeechLib.SpeechRuleState.SGDSInactive)
 								Grammar.CmdSetRuleIdState(0, SpeechLib.SpeechRuleState.SGDSActive)
@@ -337,7 +337,7 @@ Partial Friend Class Mouse
 									daltavo.Load.oVoiceCommandSearch.pattern = oVoiceCommand.pattern
 									daltavo.Load.oVoiceCommandSearch.commandType = oVoiceCommand.commandType
 									daltavo.Load.oVoiceCommandSearch.pattern2 = oVoiceCommand.pattern2
-									daltavo.Load.oVoiceCommandSearch.pattern3 = oVoiceCommand.pattern2
+									daltavo.Load.oVoiceCommandSearch.pattern3 = oVoiceCommand.pattern3
 									daltavo.Load.oVoiceCommandSearch.pattern4 = oVoiceCommand.pattern4
 									daltavo.Load.oVoiceCommandSearch.searchType = oVoiceCommand.searchType
 									daltavo.Load.oVoiceCommandSearch.formAction = oVoiceCommand.formAction

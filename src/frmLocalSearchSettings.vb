@@ -5,7 +5,7 @@ Friend Class frmLocalSearchSettings
 	Inherits System.Windows.Forms.Form
 	
 	Private Sub frmLocalSearchSettings_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-		Dim sLocation As String = readINI("Lobuteha", "location", "abc", 150)
+		Dim sLocation As String = readINI("Lobuteha", "location", "", 150)
 		' An empty value or "x" means no location has been saved, as in Mouse_Load.
 		If sLocation <> "" And sLocation <> "x" Then txtLocation.Text = sLocation
 	End Sub
