@@ -226,7 +226,7 @@ Partial Friend Class Mouse
 
     End Sub
 
-    Public Sub ButtonClick(Optional ByVal Button As Integer = 0)
+    Public Sub ButtonClick(Optional ByVal Button As Integer = 1)
         Try
             ' Down is sent before up. Swapping them would release a button that was never pressed.
             ButtonDown(Button)
@@ -236,7 +236,7 @@ Partial Friend Class Mouse
         End Try
     End Sub
 
-    Public Sub ButtonDblClick(Optional ByVal Button As Integer = 0)
+    Public Sub ButtonDblClick(Optional ByVal Button As Integer = 1)
         Try
             ' A double click is two full down/up pairs sent back to back with no pause between
             ' them.
@@ -518,7 +518,7 @@ Partial Friend Class Mouse
             ' strPath may be a full command line, so it is cut just after the first ".exe". For
             ' "C:\a\chat.exe" -x, InStr gives 11, Left keeps 14 characters up to and including
             ' "exe", and the leading quote is then dropped to leave C:\a\chat.exe.
-            index = InStr(strPath, ".exe")
+            index = InStr(strPath, ".exe", CompareMethod.Text)
             newstr = Microsoft.VisualBasic.Left(strPath, index + 3)
             ' Only a leading quote is removed. The trailing quote of a quoted path falls after
             ' ".exe" and is already cut off by Left.
