@@ -142,14 +142,14 @@ Module PrintCommandsFunctions
                 Case ""
                     tux = tux & ""
                 Case Else
-                    tux = tux & "The Default Application Used To Populate API Commands For This Profile is '" & selectedApi.defaultApplication & "'<br/>"
+                    tux = tux & "The Default Application Used To Populate API Commands For This Profile is '" & System.Security.SecurityElement.Escape(selectedApi.defaultApplication) & "'<br/>"
             End Select
 
             Select Case sParam
                 Case "0"
                     tux = tux & "The value for the API command is appended to the end of the program path or website URL<br/>"
                 Case "1"
-                    tux = tux & "The value for the API command replaces the pattern '" & sPattern & "' embedded in the program path or website URL<br/>"
+                    tux = tux & "The value for the API command replaces the pattern '" & System.Security.SecurityElement.Escape(sPattern) & "' embedded in the program path or website URL<br/>"
             End Select
 
             tempRow = doc.CreateElement("tr")
@@ -158,8 +158,7 @@ Module PrintCommandsFunctions
             tempCol1.SetAttribute("WIDTH", "100%")
             tempCol1.SetAttribute("colspan", "6")
             ' tux is set as markup so its <br/> tags become line breaks. The pattern and
-            ' default-application text are inserted into that markup, so it must stay well-formed
-            ' XML. If it isn't, InnerXml throws and nothing is saved or opened.
+            ' default-application text are escaped before they go into that markup.
             tempCol1.InnerXml = tux
             tempRow.AppendChild(tempCol1)
             html.AppendChild(tempRow)
@@ -187,9 +186,8 @@ Module PrintCommandsFunctions
             tempCol1 = doc.CreateElement("td")
             tempCol1.SetAttribute("WIDTH", "15%")
             tempCol1.SetAttribute("style", "color:Green;font-weight:bold;")
-            ' InnerXml parses the start command as markup. The gaming page sets the same value
-            ' with InnerText instead.
-            tempCol1.InnerXml = sStartVoiceCommand
+            ' InnerText escapes the start command, as the gaming page does for the same value.
+            tempCol1.InnerText = sStartVoiceCommand
 
             tempCol2 = doc.CreateElement("td")
             tempCol2.SetAttribute("WIDTH", "15%")
@@ -237,7 +235,7 @@ Module PrintCommandsFunctions
                 tempCol1 = doc.CreateElement("td")
                 tempCol1.SetAttribute("WIDTH", "15%")
                 tempCol1.SetAttribute("style", "color:Red;font-weight:bold;")
-                tempCol1.InnerXml = sQuitVoiceCommand
+                tempCol1.InnerText = sQuitVoiceCommand
 
                 tempCol2 = doc.CreateElement("td")
                 tempCol2.SetAttribute("WIDTH", "15%")

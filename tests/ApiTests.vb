@@ -1,11 +1,11 @@
 ''' <summary>
 ''' API profiles: created through the main window's Add API button and z_frmAPINew, given commands
 ''' in frmAPIListCommands, run by voice through Api.checkAPI, deleted through frmPopupDeleteProfile.
-''' Every profile points at http://127.0.0.1/search?q=xxx with the dummy string xxx.
+''' Every profile points at http://127.0.0.1/search?q=xxx&hl=en with the dummy string xxx.
 ''' </summary>
 Public Class ApiTests
     Implements IDisposable
-    Private Const sUrl As String = "http://127.0.0.1/search?q=xxx"
+    Private Const sUrl As String = "http://127.0.0.1/search?q=xxx&hl=en"
     Private ReadOnly oTab As TabPage
 
     ''' <summary>The API tab's buttons work while it is shown; the tab shown before comes back after.</summary>
