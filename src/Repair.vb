@@ -104,6 +104,7 @@ Module Repair
     Private Const sCustomCommandsRight As String = "</cset>"
 
     Private sDate As String 'global variable holding a timestamp
+    Private aggregated As Boolean 'set once aggregateCustomCommands has built arAggCC and saved it
 
     Private Sub initialize()
         Try
@@ -212,7 +213,8 @@ Module Repair
     ''' <summary>
     ''' The order matters. initialize sets the paths and the install type. repairFiles cleans the
     ''' files before they are parsed. aggregateCustomCommands fills arAggCC, which
-    ''' synchronizeCustomCommands then reads. An exception stops every later step.
+    ''' synchronizeCustomCommands then reads; when it could not, neither that nor the copy runs. An
+    ''' exception stops every later step.
     ''' </summary>
     Public Sub repairDaltavo()
         Try
@@ -224,18 +226,20 @@ Module Repair
 
             aggregateCustomCommands()
 
-            synchronizeCustomCommands()
+            If aggregated Then
+                synchronizeCustomCommands()
 
-            ' Copies the merged data-directory file over the one in myDocs, so both hold the same
-            ' commands.
-            FileCopy(dataFilesDir & "\" & cCust, myDocsDir & "\" & cCust)
+                ' Copies the merged data-directory file over the one in myDocs, so both hold the
+                ' same commands.
+                FileCopy(dataFilesDir & "\" & cCust, myDocsDir & "\" & cCust)
+            End If
         Catch ex As Exception
             Utilities.RuntimeError("daltavo Error", ex.Message & vbNewLine & "mRepRt" & vbNewLine & "err", "", "", ex.StackTrace, "", False)
         End Try
     End Sub
 
     ''' <summary>
-    ''' The result is True once the shell call returns without an exception. After an exception it
+    ''' The result is True when the shell call returns 0. After an exception it
     ''' keeps the default False.
     ''' </summary>
     Public Function CopyFolder(ByVal sFrom As String, ByVal sTo As String) As Boolean
@@ -248,10 +252,9 @@ Module Repair
 
             ' Only wFunc, pFrom and pTo are set, so fFlags is 0 and hwnd is 0.
             tSHFO.wFunc = FO_COPY
-            tSHFO.pFrom = sFrom
-            tSHFO.pTo = sTo
-            SHFileOperation(tSHFO)
-            lRet = True
+            tSHFO.pFrom = sFrom & vbNullChar & vbNullChar
+            tSHFO.pTo = sTo & vbNullChar & vbNullChar
+            lRet = (SHFileOperation(tSHFO) = 0)
             CopyFolder = lRet
         Catch ex As Exception
             Utilities.RuntimeError("daltavo Error", ex.Message & vbNewLine & "mRepCF" & vbNewLine & "err", "", "", ex.StackTrace, "", False)
@@ -278,8 +281,9 @@ Module Repair
             sLine = ""
 
             Do Until EOF(1)
-                Input(1, sInput)
+                sInput = LineInput(1)
                 sLine = sLine & sInput
+                If Not EOF(1) Then sLine = sLine & vbCrLf
             Loop
 
             FileClose(1)
@@ -287,15 +291,15 @@ Module Repair
             'remove carriage return line feeds
             If InStr(sLine, vbCr) <> 0 Then
                 bWrite = True
-                Replace(sLine, vbCr, "")
+                sLine = Replace(sLine, vbCr, "")
             End If
             If InStr(sLine, vbLf) <> 0 Then
                 bWrite = True
-                Replace(sLine, vbLf, "")
+                sLine = Replace(sLine, vbLf, "")
             End If
             If InStr(sLine, vbCrLf) <> 0 Then
                 bWrite = True
-                Replace(sLine, vbCrLf, "")
+                sLine = Replace(sLine, vbCrLf, "")
             End If
 
             'get rid of everything before the start of the file
@@ -332,9 +336,11 @@ Module Repair
             FileOpen(1, dataFilesDir & "\" & cComm, OpenMode.Input)
 
             sLine = ""
+            bWrite = False
             Do Until EOF(1)
-                Input(1, sInput)
+                sInput = LineInput(1)
                 sLine = sLine & sInput
+                If Not EOF(1) Then sLine = sLine & vbCrLf
             Loop
 
             FileClose(1)
@@ -342,15 +348,15 @@ Module Repair
             'remove carriage return line feeds
             If InStr(sLine, vbCr) <> 0 Then
                 bWrite = True
-                Replace(sLine, vbCr, "")
+                sLine = Replace(sLine, vbCr, "")
             End If
             If InStr(sLine, vbLf) <> 0 Then
                 bWrite = True
-                Replace(sLine, vbLf, "")
+                sLine = Replace(sLine, vbLf, "")
             End If
             If InStr(sLine, vbCrLf) <> 0 Then
                 bWrite = True
-                Replace(sLine, vbCrLf, "")
+                sLine = Replace(sLine, vbCrLf, "")
             End If
 
             'get rid of everything before the start of the commands file
@@ -385,9 +391,11 @@ Module Repair
             FileOpen(1, dataFilesDir & "\" & cCust, OpenMode.Input)
 
             sLine = ""
+            bWrite = False
             Do Until EOF(1)
-                Input(1, sInput)
+                sInput = LineInput(1)
                 sLine = sLine & sInput
+                If Not EOF(1) Then sLine = sLine & vbCrLf
             Loop
 
             FileClose(1)
@@ -395,15 +403,15 @@ Module Repair
             'remove carriage return line feeds
             If InStr(sLine, vbCr) <> 0 Then
                 bWrite = True
-                Replace(sLine, vbCr, "")
+                sLine = Replace(sLine, vbCr, "")
             End If
             If InStr(sLine, vbLf) <> 0 Then
                 bWrite = True
-                Replace(sLine, vbLf, "")
+                sLine = Replace(sLine, vbLf, "")
             End If
             If InStr(sLine, vbCrLf) <> 0 Then
                 bWrite = True
-                Replace(sLine, vbCrLf, "")
+                sLine = Replace(sLine, vbCrLf, "")
             End If
 
             'get rid of everything before the start of the custom commands file
@@ -441,6 +449,7 @@ Module Repair
     End Sub
     Private Sub aggregateCustomCommands()
         Try
+            aggregated = False
             'step 1
             'read/load the custom data file in the data directory
             Dim ind As Short
@@ -526,6 +535,7 @@ Module Repair
                 End If
             Next
             xmlDoc.Save(dataFilesDir & "\" & cCust)
+            aggregated = True
 
             'write custom commands to myDocs
             If installVersion = "beta" And Dir$(myDocsDir, FileAttribute.Directory) = "" Then

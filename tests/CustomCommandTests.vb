@@ -108,10 +108,18 @@ Public Class CustomCommandTests
         TestProgram.Start()
         Dim xdoc As New XmlDocument
         xdoc.Load(GrammarFile)
-        For Each sPhrase As String In {"i5 repair fixed", "i5 repair dropped"}
+        For Each sPhrase As String In {"i5 repair fixed", "i5 repair dropped", "i5 repair comma"}
             xdoc.SelectSingleNode("//RULE[@NAME='x6']/L").AppendChild(xdoc.CreateElement("P")).InnerText = sPhrase
         Next
         xdoc.Save(GrammarFile)
+        ' A command whose address holds a comma keeps it through the repair.
+        Dim xcust As New XmlDocument
+        xcust.Load(CustomFile)
+        Dim xComma As XmlElement = xcust.DocumentElement.AppendChild(xcust.CreateElement("c"))
+        xComma.InnerText = "i5 repair comma"
+        xComma.SetAttribute("u", "http://comma.example.org/?q=1,2")
+        xComma.SetAttribute("d", "i5 repair comma")
+        xcust.Save(CustomFile)
         WithDialog(Sub() Repair.repairDaltavo(), Function() Forms.frmRepairResolution,
                    Sub()
                        WithDialog(Sub()
@@ -131,7 +139,9 @@ Public Class CustomCommandTests
                    End Sub)
         Assert.Contains("u=""http://fixed.example.org/i5"" d=""i5 repair fixed""", File.ReadAllText(CustomFile))
         Assert.DoesNotContain("i5 repair dropped", File.ReadAllText(GrammarFile))
+        Assert.Contains("u=""http://comma.example.org/?q=1,2""", File.ReadAllText(CustomFile))
         OnUi(Sub() Utilities.deleteCommand("i5 repair fixed"))
+        OnUi(Sub() Utilities.deleteCommand("i5 repair comma"))
         Assert.Empty(TestProgram.Errors)
     End Sub
 
