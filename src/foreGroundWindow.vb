@@ -14,9 +14,9 @@ Module foreGroundWindow
     Private Declare Function SetWindowPos Lib "user32" (ByVal hwnd As Integer, ByVal hWndInsertAfter As Integer, ByVal x As Integer, ByVal y As Integer, _
                                   ByVal cx As Integer, ByVal cy As Integer, ByVal wFlags As Integer) As Integer
 
-    Private Declare Function SetActiveWindow Lib "user32.dll" (ByVal hwnd As Long) As Long
-    Private Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Long) As Long
-    Private Declare Function BringWindowToTop Lib "user32" (ByVal hwnd As Long) As Long
+    Private Declare Function SetActiveWindow Lib "user32.dll" (ByVal hwnd As Integer) As Integer
+    Private Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Integer) As Integer
+    Private Declare Function BringWindowToTop Lib "user32" (ByVal hwnd As Integer) As Integer
     ''' <summary>
     ''' Returns the SetWindowPos result, which is nonzero on success, or 0 if the call failed or an
     ''' exception was reported. Only the topmost case also activates the window.

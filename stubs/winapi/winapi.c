@@ -492,17 +492,17 @@ int SetWindowPos(int hwnd, int after, int x, int y, int cx, int cy, int flags)
 	return 1;
 }
 
-long long SetActiveWindow(long long hwnd)
+int SetActiveWindow(int hwnd)
 {
 	return 0;
 }
 
-long long SetForegroundWindow(long long hwnd)
+int SetForegroundWindow(int hwnd)
 {
 	return 1;
 }
 
-long long BringWindowToTop(long long hwnd)
+int BringWindowToTop(int hwnd)
 {
 	return 1;
 }
