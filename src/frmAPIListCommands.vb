@@ -406,8 +406,9 @@ err:
 	Private Sub cmdBrowse_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdBrowse.Click
 		CommonDialog1Open.Title = "Find and select the program that the custom command will open" 'Name the Windows
 		CommonDialog1Open.InitialDirectory = strProgramFilesDir 'At startup set the folder the Windows
-		CommonDialog1Open.ShowDialog()
-        txtProgram.Text = CommonDialog1Open.FileName
+		If CommonDialog1Open.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            txtProgram.Text = CommonDialog1Open.FileName
+        End If
 	End Sub
 	
 	Private Sub frmApiCommands_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
