@@ -32,7 +32,7 @@ Friend Class frmGamingNewProfile
 			End If
 			
 			
-			' One document object is reused for four files, and each Load replaces its previous
+			' Document objects are reused for four files, and each Load replaces its previous
 			' contents.
 			Dim oDoc As New XmlDocument
 			' With no resolver, loading these files does not fetch external DTDs or entities they
@@ -87,8 +87,10 @@ Friend Class frmGamingNewProfile
                     'v2.5.  add new profile to xml
                     parent.AppendChild(tempNode)
                     
-                    'v2.5.  save main profile xml
-                    oDoc.Save(dataFilesLoc & "\profiles.xml")
+                    'v2.5.  keep main profile xml until the profile files are written
+                    Dim oProfilesDoc As XmlDocument = oDoc
+                    oDoc = New XmlDocument
+                    oDoc.XmlResolver = Nothing
                     
                     'v2.5.  now work on the profile command XML
                     
@@ -105,7 +107,7 @@ Friend Class frmGamingNewProfile
 					nodes = oDoc.GetElementsByTagName("cset")
 					' This assumes the command template has at least one "cset" element. If it has
 					' none, Item(0) is Nothing and AppendChild throws, which lands in the Catch
-					' below after profiles.xml has already been saved.
+					' below before profiles.xml is saved.
 					profileCmdElem = nodes.Item(0)
                     
                     'create element with "c" tag
@@ -181,6 +183,10 @@ Friend Class frmGamingNewProfile
                     ' sGrammarFile is appended with no separator, so it must carry its own leading
                     ' backslash, unlike the other paths here.
                     oDoc.Save(dataFilesLoc & sGrammarFile)
+                    
+                    'v2.5.  save main profile xml
+                    oProfilesDoc.Save(dataFilesLoc & "\profiles.xml")
+                    oProfilesDoc = Nothing
                     
                     parentNode = Nothing
                     nodes = Nothing
