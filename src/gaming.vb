@@ -1123,8 +1123,8 @@ Module gaming
                 FileCopy(Utilities.strMyDocsDir + "\customization.xml", dataFilesLoc + "\customization.xml")
             End If
 
-            If findFile(dataFilesLoc + "\customization.xml") Then bUseCustomizedDictation = True
             bUseCustomizedDictation = False
+            If findFile(dataFilesLoc + "\customization.xml") Then bUseCustomizedDictation = True
 
             If bUseCustomizedBasic Then
             Else
@@ -1865,7 +1865,7 @@ Module gaming
             arCiphers(9).codeFrom = "insert"
             arCiphers(9).codeTo = "vk_insert"
             arCiphers(9).vkCode = 45
-            arCiphers(9).dkCode = 211
+            arCiphers(9).dkCode = 210
 
             arCiphers(10).codeFrom = "delete"
             arCiphers(10).codeTo = "vk_delete"

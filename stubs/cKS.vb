@@ -51,6 +51,8 @@ Namespace cKS
 				Case &HCB : name = "Left"
 				Case &HCD : name = "Right"
 				Case &HD0 : name = "Down"
+				Case &HD2 : name = "Insert"
+				Case &HD3 : name = "Delete"
 			End Select
 			Return "0x" & Hex(code).PadLeft(2, "0"c) & If(name = "", "", " " & name)
 		End Function
