@@ -86,7 +86,7 @@ Module modDiagnostics
                     sOSVClean = "Win 95"
                 Case "1.4.10"
                     sOSVClean = "Win 98"
-                Case "1.4.98"
+                Case "1.4.90"
                     sOSVClean = "Win ME"
                 Case "2.3.51"
                     sOSVClean = "Win NT 3"
@@ -335,7 +335,7 @@ Module modDiagnostics
                 Dim sf As System.Diagnostics.StackFrame = st.GetFrame(iStackCount)
                 Try
 
-                    sThisMethodStackString2 = sThisMethodStackString2 & sThisMethodStackString & " File: {0}" & sf.GetFileName.ToString & vbNewLine
+                    sThisMethodStackString2 = sThisMethodStackString2 & sThisMethodStackString & " File: {0}" & sf.GetFileName & vbNewLine
                     sThisMethodStackString2 = sThisMethodStackString2 & sThisMethodStackString & " Line Number: {0}" & sf.GetFileLineNumber.ToString & vbNewLine
                     sThisMethodStackString2 = sThisMethodStackString2 & sThisMethodStackString & " Method: {0}" & sf.GetMethod.ToString & vbNewLine
                 Catch ex As Exception
@@ -363,14 +363,14 @@ Module modDiagnostics
             spostparams2 = spostparams2 & "&buginfo=" & URLEncode(buginfo)
             spostparams2 = spostparams2 & "&buildtype=" & sBuildType
             spostparams2 = spostparams2 & "&comments=" & URLEncode(sComments)
-            spostparams2 = spostparams2 & "&gamingprofile=" & sProfilesData
-            spostparams2 = spostparams2 & "&apiprofile=" & sAPIData
-            spostparams2 = spostparams2 & "&gamingprofilemydocs=" & sProfilesMyDocsData
-            spostparams2 = spostparams2 & "&apiprofilemydocs=" & sMyDocsApiData
+            spostparams2 = spostparams2 & "&gamingprofile=" & URLEncode(sProfilesData)
+            spostparams2 = spostparams2 & "&apiprofile=" & URLEncode(sAPIData)
+            spostparams2 = spostparams2 & "&gamingprofilemydocs=" & URLEncode(sProfilesMyDocsData)
+            spostparams2 = spostparams2 & "&apiprofilemydocs=" & URLEncode(sMyDocsApiData)
             ' The trace of the original exception comes first, then " :::: ", then the frames of
             ' this reporting call.
             spostparams2 = spostparams2 & "&stacktrace=" & URLEncode(exStackTrace & "   ::::   " & sThisMethodStackString2)
-            spostparams2 = spostparams2 & "&fxn_vars=" & fxnVars
+            spostparams2 = spostparams2 & "&fxn_vars=" & URLEncode(fxnVars)
             Dim sServerFolder As String
             sServerFolder = "https://www.voicecmd.example/2.0_errorreports/error.php"
             sResponse = postToWeb(sServerFolder, spostparams2)
