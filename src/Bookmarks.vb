@@ -104,9 +104,9 @@ Module Bookmarks
 
         bProblem = False
         If isWin7() Then
-          bGetFireFoxRegKey = GetKeyValue(-2147483646, "Software\Wow6432Node\mozilla\Mozilla Firefox", "CurrentVersion", fwformat1)
+          bGetFireFoxRegKey = GetKeyValue(HKEY_LOCAL_MACHINE, "Software\Wow6432Node\mozilla\Mozilla Firefox", "CurrentVersion", fwformat1)
         Else
-          bGetFireFoxRegKey = GetKeyValue(-2147483646, "Software\mozilla\Mozilla Firefox", "CurrentVersion", fwformat1)
+          bGetFireFoxRegKey = GetKeyValue(HKEY_LOCAL_MACHINE, "Software\mozilla\Mozilla Firefox", "CurrentVersion", fwformat1)
         End If
         If fwformat1 IsNot Nothing Then
           ' Only the first three characters are converted, e.g. "3.6.13" gives 3.6 and "10.0"
@@ -118,7 +118,7 @@ Module Bookmarks
 
             lFireFoxBookmarks.Clear()
 
-            bGetFireFoxRegKey = GetKeyValue(-2147483646, "SOFTWARE\Clients\StartMenuInternet\FIREFOX.EXE\DefaultIcon", "", sFFLocExe)
+            bGetFireFoxRegKey = GetKeyValue(HKEY_LOCAL_MACHINE, "SOFTWARE\Clients\StartMenuInternet\FIREFOX.EXE\DefaultIcon", "", sFFLocExe)
 
             If bGetFireFoxRegKey = True Then
               If sFFLocExe <> "" Then
@@ -136,7 +136,7 @@ Module Bookmarks
         End If
 
 
-        bGetChromeRegKey = GetKeyValue(Int32.MinValue, "ChromeHTML\DefaultIcon", "", sChromeLocExe)
+        bGetChromeRegKey = GetKeyValue(HKEY_CLASSES_ROOT, "ChromeHTML\DefaultIcon", "", sChromeLocExe)
 
         If sChromeLocExe <> "" Then
           lChromeBookmarks.Clear()
@@ -491,9 +491,9 @@ Module Bookmarks
     strLine = ""
 
     If isWin7() Then
-      bGetFireFoxRegKey = GetKeyValue(-2147483646, "Software\Wow6432Node\mozilla\Mozilla Firefox", "CurrentVersion", fwformat1)
+      bGetFireFoxRegKey = GetKeyValue(HKEY_LOCAL_MACHINE, "Software\Wow6432Node\mozilla\Mozilla Firefox", "CurrentVersion", fwformat1)
     Else
-      bGetFireFoxRegKey = GetKeyValue(-2147483646, "Software\mozilla\Mozilla Firefox", "CurrentVersion", fwformat1)
+      bGetFireFoxRegKey = GetKeyValue(HKEY_LOCAL_MACHINE, "Software\mozilla\Mozilla Firefox", "CurrentVersion", fwformat1)
     End If
 
     ' Only the major version decides which route to take, e.g. "3.6" splits to "3". Below 3,
@@ -717,7 +717,7 @@ hand:
       Dim sHTMLURL As String = ""
       Dim sQuery As String = ""
 
-      bGetChromeRegKey = GetKeyValue(Int32.MinValue, "ChromeHTML\DefaultIcon", "", fwformat1)
+      bGetChromeRegKey = GetKeyValue(HKEY_CLASSES_ROOT, "ChromeHTML\DefaultIcon", "", fwformat1)
       ' A non-empty registry value is taken as proof that Chrome is installed. Only the Default
       ' profile's Bookmarks file is read.
       If Left(fwformat1, 1) <> "" Then

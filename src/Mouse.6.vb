@@ -211,7 +211,7 @@ Partial Friend Class Mouse
             End If
             ' The same chosen path is stored under both Webcam keys and also shown in the combo
             ' box.
-            writeINI("Webcam", "Webcam", CStr(CommonDialog1Open.FileName))
+            writeINI("Webcam", "Webcam", CommonDialog1Open.FileName)
             writeINI("Webcam", "WebcamName", CommonDialog1Open.FileName)
             cboChatList.Text = CommonDialog1Open.FileName
             sChatClient = CommonDialog1Open.FileName

@@ -83,7 +83,7 @@ Partial Friend Class Mouse
             sValue = ""
             ' &H80000001 is HKEY_CURRENT_USER, so this client is found per user while the others
             ' are looked up machine-wide.
-            If GetKeyValue(&H80000001, "SOFTWARE\America Online\AOL Instant Messenger (TM)\CurrentVersion\AppPath", "", sValue) = True Then
+            If GetKeyValue(HKEY_CURRENT_USER, "SOFTWARE\America Online\AOL Instant Messenger (TM)\CurrentVersion\AppPath", "", sValue) = True Then
                 If sValue <> "" Then
                     cboChatList.Items.Add("America Online")
                     ' nv counts detected clients. Column 0 holds the display name and column 1 the

@@ -78,7 +78,7 @@ Friend Class frmGamingNewProfile
                     'v2.5.  add profile parameters
                     tempNode.SetAttribute("cpg", sProfileName)
                     tempNode.SetAttribute("cpc", sCmdFile)
-                    tempNode.SetAttribute("d", Me.txtName.Text.ToString)
+                    tempNode.SetAttribute("d", Me.txtName.Text)
                     tempNode.SetAttribute("sc", sStartVC)
                     ' The start command is written both as the "sc" attribute and as the element
                     ' text.

@@ -34,7 +34,7 @@ Friend Class frmImport
             End If
 
             Dim sMozilla As String = ""
-            Dim bOK As Boolean = GetKeyValue(-2147483646, "Software\mozilla\Mozilla Firefox", "CurrentVersion", sMozilla)
+            Dim bOK As Boolean = GetKeyValue(HKEY_LOCAL_MACHINE, "Software\mozilla\Mozilla Firefox", "CurrentVersion", sMozilla)
             ' The version string's first three characters are read as a number, so "3.6.28" gives
             ' 3.6. AndAlso means this runs only while Firefox is running and ticked. A string
             ' shorter than three characters makes Substring throw, which the Catch below reports.
@@ -275,10 +275,9 @@ Friend Class frmImport
             End If
 
             If ckFF.CheckState = System.Windows.Forms.CheckState.Checked Then
-                Dim iRetval As Integer = -2147483646
                 Dim sComp As String = "SOFTWARE\Classes\FirefoxHTML\DefaultIcon"
                 Dim sValue As String = ""
-                Dim bOK As Boolean = GetKeyValue(iRetval, sComp, "", sValue)
+                Dim bOK As Boolean = GetKeyValue(HKEY_LOCAL_MACHINE, sComp, "", sValue)
                 If bOK Then
                     ' lFireFoxBookmarks is cleared only when the registry value is found, so a
                     ' missing or empty value leaves the previous build's Firefox bookmarks to be
@@ -307,10 +306,9 @@ Friend Class frmImport
                 ' yields no Chrome rows. The Chrome list is not sorted.
                 lChromeBookmarks.Clear()
 
-                Dim iRetval As Integer = -2147483648
                 Dim sComp As String = "ChromeHTML\DefaultIcon"
                 Dim sValue As String = ""
-                Dim bOK As Boolean = GetKeyValue(iRetval, sComp, "", sValue)
+                Dim bOK As Boolean = GetKeyValue(HKEY_CLASSES_ROOT, sComp, "", sValue)
                 If bOK Then
                     If Not sValue = "" Then
                         searchChrome(sValue, "", 0, False)
