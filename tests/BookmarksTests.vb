@@ -49,8 +49,8 @@ Public Class BookmarksTests
     Private Sub WithDeliciousAccount(ByVal oStep As Action)
         Dim sAccounts As String = Environment.GetEnvironmentVariable("STANDIN_DATA") & "/delicious"
         Directory.CreateDirectory(sAccounts)
-        File.WriteAllText(sAccounts & "/i11reader.password", "tea")
-        File.WriteAllText(sAccounts & "/i11reader.xml", "<posts user=""i11reader""><post href=""http://tea.example.org/"" description=""Tea Shop"" />" &
+        File.WriteAllText(sAccounts & "/testreader.password", "tea")
+        File.WriteAllText(sAccounts & "/testreader.xml", "<posts user=""testreader""><post href=""http://tea.example.org/"" description=""Tea Shop"" />" &
             "<post href=""http://maps.example.org/"" description=""City Maps"" /></posts>")
         oStep()
     End Sub
@@ -86,7 +86,7 @@ Public Class BookmarksTests
             WithDeliciousAccount(Sub() OnUi(Sub()
                                                 With Forms.frmImport
                                                     .ckIE.Checked = True : .ckFF.Checked = True : .ckChrome.Checked = True : .ckDL.Checked = True
-                                                    .txtDlUsername.Text = "i11reader" : .txtDlPassword.Text = "tea"
+                                                    .txtDlUsername.Text = "testreader" : .txtDlPassword.Text = "tea"
                                                     .Command2.PerformClick()
                                                 End With
                                             End Sub))
@@ -190,7 +190,7 @@ Public Class BookmarksTests
         Try
             WithDeliciousAccount(Sub() OnUi(Sub()
                                                 Forms.frmImport.ckDL.Checked = True
-                                                Forms.frmImport.txtDlUsername.Text = "i11reader" : Forms.frmImport.txtDlPassword.Text = "coffee"
+                                                Forms.frmImport.txtDlUsername.Text = "testreader" : Forms.frmImport.txtDlPassword.Text = "coffee"
                                                 Forms.frmImport.Command2.PerformClick()
                                             End Sub))
         Finally

@@ -7,12 +7,12 @@ Public Class CustomCommandTests
     <Fact>
     Public Sub AddedWebsiteAndProgramCommandsAreHeardAndOpened()
         Dim iTab As Integer = ShowCustomTab()
-        AddCommand("i5 open news", "http://news.example.org/i5")
-        AddCommand("i5 run true", "C:\bin\true", True)
-        Assert.Contains("ShellExecute:  http://news.example.org/i5", WinApiLines(Sub() Say("i5 open news")))
-        Assert.Contains("ShellExecute:  C:\bin\true", WinApiLines(Sub() Say("i5 run true")))
-        DeleteCommand("i5 open news")
-        DeleteCommand("i5 run true")
+        AddCommand("test open news", "http://news.example.org/test")
+        AddCommand("test run true", "C:\bin\true", True)
+        Assert.Contains("ShellExecute:  http://news.example.org/test", WinApiLines(Sub() Say("test open news")))
+        Assert.Contains("ShellExecute:  C:\bin\true", WinApiLines(Sub() Say("test run true")))
+        DeleteCommand("test open news")
+        DeleteCommand("test run true")
         OnUi(Sub() MainWindow.TabStrip1.SelectedIndex = iTab)
         Assert.Empty(TestProgram.Errors)
     End Sub
@@ -20,16 +20,16 @@ Public Class CustomCommandTests
     <Fact>
     Public Sub EditedCommandOpensItsNewTarget()
         Dim iTab As Integer = ShowCustomTab()
-        AddCommand("i5 open docs", "http://docs.example.org/old")
+        AddCommand("test open docs", "http://docs.example.org/old")
         OnUi(Sub()
-                 FocusRow(MainWindow.lvwCustCommands1, "i5 open docs")
+                 FocusRow(MainWindow.lvwCustCommands1, "test open docs")
                  GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainWindow.lvwCustCommands1, {EventArgs.Empty})
                  Assert.True(Forms.frmCustomEdit.txtCommand.ReadOnly)
                  Forms.frmCustomEdit.txtWebsite.Text = "http://docs.example.org/new"
                  Forms.frmCustomEdit.cmdSave.PerformClick()
              End Sub)
-        Assert.Contains("docs.example.org/new", WinApiLines(Sub() Say("i5 open docs")))
-        DeleteCommand("i5 open docs")
+        Assert.Contains("docs.example.org/new", WinApiLines(Sub() Say("test open docs")))
+        DeleteCommand("test open docs")
         OnUi(Sub() MainWindow.TabStrip1.SelectedIndex = iTab)
         Assert.Empty(TestProgram.Errors)
     End Sub
@@ -37,15 +37,15 @@ Public Class CustomCommandTests
     <Fact>
     Public Sub DeletedCommandIsNoLongerHeard()
         Dim iTab As Integer = ShowCustomTab()
-        AddCommand("i5 open shop", "http://shop.example.org/i5")
-        AddCommand("i5 open blog", "http://blog.example.org/i5")
+        AddCommand("test open shop", "http://shop.example.org/test")
+        AddCommand("test open blog", "http://blog.example.org/test")
         WithDialog(Sub()
-                       FocusRow(MainWindow.lvwCustCommands1, "i5 open shop")
+                       FocusRow(MainWindow.lvwCustCommands1, "test open shop")
                        MainWindow.cmdRemoveCommand.PerformClick()
                    End Sub, Function() Forms.frmDeleteCommand, Sub() OnUi(Sub() Forms.frmDeleteCommand.cmdYes.PerformClick()))
-        Assert.DoesNotContain("shop.example.org", WinApiLines(Sub() Say("i5 open shop")))
-        Assert.DoesNotContain("i5 open shop", File.ReadAllText(CustomFile))
-        DeleteCommand("i5 open blog")
+        Assert.DoesNotContain("shop.example.org", WinApiLines(Sub() Say("test open shop")))
+        Assert.DoesNotContain("test open shop", File.ReadAllText(CustomFile))
+        DeleteCommand("test open blog")
         ' A recognized phrase last: three unrecognized ones in a row, across tests, bring up the quality alert.
         Say("go basic tab")
         OnUi(Sub() MainWindow.TabStrip1.SelectedIndex = iTab)
@@ -56,14 +56,14 @@ Public Class CustomCommandTests
     Public Sub CommandWithoutTargetOrWithAPhraseInUseOrOverTheLimitIsRefused()
         Dim iTab As Integer = ShowCustomTab()
         Dim sSaved As String = File.ReadAllText(CustomFile)
-        AddCommand("i5 no target", "")
+        AddCommand("test no target", "")
         Assert.True(OnUi(Function() Forms.frmPopupButton.Visible And Forms.frmPopupButton.Text = "Missing Required Text"))
         OnUi(Sub() Forms.frmPopupButton.Close())
-        AddCommand("go custom tab", "http://taken.example.org/i5")
+        AddCommand("go custom tab", "http://taken.example.org/test")
         Assert.DoesNotContain("taken.example.org", File.ReadAllText(CustomFile))
         Dim iLimit As Integer = OnUi(Function() If(oManageTrial.isTrial, 35, 75))
-        File.WriteAllText(CustomFile, "<cset>" & String.Concat(Enumerable.Range(1, iLimit).Select(Function(i) "<c d=""i5 " & i & """ u=""x"">i5 " & i & "</c>")) & "</cset>")
-        AddCommand("i5 over limit", "http://limit.example.org/i5")
+        File.WriteAllText(CustomFile, "<cset>" & String.Concat(Enumerable.Range(1, iLimit).Select(Function(i) "<c d=""test " & i & """ u=""x"">test " & i & "</c>")) & "</cset>")
+        AddCommand("test over limit", "http://limit.example.org/test")
         Assert.DoesNotContain("limit.example.org", File.ReadAllText(CustomFile))
         File.WriteAllText(CustomFile, sSaved)
         OnUi(Sub()
@@ -76,18 +76,18 @@ Public Class CustomCommandTests
     <Fact>
     Public Sub AProgramWithParametersRunsWithThem()
         Dim iTab As Integer = ShowCustomTab()
-        Dim sDir As String = Path.Combine(Path.GetTempPath(), "i19greeter" & Guid.NewGuid().ToString("N"))
+        Dim sDir As String = Path.Combine(Path.GetTempPath(), "greeter" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(sDir)
         File.WriteAllText(Path.Combine(sDir, "greeter.sh"), "#!/bin/sh" & vbLf & "echo ""$# $*"" > " & sDir & "/out.txt" & vbLf)
         Diagnostics.Process.Start("chmod", "+x " & sDir & "/greeter.sh").WaitForExit()
-        AddProgramWithParameters("i19 run greeter", sDir & "/greeter.sh", "/loud 3")
-        Say("i19 run greeter")
+        AddProgramWithParameters("test run greeter", sDir & "/greeter.sh", "/loud 3")
+        Say("test run greeter")
         Dim dtUntil As Date = Now.AddSeconds(10)
         Do Until (File.Exists(sDir & "/out.txt") AndAlso New FileInfo(sDir & "/out.txt").Length > 0) Or Now > dtUntil
             Threading.Thread.Sleep(100)
         Loop
         Assert.Equal("2 /loud 3", File.ReadAllText(sDir & "/out.txt").Trim())
-        DeleteCommand("i19 run greeter")
+        DeleteCommand("test run greeter")
         OnUi(Sub() MainWindow.TabStrip1.SelectedIndex = iTab)
         Assert.Empty(TestProgram.Errors)
     End Sub
@@ -95,10 +95,10 @@ Public Class CustomCommandTests
     <Fact>
     Public Sub TheNextCommandsParametersBoxStartsEmpty()
         Dim iTab As Integer = ShowCustomTab()
-        AddProgramWithParameters("i19 first params", "/bin/true", "/first")
-        Assert.Equal("", AddProgramWithParameters("i19 second params", "/bin/true", "/second"))
-        DeleteCommand("i19 first params")
-        DeleteCommand("i19 second params")
+        AddProgramWithParameters("test first params", "/bin/true", "/first")
+        Assert.Equal("", AddProgramWithParameters("test second params", "/bin/true", "/second"))
+        DeleteCommand("test first params")
+        DeleteCommand("test second params")
         OnUi(Sub() MainWindow.TabStrip1.SelectedIndex = iTab)
         Assert.Empty(TestProgram.Errors)
     End Sub
@@ -108,7 +108,7 @@ Public Class CustomCommandTests
         TestProgram.Start()
         Dim xdoc As New XmlDocument
         xdoc.Load(GrammarFile)
-        For Each sPhrase As String In {"i5 repair fixed", "i5 repair dropped", "i5 repair comma"}
+        For Each sPhrase As String In {"test repair fixed", "test repair dropped", "test repair comma"}
             xdoc.SelectSingleNode("//RULE[@NAME='x6']/L").AppendChild(xdoc.CreateElement("P")).InnerText = sPhrase
         Next
         xdoc.Save(GrammarFile)
@@ -116,39 +116,39 @@ Public Class CustomCommandTests
         Dim xcust As New XmlDocument
         xcust.Load(CustomFile)
         Dim xComma As XmlElement = xcust.DocumentElement.AppendChild(xcust.CreateElement("c"))
-        xComma.InnerText = "i5 repair comma"
+        xComma.InnerText = "test repair comma"
         xComma.SetAttribute("u", "http://comma.example.org/?q=1,2")
-        xComma.SetAttribute("d", "i5 repair comma")
+        xComma.SetAttribute("d", "test repair comma")
         xcust.Save(CustomFile)
         WithDialog(Sub() Repair.repairDaltavo(), Function() Forms.frmRepairResolution,
                    Sub()
                        WithDialog(Sub()
-                                      Assert.Equal({"i5 repair fixed", "i5 repair dropped"}, Forms.frmRepairResolution.lvwConflicts.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
-                                      FocusRow(Forms.frmRepairResolution.lvwConflicts, "i5 repair fixed")
+                                      Assert.Equal({"test repair fixed", "test repair dropped"}, Forms.frmRepairResolution.lvwConflicts.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                                      FocusRow(Forms.frmRepairResolution.lvwConflicts, "test repair fixed")
                                       Forms.frmRepairResolution.cmdEditCommand.PerformClick()
                                   End Sub, Function() Forms.frmRepairCustomEdit,
                                   Sub() OnUi(Sub()
-                                                 Forms.frmRepairCustomEdit.txtWebsite.Text = "http://fixed.example.org/i5"
+                                                 Forms.frmRepairCustomEdit.txtWebsite.Text = "http://fixed.example.org/test"
                                                  Forms.frmRepairCustomEdit.cmdOK.PerformClick()
                                              End Sub))
                        OnUi(Sub()
-                                FocusRow(Forms.frmRepairResolution.lvwConflicts, "i5 repair dropped")
+                                FocusRow(Forms.frmRepairResolution.lvwConflicts, "test repair dropped")
                                 Forms.frmRepairResolution.cmdRemoveCommand.PerformClick()
                                 Forms.frmRepairResolution.btnSave.PerformClick()
                             End Sub)
                    End Sub)
-        Assert.Contains("u=""http://fixed.example.org/i5"" d=""i5 repair fixed""", File.ReadAllText(CustomFile))
-        Assert.DoesNotContain("i5 repair dropped", File.ReadAllText(GrammarFile))
+        Assert.Contains("u=""http://fixed.example.org/test"" d=""test repair fixed""", File.ReadAllText(CustomFile))
+        Assert.DoesNotContain("test repair dropped", File.ReadAllText(GrammarFile))
         Assert.Contains("u=""http://comma.example.org/?q=1,2""", File.ReadAllText(CustomFile))
-        OnUi(Sub() Utilities.deleteCommand("i5 repair fixed"))
-        OnUi(Sub() Utilities.deleteCommand("i5 repair comma"))
+        OnUi(Sub() Utilities.deleteCommand("test repair fixed"))
+        OnUi(Sub() Utilities.deleteCommand("test repair comma"))
         Assert.Empty(TestProgram.Errors)
     End Sub
 
     <Fact>
     Public Sub RepairRemovesAClassicRuleWhateverTheCaseOfItsName()
         TestProgram.Start()
-        Dim sDir As String = Path.Combine(Path.GetTempPath(), "i5classic" & Guid.NewGuid().ToString("N"))
+        Dim sDir As String = Path.Combine(Path.GetTempPath(), "classic" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(sDir)
         File.WriteAllText(Path.Combine(sDir, "en_CLICK.XML"), "<Grammar><RULE NAME=""Open Pics"" TOPLEVEL=""ACTIVE""><P>Open Pics</P></RULE></Grammar>")
         File.WriteAllText(Path.Combine(sDir, "commands_customfree.xml"), "<cset></cset>")

@@ -1,4 +1,4 @@
-''' <summary>The licence state, activation, updates and error reports (issue 14).</summary>
+''' <summary>The licence state, activation, updates and error reports.</summary>
 Public Class LicenceTests
     Private Shared ReadOnly sStandIn As String = Environment.GetEnvironmentVariable("STANDIN_DATA")
 
@@ -119,16 +119,16 @@ Public Class LicenceTests
         Dim sSavedDocsCustom As String = File.ReadAllText(sDocsCustom), sSavedGrammar As String = File.ReadAllText(sGrammar)
         Try
             ' As at a start: the store and its Documents copy, the update, then the resynch.
-            File.WriteAllText(sCustom, sSavedCustom.Replace("</cset>", "<c d=""i19 clash"" u=""http://mine.example.org/"">i19 clash</c></cset>"))
+            File.WriteAllText(sCustom, sSavedCustom.Replace("</cset>", "<c d=""test clash"" u=""http://mine.example.org/"">test clash</c></cset>"))
             File.Copy(sCustom, sDocsCustom, True)
-            Dim sServed As String = sSavedCommands.Replace("</cset>", "<c>" & EncryptXML("i19 clash") & "</c></cset>")
+            Dim sServed As String = sSavedCommands.Replace("</cset>", "<c>" & EncryptXML("test clash") & "</c></cset>")
             File.WriteAllText(Path.Combine(sStandIn, "update.xml"),
                 "<update day=""1"" month=""2"" year=""2030"" count=""1""><item action=""updatefile""><f name=""commands.xml"">" & Convert.ToBase64String(Text.Encoding.UTF8.GetBytes(sServed)) & "</f></item></update>")
             Dim sShown As String = DialogDuring(Of daltavo.frmVcConflicts)(Sub() Updater.runUpdater(), Function(d) d.lblMsg.Text)
             OnUi(Sub() Utilities.reSynchCustomGrammar())
-            Assert.Contains("i19 clash is now => 'my i19 clash'", sShown)
-            Assert.Contains("<c d=""my i19 clash"" u=""http://mine.example.org/"">my i19 clash</c>", File.ReadAllText(sCustom))
-            Assert.Contains("<c d=""my i19 clash"" u=""http://mine.example.org/"">my i19 clash</c>", File.ReadAllText(sDocsCustom))
+            Assert.Contains("test clash is now => 'my test clash'", sShown)
+            Assert.Contains("<c d=""my test clash"" u=""http://mine.example.org/"">my test clash</c>", File.ReadAllText(sCustom))
+            Assert.Contains("<c d=""my test clash"" u=""http://mine.example.org/"">my test clash</c>", File.ReadAllText(sDocsCustom))
         Finally
             File.Delete(Path.Combine(sStandIn, "update.xml"))
             File.WriteAllText(sCommands, sSavedCommands)

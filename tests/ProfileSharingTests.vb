@@ -1,12 +1,12 @@
 Imports System.Net
 Imports System.Reflection
 ''' <summary>
-''' Sharing, downloading and importing gaming profiles (issue 9) against the server stand-in. Mono's
+''' Sharing, downloading and importing gaming profiles against the server stand-in. Mono's
 ''' WebBrowser has no engine, so a download starts at its Navigated event for the download page.
 ''' </summary>
 Public Class ProfileSharingTests
-    Private Const USER As String = "i9-sharer@example.com"
-    Private Const TITLE As String = "i9 racer: keys & macros"
+    Private Const USER As String = "test-sharer@example.com"
+    Private Const TITLE As String = "test racer: keys & macros"
     Private Const SITE As String = "https://www.daltavo.example/2.0_profiles/"
 
     Private Shared sShown As String
@@ -45,14 +45,14 @@ Public Class ProfileSharingTests
         End If
     End Sub
 
-    ''' <summary>Makes the gaming profile "i9 racer" and the account, once.</summary>
+    ''' <summary>Makes the gaming profile "test racer" and the account, once.</summary>
     Private Shared Sub MakeProfile()
         TestProgram.Start()
-        If OnUi(Function() lGameProfiles.Any(Function(p) p.startCommand = "start i9 racer")) Then Return
+        If OnUi(Function() lGameProfiles.Any(Function(p) p.startCommand = "start test racer")) Then Return
         Dialogs(Sub()
                     Dim f = Forms.frmGamingNewProfile
                     f.Show()
-                    f.txtName.Text = "i9 racer" : f.txtStart.Text = "start i9 racer" : f.txtEnd.Text = "stop i9 racer"
+                    f.txtName.Text = "test racer" : f.txtStart.Text = "start test racer" : f.txtEnd.Text = "stop test racer"
                     f.Command1.PerformClick()
                 End Sub)
         Call New WebClient().UploadString(SITE & "register.php", "user=" & USER & "&password=secret")
@@ -73,7 +73,7 @@ Public Class ProfileSharingTests
         MakeProfile()
         Return InProfilesWindow(Sub(f)
                                     f.TabStrip1.SelectedIndex = 1
-                                    f.lboxGamingProfiles.SelectedItem = "i9 racer"
+                                    f.lboxGamingProfiles.SelectedItem = "test racer"
                                     f.txtEmail.Text = sUser : f.txtProfilePassword.Text = sPassword
                                     f.txtProfileName.Text = TITLE : f.txtProfileSummary.Text = "100% = win"
                                     f.cboGenre.SelectedIndex = 0
@@ -121,7 +121,7 @@ Public Class ProfileSharingTests
 
     <Fact>
     Public Sub AnUnknownAccountOrAWrongPasswordIsRefused()
-        Dim sLines As String = WinApiLines(Sub() Assert.Equal("That email address has not been registered.: " & vbLf, Share("secret", "i9-nobody@example.com")))
+        Dim sLines As String = WinApiLines(Sub() Assert.Equal("That email address has not been registered.: " & vbLf, Share("secret", "test-nobody@example.com")))
         Assert.Contains("2.0_profiles/register.php", sLines)
         Assert.Equal("That password is invalid && the profile was not uploaded.: " & vbLf, Share("wrong"))
     End Sub
@@ -144,9 +144,9 @@ Public Class ProfileSharingTests
 
     <Fact>
     Public Sub ADownloadedProfileIsSavedUnderANewNameAndStartsByVoice()
-        Assert.Equal("The profile has been downloaded.: " & vbLf, Download(SharedId(), "i9 racer two", "start i9 racer two", "stop i9 racer two"))
-        Assert.Contains("i9 racer two", OnUi(Function() MainWindow.lboxGamingProfiles.Items.Cast(Of String).ToList()))
-        StartAndStopByVoice("i9 racer two", "start i9 racer two", "stop i9 racer two")
+        Assert.Equal("The profile has been downloaded.: " & vbLf, Download(SharedId(), "test racer two", "start test racer two", "stop test racer two"))
+        Assert.Contains("test racer two", OnUi(Function() MainWindow.lboxGamingProfiles.Items.Cast(Of String).ToList()))
+        StartAndStopByVoice("test racer two", "start test racer two", "stop test racer two")
         Assert.Equal("The download failed.: Please try again later, or contact daltavo.example" & vbLf, Download("999"))
         Assert.Empty(Errors)
     End Sub
@@ -159,13 +159,13 @@ Public Class ProfileSharingTests
                                            Assert.True(f.Visible)
                                            f.lvwConflicts.Items(0).Selected = True
                                            f.cmdSave.PerformClick()
-                                           f.txtNewName.Text = "i9 racer three"
-                                           f.txtNewStartCommand.Text = "start i9 racer three"
+                                           f.txtNewName.Text = "test racer three"
+                                           f.txtNewStartCommand.Text = "start test racer three"
                                            f.cmdSave.PerformClick()
                                            Assert.False(f.Visible)
                                        End Sub)
         Assert.StartsWith("Still In Conflict: ", sShown)
-        StartAndStopByVoice("i9 racer three", "start i9 racer three", "stop i9 racer")
+        StartAndStopByVoice("test racer three", "start test racer three", "stop test racer")
         Assert.Empty(Errors)
     End Sub
 End Class

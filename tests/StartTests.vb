@@ -19,7 +19,7 @@ Public Class StartTests
     End Sub
 
     ''' <summary>
-    ''' A first run with an update message, closed before the new profile is created (issue 23).
+    ''' A first run with an update message, closed before the new profile is created.
     ''' The shared program is a second start, so this start goes through Sub Main in a domain of
     ''' its own, on a fresh data folder under XDG_CONFIG_HOME (Mono's ApplicationData).
     ''' </summary>
