@@ -5,7 +5,7 @@ Friend Class frmBrowserMessage
 		Me.Close()
 	End Sub
 
-	' Tag "kill" marks the page shown when this edition is withdrawn (Mouse.7.vb); the main
+	' Tag "kill" marks the page shown when this edition is withdrawn (Mouse.Load.vb); the main
 	' window is already hidden then, so closing the page ends the program. Any other Tag only
 	' closes the page.
 	Private Sub frmBrowserMessage_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed

@@ -30,7 +30,7 @@ Namespace cKS
 		End Sub
 	End Class
 
-	' Only imported by the program (mouse.5.vb); none of its members are used.
+	' Only imported by the program (Mouse.ButtonClicks.vb); none of its members are used.
 	Public Class clsGlobalKeyboardShortcuts
 	End Class
 
