@@ -30,7 +30,7 @@ Namespace cKS
 		End Sub
 	End Class
 
-	' Only imported by the program (mouse.5.vb); none of its members are used.
+	' Only imported by the program (Mouse.ButtonClicks.vb); none of its members are used.
 	Public Class clsGlobalKeyboardShortcuts
 	End Class
 
@@ -51,6 +51,8 @@ Namespace cKS
 				Case &HCB : name = "Left"
 				Case &HCD : name = "Right"
 				Case &HD0 : name = "Down"
+				Case &HD2 : name = "Insert"
+				Case &HD3 : name = "Delete"
 			End Select
 			Return "0x" & Hex(code).PadLeft(2, "0"c) & If(name = "", "", " " & name)
 		End Function

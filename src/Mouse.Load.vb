@@ -11,9 +11,9 @@ Partial Friend Class Mouse
             Dim key As Short
             Dim sInputStr As String
             Dim nLen As Integer
-            HelpProvider1.HelpNamespace = "\daltavo_r1.chm"
+            HelpProvider1.HelpNamespace = My.Application.Info.DirectoryPath & "\daltavo_r1.chm"
             ' An empty value or "x" means no location has been saved.
-            Dim sLocation As String = readINI("Lobuteha", "location", "abc", 150)
+            Dim sLocation As String = readINI("Lobuteha", "location", "", 150)
             If sLocation <> "" And sLocation <> "x" Then
                 lblLocation.Text = "Current location: " & sLocation
             Else
@@ -83,7 +83,7 @@ Partial Friend Class Mouse
             sValue = ""
             ' &H80000001 is HKEY_CURRENT_USER, so this client is found per user while the others
             ' are looked up machine-wide.
-            If GetKeyValue(&H80000001, "SOFTWARE\America Online\AOL Instant Messenger (TM)\CurrentVersion\AppPath", "", sValue) = True Then
+            If GetKeyValue(HKEY_CURRENT_USER, "SOFTWARE\America Online\AOL Instant Messenger (TM)\CurrentVersion\AppPath", "", sValue) = True Then
                 If sValue <> "" Then
                     cboChatList.Items.Add("America Online")
                     ' nv counts detected clients. Column 0 holds the display name and column 1 the
