@@ -104,7 +104,6 @@ Module Repair
     Private Const sCustomCommandsRight As String = "</cset>"
 
     Private sDate As String 'global variable holding a timestamp
-    Private aggregated As Boolean 'set once aggregateCustomCommands has built arAggCC and saved it
 
     Private Sub initialize()
         Try
@@ -224,9 +223,7 @@ Module Repair
 
             repairFiles()
 
-            aggregateCustomCommands()
-
-            If aggregated Then
+            If aggregateCustomCommands() Then
                 synchronizeCustomCommands()
 
                 ' Copies the merged data-directory file over the one in myDocs, so both hold the
@@ -447,9 +444,11 @@ Module Repair
             Utilities.RuntimeError("daltavo Error", ex.Message & vbNewLine & "mRepRepF" & vbNewLine & "err", "", "", ex.StackTrace, "", False)
         End Try
     End Sub
-    Private Sub aggregateCustomCommands()
+    ''' <summary>
+    ''' True once arAggCC is built and saved to the data folder's custom commands file.
+    ''' </summary>
+    Private Function aggregateCustomCommands() As Boolean
         Try
-            aggregated = False
             'step 1
             'read/load the custom data file in the data directory
             Dim ind As Short
@@ -535,7 +534,7 @@ Module Repair
                 End If
             Next
             xmlDoc.Save(dataFilesDir & "\" & cCust)
-            aggregated = True
+            aggregateCustomCommands = True
 
             'write custom commands to myDocs
             If installVersion = "beta" And Dir$(myDocsDir, FileAttribute.Directory) = "" Then
@@ -547,7 +546,7 @@ Module Repair
         Catch ex As Exception
             Utilities.RuntimeError("daltavo Error", ex.Message & vbNewLine & "mRepAgg" & vbNewLine & "err", "", "", ex.StackTrace, "", False)
         End Try
-    End Sub
+    End Function
 
     Private Sub synchronizeCustomCommands()
         Try
