@@ -232,6 +232,7 @@ Partial Friend Class Mouse
     Private Sub btnPrintProfile_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnPrintProfile.Click
         ' SelectedIndex indexes lGameProfiles directly, so lboxGamingProfiles must list profiles
         ' in the same order as lGameProfiles.
+        If lboxGamingProfiles.SelectedIndex = -1 Then Exit Sub
         PrintCommandsFunctions.printGamingProfile(modPublicClassDeclarations.lGameProfiles(lboxGamingProfiles.SelectedIndex).cpc, modPublicClassDeclarations.lGameProfiles(lboxGamingProfiles.SelectedIndex).displayName, modPublicClassDeclarations.lGameProfiles(lboxGamingProfiles.SelectedIndex).startCommand)
     End Sub
 

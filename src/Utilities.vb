@@ -214,7 +214,7 @@ Module Utilities
     ''' </summary>
     Private Const KEY_ALL_ACCESS As Double = ((STANDARD_RIGHTS_READ Or KEY_QUERY_VALUE Or KEY_SET_VALUE Or KEY_CREATE_SUB_KEY Or _
     KEY_ENUMERATE_SUB_KEYS Or KEY_NOTIFY Or KEY_CREATE_LINK) And (Not SYNCHRONIZE))
-    Private Const KEY_READ As Boolean = ((STANDARD_RIGHTS_READ Or KEY_QUERY_VALUE Or _
+    Private Const KEY_READ As Integer = ((STANDARD_RIGHTS_READ Or KEY_QUERY_VALUE Or _
     KEY_ENUMERATE_SUB_KEYS Or KEY_NOTIFY) And (Not SYNCHRONIZE))
     'registry key handles
     Public Const HKEY_LOCAL_MACHINE = &H80000002
@@ -2313,7 +2313,6 @@ SetKeyError:
 
             Next
 
-            MsgBox(lettersToWords)
             Return lettersToWords
 
         Catch ex As Exception
@@ -2520,6 +2519,7 @@ SetKeyError:
         Dim lngDataType As Integer, hSubKey As Integer, intX As Short
         Dim lngBufferSize As Integer, intRtn As Integer, intIndex As Integer
         Dim strData As String
+        Dim bData(1999) As Byte
 
         Try
             ReDim Preserve items(intX)
@@ -2543,7 +2543,8 @@ SetKeyError:
                 lngBufferSize = 2000
                 strData = New String(CChar(vbNullChar), lngBufferSize)
 
-                intRtn = RegEnumValue(hSubKey, intIndex, strData, lngBufferSize, 0, REG_DWORD, lngDataType, 2000)
+                ' The value's data goes into bData, which holds the 2000 bytes the call is told of.
+                intRtn = RegEnumValue(hSubKey, intIndex, strData, lngBufferSize, 0, REG_DWORD, bData(0), 2000)
                 intIndex = intIndex + 1
 
                 If intRtn = 0 Then

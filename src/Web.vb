@@ -56,7 +56,7 @@ Module Web
     End Function
     ''' <summary>
     ''' Returns the whole response body, or an empty string when the host is unresolved, answers
-    ''' with an error status or times out.
+    ''' with an error status or times out, or after any other error, which is reported.
     ''' </summary>
     Public Function postToWeb(ByRef sUrl As String, ByRef sFormData As String) As String
         On Error GoTo postToWeb_Error
@@ -140,9 +140,8 @@ postToWeb_Error:
 
         RuntimeError("daltavo Error", CStr(Err.Number) & ": " & Err.Description & vbCrLf & "mWPTW", "", "", "", "", False)
 
-        ' Resume Next continues at the statement after the one that raised the error, so the
-        ' remaining steps still run.
-        Resume Next
+        ' Any other error is reported once, and the steps after it are skipped.
+        postToWeb = ""
     End Function
 
     ''' <summary>

@@ -406,11 +406,9 @@ Friend Class frmImportExportProfile
 
             lboxGamingProfiles.Items.Clear()
             For Each oGameProfile In lGameProfiles
-                ' Profiles with a blank name stay in lGameProfiles but are not added to the list
-                ' box.
-                If oGameProfile.displayName <> "" Then
-                    lboxGamingProfiles.Items.Add(oGameProfile.displayName)
-                End If
+                ' A profile with a blank name is listed too, as a blank row, so list box positions
+                ' match lGameProfiles.
+                lboxGamingProfiles.Items.Add(oGameProfile.displayName)
             Next
 
             oDoc = Nothing

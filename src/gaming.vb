@@ -944,11 +944,9 @@ Module gaming
                     lGameProfiles.Sort(New cGameProfile.SortByName)
                     Mouse.lboxGamingProfiles.Items.Clear()
                     For Each oGameProfile In lGameProfiles
-                        ' Profiles with no display name stay in lGameProfiles but are not listed,
-                        ' so list box positions do not always match list positions.
-                        If Not oGameProfile.displayName = "" Then
-                            Mouse.lboxGamingProfiles.Items.Add(oGameProfile.displayName)
-                        End If
+                        ' A profile with no display name is listed too, as a blank row, so list box
+                        ' positions match list positions.
+                        Mouse.lboxGamingProfiles.Items.Add(oGameProfile.displayName)
 
                     Next
                     xmlDoc = Nothing

@@ -98,7 +98,7 @@ L1:
         Debug.debuglist(sTemp)
         sTemp = ("Error=" & Err.Description)
         Debug.debuglist(sTemp)
-        Resume Next
+        Return False
     End Function
     Private Sub processUpdate(ByRef sUpdateString As String)
         If sUpdateString = "" Then

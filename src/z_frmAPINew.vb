@@ -388,9 +388,9 @@ SAC:
             Resume
         End If
         RuntimeError("daltavo Error", Err.Number & ": " & Mouse.sCurrentlyLoadedGrammar & " " & Err.Description & vbCrLf & "mAPIcs" & vbCrLf & sFile, "", "", "", "", False)
-        ' Resume Next carries on after the report, so later steps still run after a failed one;
-        ' sFile names the last step reached.
-        Resume Next
+        ' The save stops at the failed step, which sFile names, and the API is not reported as
+        ' created.
+        Me.Cursor = Cursors.Default
 
     End Sub
 

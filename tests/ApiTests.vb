@@ -67,6 +67,25 @@ Public Class ApiTests
                  Forms.frmPopupTimedAndTerminate.Close()
              End Sub)
         Assert.Equal(sApis, File.ReadAllText(dataFilesAPI & "/api.xml"))
+        ' A save that fails on a broken api.xml stops there: no phrase, and no "API Created" to come.
+        Dim iErrors As Integer = TestProgram.Errors.Count
+        Try
+            File.WriteAllText(dataFilesAPI & "/api.xml", "<apis>")
+            OnUi(Sub()
+                     MainWindow.cmdAPIAdd.PerformClick()
+                     FillIn("apitest broken", False)
+                     Forms.z_frmAPINew.cmdSave.PerformClick()
+                     Assert.False(Forms.z_frmAPINew.Timer1.Enabled)
+                     Forms.z_frmAPINew.Close()
+                 End Sub)
+            Assert.DoesNotContain("start apitest broken", File.ReadAllText(dataFilesLoc & "/en_CLICK.XML"))
+            Assert.NotEqual(iErrors, TestProgram.Errors.Count)
+        Finally
+            File.WriteAllText(dataFilesAPI & "/api.xml", sApis)
+            SyncLock TestProgram.Errors
+                TestProgram.Errors.RemoveRange(iErrors, TestProgram.Errors.Count - iErrors)
+            End SyncLock
+        End Try
     End Sub
 
     <Fact>

@@ -15,6 +15,33 @@ Public Class GamingTests
             ' A downloaded profile's conflict check reads the main grammar's P phrases.
             Assert.Contains(StartPhrase, Phrases(dataFilesLoc & sGrammarFile, "P"))
             Assert.Contains(StopPhrase, Phrases(DataFile(Name & ".xml"), "p"))
+            ' With no profile listed, the main window's Print Profile prints nothing. A profile
+            ' without a name, listed first, leaves each row on its own profile.
+            Dim sProfiles As String = File.ReadAllText(DataFile("profiles.xml"))
+            Try
+                File.WriteAllText(DataFile("profiles.xml"), "<profiles></profiles>")
+                OnUi(Sub()
+                         gaming.loadGamingProfiles()
+                         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainWindow.btnPrintProfile, {EventArgs.Empty})
+                     End Sub)
+                File.WriteAllText(DataFile("profiles.xml"), sProfiles.Replace("</profiles>", "<profile cpg=""" & Name & ".xml"" cpc=""" & Name & "_commands.xml"" sc=""start nameless"" d="""">start nameless</profile></profiles>"))
+                OnUi(Sub()
+                         gaming.loadGamingProfiles()
+                         MainWindow.lboxGamingProfiles.SelectedItem = Name
+                     End Sub)
+                Assert.StartsWith("Say '" & StartPhrase & " '", OnUi(Function() MainWindow.lblProfileTrigger.Text))
+                OnUi(Sub()
+                         Dim iTab As Integer = MainWindow.TabStrip1.SelectedIndex
+                         MainWindow.mnuMoreGameProfiles.PerformClick()
+                         Forms.frmImportExportProfile.lboxGamingProfiles.SelectedItem = Name.ToLower
+                         Assert.Equal(StartPhrase, lGameProfiles(Forms.frmImportExportProfile.lboxGamingProfiles.SelectedIndex).startCommand)
+                         Forms.frmImportExportProfile.Close()
+                         MainWindow.TabStrip1.SelectedIndex = iTab
+                     End Sub)
+            Finally
+                File.WriteAllText(DataFile("profiles.xml"), sProfiles)
+                OnUi(Sub() gaming.loadGamingProfiles())
+            End Try
             DeleteProfile()
             Assert.DoesNotContain(Name, OnUi(Function() MainWindow.lboxGamingProfiles.Items.Cast(Of String).ToList()))
             Assert.DoesNotContain(StartPhrase, Phrases(dataFilesLoc & sGrammarFile, "P"))

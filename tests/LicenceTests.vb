@@ -149,6 +149,21 @@ Public Class LicenceTests
         Finally
             File.Delete(Path.Combine(sStandIn, "update.xml"))
         End Try
+        ' An update server that cannot be reached ends the check, after its report.
+        Dim sServer As String = OnUi(Function() readINI("Etowah", "s", "", 150))
+        Dim iErrors As Integer = TestProgram.Errors.Count
+        Try
+            OnUi(Sub()
+                     writeINI("Etowah", "s", EncryptXML("http://localhost:1/"))
+                     Updater.runUpdater()
+                 End Sub)
+            Assert.NotEqual(iErrors, TestProgram.Errors.Count)
+        Finally
+            OnUi(Sub() writeINI("Etowah", "s", sServer))
+            SyncLock TestProgram.Errors
+                TestProgram.Errors.RemoveRange(iErrors, TestProgram.Errors.Count - iErrors)
+            End SyncLock
+        End Try
     End Sub
 
     <Fact>

@@ -140,6 +140,13 @@ Public Class ProfileSharingTests
             File.Delete(sShared)
             Directory.Move(sShared & ".away", sShared)
         End Try
+        ' A server that cannot be reached gives an empty answer, after its report.
+        Dim iErrors As Integer = Errors.Count
+        Assert.Equal("", OnUi(Function() Web.postToWeb("http://localhost:1/", "user=" & USER)))
+        Assert.NotEqual(iErrors, Errors.Count)
+        SyncLock Errors
+            Errors.RemoveRange(iErrors, Errors.Count - iErrors)
+        End SyncLock
     End Sub
 
     <Fact>
