@@ -2516,7 +2516,7 @@ SetKeyError:
 
     Public Function GetAllRegKeyValues(ByRef sRoot As Integer, ByRef strPath As String) As String()
         Dim strValue() As String, items() As String
-        Dim lngDataType As Integer, hSubKey As Integer, intX As Short
+        Dim hSubKey As Integer, intX As Short
         Dim lngBufferSize As Integer, intRtn As Integer, intIndex As Integer
         Dim strData As String
         Dim bData(1999) As Byte

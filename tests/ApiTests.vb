@@ -68,23 +68,18 @@ Public Class ApiTests
              End Sub)
         Assert.Equal(sApis, File.ReadAllText(dataFilesAPI & "/api.xml"))
         ' A save that fails on a broken api.xml stops there: no phrase, and no "API Created" to come.
-        Dim iErrors As Integer = TestProgram.Errors.Count
         Try
             File.WriteAllText(dataFilesAPI & "/api.xml", "<apis>")
-            OnUi(Sub()
-                     MainWindow.cmdAPIAdd.PerformClick()
-                     FillIn("apitest broken", False)
-                     Forms.z_frmAPINew.cmdSave.PerformClick()
-                     Assert.False(Forms.z_frmAPINew.Timer1.Enabled)
-                     Forms.z_frmAPINew.Close()
-                 End Sub)
+            Assert.NotEqual(0, ErrorsDuring(Sub() OnUi(Sub()
+                                                           MainWindow.cmdAPIAdd.PerformClick()
+                                                           FillIn("apitest broken", False)
+                                                           Forms.z_frmAPINew.cmdSave.PerformClick()
+                                                           Assert.False(Forms.z_frmAPINew.Timer1.Enabled)
+                                                           Forms.z_frmAPINew.Close()
+                                                       End Sub)))
             Assert.DoesNotContain("start apitest broken", File.ReadAllText(dataFilesLoc & "/en_CLICK.XML"))
-            Assert.NotEqual(iErrors, TestProgram.Errors.Count)
         Finally
             File.WriteAllText(dataFilesAPI & "/api.xml", sApis)
-            SyncLock TestProgram.Errors
-                TestProgram.Errors.RemoveRange(iErrors, TestProgram.Errors.Count - iErrors)
-            End SyncLock
         End Try
     End Sub
 
@@ -213,10 +208,5 @@ Public Class ApiTests
                  MainWindow.cmdAPIDelete.PerformClick()
                  Forms.frmPopupDeleteProfile.cmdYes.PerformClick()
              End Sub)
-    End Sub
-
-    ''' <summary>Raises a control's event (e.g. OnDoubleClick), so the program's handler runs.</summary>
-    Private Shared Sub Raise(ByVal oControl As Control, ByVal sMethod As String)
-        GetType(Control).GetMethod(sMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oControl, New Object() {EventArgs.Empty})
     End Sub
 End Class

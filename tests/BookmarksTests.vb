@@ -99,7 +99,7 @@ Public Class BookmarksTests
             OnUi(Sub()
                      With Forms.frmImportMatchBookmarks.ListView1
                          .FocusedItem = .Items.Cast(Of ListViewItem).First(Function(x) x.SubItems(2).Text = "Chrome Mail")
-                         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Forms.frmImportMatchBookmarks.ListView1, {EventArgs.Empty})
+                         Raise(Forms.frmImportMatchBookmarks.ListView1, "OnClick")
                      End With
                  End Sub)
             Assert.Equal("http://mail.example.org/ Chrome", OnUi(Function() Forms.frmCustomEditBookmark.lblWebsite.Text & " " & Forms.frmCustomEditBookmark.lblSource.Text))

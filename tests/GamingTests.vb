@@ -22,7 +22,7 @@ Public Class GamingTests
                 File.WriteAllText(DataFile("profiles.xml"), "<profiles></profiles>")
                 OnUi(Sub()
                          gaming.loadGamingProfiles()
-                         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainWindow.btnPrintProfile, {EventArgs.Empty})
+                         Raise(MainWindow.btnPrintProfile, "OnClick")
                      End Sub)
                 File.WriteAllText(DataFile("profiles.xml"), sProfiles.Replace("</profiles>", "<profile cpg=""" & Name & ".xml"" cpc=""" & Name & "_commands.xml"" sc=""start nameless"" d="""">start nameless</profile></profiles>"))
                 OnUi(Sub()

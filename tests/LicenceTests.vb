@@ -151,18 +151,13 @@ Public Class LicenceTests
         End Try
         ' An update server that cannot be reached ends the check, after its report.
         Dim sServer As String = OnUi(Function() readINI("Etowah", "s", "", 150))
-        Dim iErrors As Integer = TestProgram.Errors.Count
         Try
-            OnUi(Sub()
-                     writeINI("Etowah", "s", EncryptXML("http://localhost:1/"))
-                     Updater.runUpdater()
-                 End Sub)
-            Assert.NotEqual(iErrors, TestProgram.Errors.Count)
+            Assert.NotEqual(0, ErrorsDuring(Sub() OnUi(Sub()
+                                                           writeINI("Etowah", "s", EncryptXML("http://localhost:1/"))
+                                                           Updater.runUpdater()
+                                                       End Sub)))
         Finally
             OnUi(Sub() writeINI("Etowah", "s", sServer))
-            SyncLock TestProgram.Errors
-                TestProgram.Errors.RemoveRange(iErrors, TestProgram.Errors.Count - iErrors)
-            End SyncLock
         End Try
     End Sub
 
@@ -171,13 +166,9 @@ Public Class LicenceTests
         TestProgram.Start()
         Dim sReports As String = Path.Combine(sStandIn, "errorreports")
         Dim iBefore As Integer = If(Directory.Exists(sReports), Directory.GetFiles(sReports).Length, 0)
-        Dim iErrors As Integer = TestProgram.Errors.Count
-        OnUi(Sub() Utilities.RuntimeError("daltavo Error", "bad input file" & vbCrLf & "test"))
+        ErrorsDuring(Sub() OnUi(Sub() Utilities.RuntimeError("daltavo Error", "bad input file" & vbCrLf & "test")))
         Assert.Equal(iBefore + 1, Directory.GetFiles(sReports).Length)
         Assert.Contains("bad input file" & vbCrLf & "test", File.ReadAllText(Directory.GetFiles(sReports).OrderBy(Function(f) File.GetLastWriteTime(f)).Last()))
-        SyncLock TestProgram.Errors
-            TestProgram.Errors.RemoveRange(iErrors, TestProgram.Errors.Count - iErrors)
-        End SyncLock
     End Sub
 
     <Fact>

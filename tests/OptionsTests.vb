@@ -127,8 +127,7 @@ Public Class OptionsTests
     Public Sub StartWithTheComputerPutsTheShortcutInTheStartupFolderAndTheNextStartShowsTheBoxTicked()
         TestProgram.Start()
         Dim sShortcut As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "/Microsoft/Windows/Start Menu/Programs/Startup/daltavo.lnk"
-        Dim oClick As Reflection.MethodInfo = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        OnUi(Sub() oClick.Invoke(MainWindow.ckAutoStart, {EventArgs.Empty}))
+        OnUi(Sub() Raise(MainWindow.ckAutoStart, "OnClick"))
         Assert.True(File.Exists(sShortcut))
         ' The next start: the main window's Load ticks the box from the shortcut (the chat list it
         ' fills is emptied first).
@@ -137,7 +136,7 @@ Public Class OptionsTests
                  GetType(daltavo.Mouse).GetMethod("Mouse_Load", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainWindow, {MainWindow, EventArgs.Empty})
              End Sub)
         Assert.Equal(CheckState.Checked, OnUi(Function() MainWindow.ckAutoStart.CheckState))
-        OnUi(Sub() oClick.Invoke(MainWindow.ckAutoStart, {EventArgs.Empty}))
+        OnUi(Sub() Raise(MainWindow.ckAutoStart, "OnClick"))
         Assert.False(File.Exists(sShortcut))
         Assert.Empty(TestProgram.Errors)
     End Sub

@@ -141,12 +141,9 @@ Public Class ProfileSharingTests
             Directory.Move(sShared & ".away", sShared)
         End Try
         ' A server that cannot be reached gives an empty answer, after its report.
-        Dim iErrors As Integer = Errors.Count
-        Assert.Equal("", OnUi(Function() Web.postToWeb("http://localhost:1/", "user=" & USER)))
-        Assert.NotEqual(iErrors, Errors.Count)
-        SyncLock Errors
-            Errors.RemoveRange(iErrors, Errors.Count - iErrors)
-        End SyncLock
+        Dim sAnswer As String = Nothing
+        Assert.NotEqual(0, ErrorsDuring(Sub() sAnswer = OnUi(Function() Web.postToWeb("http://localhost:1/", "user=" & USER))))
+        Assert.Equal("", sAnswer)
     End Sub
 
     <Fact>

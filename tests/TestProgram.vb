@@ -101,6 +101,24 @@ Module TestProgram
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Raises a control's event (e.g. OnDoubleClick), so the program's handler runs.</summary>
+    Public Sub Raise(ByVal oControl As Control, ByVal sMethod As String)
+        GetType(Control).GetMethod(sMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oControl, New Object() {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Runs a step that reports errors on purpose; gives the number of error boxes it opened, which leave Errors.</summary>
+    Public Function ErrorsDuring(ByVal oStep As Action) As Integer
+        Dim iBefore As Integer = Errors.Count
+        Try
+            oStep()
+        Finally
+            SyncLock Errors
+                ErrorsDuring = Errors.Count - iBefore
+                Errors.RemoveRange(iBefore, ErrorsDuring)
+            End SyncLock
+        End Try
+    End Function
+
     ''' <summary>The lines the Windows-DLL stand-in printed while the step ran.</summary>
     Public Function WinApiLines(ByVal oStep As Action) As String
         Dim iStart As Long = If(File.Exists(WinApiLog), New FileInfo(WinApiLog).Length, 0)
